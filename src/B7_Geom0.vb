@@ -29,6 +29,9 @@ Public Class B7_Geom0
         AddHandler Load, AddressOf B7_Geom0_Load
     End Sub
 
+    Private Sub B7_Geom0_Load(ByVal sender As Object, ByVal e As EventArgs)
+    End Sub
+
     Private Sub InicjujObszar()
         ' Gives objGrafika a fresh white surface over the whole bitmap; the Graphics object stays
         ' open until something else replaces or disposes it.
@@ -752,7 +755,7 @@ ZnowOby:
                     ' W_Obl0.txt.
                     If Ile_Pc = 0 Then
                         podzia = 1 : j_nf = 1
-                        Belka_Intrf()
+                        Belka_Intrf_F()
                         ii_f = 0
                         For iil = 0 To 1
 
@@ -763,7 +766,7 @@ ZnowOby:
                                 Next
                             End If
 
-                            BelkaR(iil, NP, NL, NR, MG_RR, MG_SW, MG_DS, MG_MP, MG_RE, MG_UG, MG_UGP, MG_MPP)
+                            BelkaR_F(ii_f, iil, NP, NL, NR, MG_RR, MG_SW, MG_DS, MG_MP, MG_RE, MG_UG, MG_UGP, MG_MPP)
 
                             If iil = 1 Then Call Wyni_Po_druk(ii_f, druk, iil, NP, NL, NR) 'wyniki tylko dla ii=1
 

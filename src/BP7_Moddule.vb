@@ -261,7 +261,7 @@ Module BP7_Moddule
     ''' "##0.0") gives "12,3", which becomes "12.3". Patterns with grouping commas would have those
     ''' replaced too.
     ''' </summary>
-    Public Function NaszFor(ByVal liczba, ByRef ASt) As String
+    Public Function NaszFor(ByVal liczba, Optional ByRef ASt = "##0.0") As String
         Dim x As String = Format(liczba, ASt) 'tworzy string
         NaszFor = Replace(x, ",", ".") 'zamienia przecinki dziesietne na kropki
     End Function

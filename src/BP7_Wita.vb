@@ -418,11 +418,11 @@ Public Class BP7_Wita
             WspolCwla(4) = 1.13
             WspolCwla(5) = 1
             '
-            BP7_DaneP.ShowDialog()
+            BP7_Dane.ShowDialog()
 
           Case 1
             '
-            BP7_DanebcP.ShowDialog()
+            BP7_Danebc.ShowDialog()
 
         End Select
     End Select

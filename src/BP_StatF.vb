@@ -1,4 +1,4 @@
-Imports System.Math
+﻿Imports System.Math
 Imports System.Windows.Forms
 Imports BP763.BP7_Moddule
 
@@ -125,8 +125,8 @@ Module BP_StatF
         End If
         Belka_load(i_ana)
         ' Belka_load sets faldo to 1 only for cases that received a point load, so a zero here
-        ' means there is nothing to analyse.
-        If faldo(ii_f) = 0 Then
+        ' means there is nothing to analyse; case 0 is the run without point loads.
+        If ii_f > 0 AndAlso faldo(ii_f) = 0 Then
             jj_f = 0
             Exit Sub
         End If

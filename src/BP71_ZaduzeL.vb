@@ -1,0 +1,4 @@
+Public Class BP71_ZaduzeL
+    Inherits System.Windows.Forms.Form
+
+End Class

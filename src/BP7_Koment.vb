@@ -1,0 +1,4 @@
+Public Class BP7_Koment
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,3 @@
+Public Class BP7_Obciaz
+
+End Class

@@ -1,0 +1,4 @@
+Public Class BP7_Podz
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Public Class BP7_logo
+    Inherits System.Windows.Forms.Form
+
+End Class

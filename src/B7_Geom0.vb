@@ -1421,14 +1421,6 @@ Oby:
         Zapisz_Geo()
     End Sub
 
-    Private Sub rbtNorma2010_CheckedChanged(sender As Object, e As EventArgs)
-        Norma = 2010
-    End Sub
-
-    Private Sub rbtNorma2022_CheckedChanged(sender As Object, e As EventArgs)
-        Norma = 20022
-    End Sub
-
     ''' <summary>
     ''' Overwrites Configs\Geo.cfg with 26 lines in a fixed order: the span count; eight lines of
     ''' length, type and Jy; nine support lines; and eight lines of Nr_plus, Nr_doda and TypSzcze.

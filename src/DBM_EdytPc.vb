@@ -183,9 +183,9 @@ Public Class DBM_EdytPc
                 TC1(n).Text = Ppc
 
                 ' control_TB3 has no nie guard, so it already ran when TB3's text was assigned and
-                ' may have shown this box for fold n_fald; this branch only ever adds visibility
-                ' for fold 1.
-                If obc_P(5, sk) = 1 Then
+                ' may have shown this box for fold n_fald; this branch loads the edge flag for both
+                ' edge folds.
+                If obc_P(5, sk) = 1 Or obc_P(5, sk) = n_fald Then
                     TC1(n).Visible = True
                     ' Checking fires CheckBox1_CheckedChanged even while nie is True, which writes
                     ' falda_skr and copies the state to rows with the same fold.
@@ -423,8 +423,8 @@ Public Class DBM_EdytPc
     End Sub
 
     ''' <summary>
-    ''' On leaving a position box, a value outside 0..Llok is replaced with x1q of the same row
-    ''' before the style 14 dialog is shown.
+    ''' On leaving a position box, a value outside 0..Llok is replaced with the row's stored
+    ''' position before the style 14 dialog is shown.
     ''' </summary>
     Private Sub Control_TB2(ByVal Sender As Object, ByVal e As System.EventArgs) Handles Text2_0.LostFocus, Text2_1.LostFocus,
         Text2_2.LostFocus, Text2_3.LostFocus, Text2_4.LostFocus, Text2_5.LostFocus, Text2_6.LostFocus, Text2_7.LostFocus,
@@ -436,15 +436,15 @@ Public Class DBM_EdytPc
         i = SZT.TabIndex        'n
         Sprobx1 = CzytajSng(TB2(i).Text)
         If Sprobx1 < 0 Or Sprobx1 > Llok Then
-            TB2(i).Text = Format(x1q(i + 1), "####0")
+            TB2(i).Text = Format(obc_P(3, i + 1), "####0")
             DL14Styl = 14
             DBM_Dl14.ShowDialog()
         End If
     End Sub
 
     ''' <summary>
-    ''' Thistle marks factor boxes already left; an out-of-range factor is replaced with Wspqc of
-    ''' the same row and raises style 18, otherwise the preview is recomputed.
+    ''' Thistle marks factor boxes already left; an out-of-range factor is replaced with the row's
+    ''' stored factor and raises style 18, otherwise the preview is recomputed.
     ''' </summary>
     Private Sub Control_TB5(ByVal Sender As Object, ByVal e As System.EventArgs) Handles Text5_0.LostFocus, Text5_1.LostFocus,
         Text5_2.LostFocus, Text5_3.LostFocus, Text5_4.LostFocus, Text5_5.LostFocus, Text5_6.LostFocus, Text5_7.LostFocus,
@@ -457,7 +457,7 @@ Public Class DBM_EdytPc
         i = SZT.TabIndex        'n
         Wsprob(i + 1) = CzytajSng(TB5(i).Text)
         If Wsprob(i + 1) < 0.8 Or Wsprob(i + 1) > 2.0 Then
-            TB5(i).Text = Format(Wspqc(i + 1), "####0.0000")
+            TB5(i).Text = Format(obc_P(4, i + 1), "####0.0000")
             DL14Styl = 18
             DBM_Dl14.ShowDialog()
         Else

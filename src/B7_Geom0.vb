@@ -30,6 +30,198 @@ Public Class B7_Geom0
     End Sub
 
     Private Sub B7_Geom0_Load(ByVal sender As Object, ByVal e As EventArgs)
+        Dim i As Integer, k As Integer, txt As String = "", Tab(10) As Single, PodpZap(9) As Integer, IleZap As Integer
+        ' A Tryb_powrotu of 5 left by an earlier results pass would make Back close the sheet
+        ' choice too.
+        Tryb_powrotu = 0
+        Select Case Jezyk
+            Case 0
+                Me.Text = "BP7 - Geometria belki"
+                Label1.Text = "Liczba przęseł (prętów)"
+                Label2.Text = "Rozpiętości [mm]:"
+                btnZmienL.Text = "Zmień podporę lewą"
+                btnZmienP.Text = "Zmień podporę prawą"
+                btnDodajZ.Text = "Dodaj zakład"
+                btnUsunZ.Text = "Usuń zakład"
+                btnDodajWZ.Text = "Dodaj wszystkie zakłady"
+                btnUsunWZ.Text = "Usuń wszystkie zakłady"
+                btnWzmoP.Text = "Wzmocnienie/osłabienie przęsła"
+                btnUsunWP.Text = "Usuń wzmocnienie/osłabienie"
+                btnUsunWWP.Text = "Usuń wszystkie wzmocnienia"
+                Zmi_n = "Nie powielać L1 na pozostałe"
+                Zmi_L = "Powielać L1 na pozostałe"
+                TextS1 = "Uwaga:"
+                Usu_1 = "Przęsło 1 ma długość 0. Usunąć przęsło 1?"
+            Case 1
+                Me.Text = "BP7 - Beam geometry"
+                Label1.Text = "Number of spans (members)"
+                Label2.Text = "Spans [mm]:"
+                btnZmienL.Text = "Change left support"
+                btnZmienP.Text = "Change right support"
+                btnDodajZ.Text = "Add overlap"
+                btnUsunZ.Text = "Remove overlap"
+                btnDodajWZ.Text = "Add all overlaps"
+                btnUsunWZ.Text = "Remove all overlaps"
+                btnWzmoP.Text = "Reinforce/weaken span"
+                btnUsunWP.Text = "Remove reinforcement/weakening"
+                btnUsunWWP.Text = "Remove all reinforcements"
+                Zmi_n = "Do not copy L1 to the other spans"
+                Zmi_L = "Copy L1 to the other spans"
+                TextS1 = "Attention:"
+                Usu_1 = "Span 1 has length 0. Delete span 1?"
+            Case 2
+                Me.Text = "BP7 - Геометрия балки"
+                Label1.Text = "Число пролётов (стержней)"
+                Label2.Text = "Пролёты [мм]:"
+                btnZmienL.Text = "Изменить левую опору"
+                btnZmienP.Text = "Изменить правую опору"
+                btnDodajZ.Text = "Добавить нахлёстку"
+                btnUsunZ.Text = "Удалить нахлёстку"
+                btnDodajWZ.Text = "Добавить все нахлёстки"
+                btnUsunWZ.Text = "Удалить все нахлёстки"
+                btnWzmoP.Text = "Усиление/ослабление пролёта"
+                btnUsunWP.Text = "Удалить усиление/ослабление"
+                btnUsunWWP.Text = "Удалить все усиления"
+                Zmi_n = "Не копировать L1 на остальные"
+                Zmi_L = "Копировать L1 на остальные"
+                TextS1 = "Внимание:"
+                Usu_1 = "Пролёт 1 имеет длину 0. Удалить пролёт 1?"
+            Case 3
+                Me.Text = "BP7 - Tartó geometria"
+                Label1.Text = "Támaszközök száma"
+                Label2.Text = "Támaszközök [mm]:"
+                btnZmienL.Text = "Bal alátámasztás módosítása"
+                btnZmienP.Text = "Jobb alátámasztás módosítása"
+                btnDodajZ.Text = "Toldás hozzáadása"
+                btnUsunZ.Text = "Toldás törlése"
+                btnDodajWZ.Text = "Minden toldás hozzáadása"
+                btnUsunWZ.Text = "Minden toldás törlése"
+                btnWzmoP.Text = "Támaszköz erősítése/gyengítése"
+                btnUsunWP.Text = "Erősítés/gyengítés törlése"
+                btnUsunWWP.Text = "Minden erősítés törlése"
+                Zmi_n = "L1 ne másolódjon a többire"
+                Zmi_L = "L1 másolása a többire"
+                TextS1 = "Vigyáz:"
+                Usu_1 = "Az 1. támaszköz hossza 0. Töröljem az 1. támaszközt?"
+            Case 4
+                Me.Text = "BP7 - Geometrie nosníku"
+                Label1.Text = "Počet polí (prutů)"
+                Label2.Text = "Rozpětí [mm]:"
+                btnZmienL.Text = "Změnit levou podporu"
+                btnZmienP.Text = "Změnit pravou podporu"
+                btnDodajZ.Text = "Přidej přesah"
+                btnUsunZ.Text = "Odstraň přesah"
+                btnDodajWZ.Text = "Přidej všechny přesahy"
+                btnUsunWZ.Text = "Odstraň všechny přesahy"
+                btnWzmoP.Text = "Zesílení/zeslabení pole"
+                btnUsunWP.Text = "Odstraň zesílení/zeslabení"
+                btnUsunWWP.Text = "Odstraň všechna zesílení"
+                Zmi_n = "Nekopírovat L1 na ostatní"
+                Zmi_L = "Kopírovat L1 na ostatní"
+                TextS1 = "Pozor:"
+                Usu_1 = "Pole 1 má délku 0. Odstranit pole 1?"
+        End Select
+        btnDalej.Image = imlPrzyciski.Images(Jezyk)
+        lblIdent.Text = Ident
+        lblGrub.Text = "t = " & IdentGr
+
+        IlePrzes(1) = rbL1 : IlePrzes(2) = rbL2 : IlePrzes(3) = rbL3 : IlePrzes(4) = rbL4
+        IlePrzes(5) = rbL5 : IlePrzes(6) = rbL6 : IlePrzes(7) = rbL7 : IlePrzes(8) = rbL8
+        EtykL(1) = lblL1 : EtykL(2) = lblL2 : EtykL(3) = lblL3 : EtykL(4) = lblL4
+        EtykL(5) = lblL5 : EtykL(6) = lblL6 : EtykL(7) = lblL7 : EtykL(8) = lblL8
+        WartL(1) = txbL1 : WartL(2) = txbL2 : WartL(3) = txbL3 : WartL(4) = txbL4
+        WartL(5) = txbL5 : WartL(6) = txbL6 : WartL(7) = txbL7 : WartL(8) = txbL8
+        L_Podp(1) = L_1 : L_Podp(2) = L_2 : L_Podp(3) = L_3 : L_Podp(4) = L_4
+        P_Podp(1) = P_1 : P_Podp(2) = P_2 : P_Podp(3) = P_3 : P_Podp(4) = P_4
+
+        ' The beam runs from x = 20 to 930 and its texts reach about y = 82.
+        ObszarRysowania = New Bitmap(970, 90)
+        Pisak1 = New Pen(Color.Black, 2)             ' belka
+        Pisak2 = New Pen(Color.DarkMagenta, 1)       ' podpory
+        Pisak3 = New Pen(Color.DarkMagenta, 3)       ' przesuw
+        Pisak4 = New Pen(Color.Green, 5)             ' zakłady
+        Pisak5 = New Pen(Color.Blue, 3)              ' grubsza blacha
+        Pisak11 = New Pen(Color.Orange, 3)           ' cieńsza blacha
+        Pisak7 = New Pen(Color.Black, 1)
+        Pisak6 = New Pen(Color.Blue, 2)              ' druga warstwa
+        Cyfry = New Font("Arial", 8)
+        CyfryD = New Font("Arial", 8, FontStyle.Bold)
+        InicjujObszar()
+
+        ' The geometry is read from Geo.cfg once per run; afterwards the shared arrays hold it.
+        If Ile_L = 0 Then
+            FileOpen(1, Application.StartupPath & "\Configs\Geo.cfg", OpenMode.Input)
+            Input(1, Ile_L) : Input(1, txt)
+            For i = 1 To 8
+                Input(1, L(i)) : Input(1, TypPrzes(i)) : Input(1, Jy(i)) : Input(1, txt)
+            Next
+            ' A support line holds the code and the tag, or the code, both lap lengths and the tag.
+            For i = 1 To 9
+                txt = LineInput(1)
+                Liczby(k, txt, Tab)
+                TypPodp(i) = Tab(1)
+                If k = 4 Then
+                    Zakl_LP(1, i) = Tab(2) : Zakl_LP(2, i) = Tab(3)
+                Else
+                    Zakl_LP(1, i) = 0 : Zakl_LP(2, i) = 0
+                End If
+            Next
+            For i = 1 To 8
+                Input(1, Nr_plus(i)) : Input(1, Nr_doda(i)) : Input(1, TypSzcze(i))
+            Next
+            FileClose(1)
+        End If
+
+        ' Every box must hold a number before a radio handler runs Pierwsza_Geo.
+        For i = 1 To 8
+            WartL(i).Text = Format(L(i), "")
+        Next
+        pdp_l = -1 : pdp_p = -1
+        For i = 1 To 4
+            L_Podp(i).Visible = False
+            P_Podp(i).Visible = False
+        Next
+        ' With the references equal to the geometry, Pierwsza_Geo keeps the laps.
+        Ile_l_old = Ile_L
+        For i = 1 To 8
+            L_old(i) = L(i)
+        Next
+        CheckBox1.Checked = False
+        CheckBox1.Text = Zmi_n
+
+        ' A radio left checked from an earlier visit runs its handler when it is unchecked, with
+        ' Sprawdz_podp rewriting supports, so the supports and the count are put back afterwards.
+        For i = 1 To 9
+            PodpZap(i) = TypPodp(i)
+        Next
+        IleZap = Ile_L
+        If IlePrzes(Ile_L).Checked Then
+            Pierwsza_Geo()
+        Else
+            IlePrzes(Ile_L).Checked = True
+        End If
+        Ile_L = IleZap
+        Ile_l_old = Ile_L
+        For i = 1 To 9
+            TypPodp(i) = PodpZap(i)
+        Next
+
+        Rysuj_belke()
+
+        DWZ = False
+        For i = 2 To Ile_L
+            If TypPodp(i) = 5 Then DWZ = True
+        Next
+        btnUsunWZ.Visible = DWZ
+        btnDodajWZ.Visible = Not DWZ And Ile_L > 1
+        UWZ = False
+        For i = 1 To Ile_L
+            If TypPrzes(i) <> 1 Then UWZ = True
+        Next
+        btnUsunWP.Enabled = UWZ
+        btnUsunWWP.Enabled = UWZ
+
+        Kontynuacja = True
     End Sub
 
     Private Sub InicjujObszar()
@@ -91,8 +283,8 @@ Public Class B7_Geom0
         lblTotal.Text = "Σ L = " & Format(TotalL1, "### ###") & " mm"
 
         ' Lap lengths for all supports 1 to 9 are cleared when the span count differs from
-        ' Ile_l_old or any used length differs from L_old. Only Ile_l_old is updated here, so the
-        ' reference lengths change only where L_old is refreshed.
+        ' Ile_l_old or any used length differs from L_old, the lengths of the previous reading, so
+        ' laps added after that reading survive the next one.
         If Ile_L <> Ile_l_old Then
             For i = 1 To 9
                 Zakl_LP(1, i) = 0
@@ -110,6 +302,7 @@ Public Class B7_Geom0
                 End If
             Next
         End If
+        For i = 1 To 8 : L_old(i) = L(i) : Next
 
     End Sub  ' Pierwsza_geo
     Private Sub PodparcieT1(ByVal loka As Integer)
@@ -694,8 +887,8 @@ Public Class B7_Geom0
 
             ' Saved only after Rysuj_belke, so both files show the geometry being analysed; each
             ' call overwrites Belka.bmp and Belka.png in the startup folder.
-            ObszarRysowania.Save(Application.StartupPath + "\Belka.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
-            ObszarRysowania.Save(Application.StartupPath + "\Belka.png", System.Drawing.Imaging.ImageFormat.Png)
+            ObszarRysowania.Save(IO.Path.Combine(Application.StartupPath, "Belka.bmp"), System.Drawing.Imaging.ImageFormat.Bmp)
+            ObszarRysowania.Save(IO.Path.Combine(Application.StartupPath, "Belka.png"), System.Drawing.Imaging.ImageFormat.Png)
 
             Zapisz_Geo()
 

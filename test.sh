@@ -5,6 +5,9 @@ set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build tests/BP763.Tests.vbproj -nologo -v q
 cd tests/bin/Debug
+# The PDF viewer stand-in, registered where the brochure icon looks for a viewer.
+MONO_REGISTRY_PATH=$(../../../stubs/PodgladPdf/rejestruj.sh .)
+export MONO_REGISTRY_PATH
 run=(mono xunit.console.exe BP763.Tests.dll -noappdomain -parallel none -xml wyniki.xml "$@")
 if [ -z "${DISPLAY:-}" ]; then run=(xvfb-run -a -s "-screen 0 1280x1024x24" "${run[@]}"); fi
 set +e

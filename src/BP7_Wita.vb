@@ -34,12 +34,12 @@ Public Class BP7_Wita
     M_ce(12, 0) = "Grudzień" : M_ce(12, 1) = "December" : M_ce(12, 2) = "Декабрь" : M_ce(12, 3) = "december" : M_ce(12, 4) = "Prosinec"
 
     ' JezykL chooses the logo separately from the text language: 0 and 1 both show image 0, and 2
-    ' to 4 show images 1 to 3; any other value leaves the logo empty.
+    ' to 4 show images 2 to 4, as pctLogo_Click does; any other value leaves the logo empty.
     Select Case JezykL
       Case 0, 1 : pctLogo.Image = imlLogo.Images(0)
-      Case 2 : pctLogo.Image = imlLogo.Images(1)
-      Case 3 : pctLogo.Image = imlLogo.Images(2)
-      Case 4 : pctLogo.Image = imlLogo.Images(3)
+      Case 2 : pctLogo.Image = imlLogo.Images(2)
+      Case 3 : pctLogo.Image = imlLogo.Images(3)
+      Case 4 : pctLogo.Image = imlLogo.Images(4)
     End Select
 
     '

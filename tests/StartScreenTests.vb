@@ -153,6 +153,7 @@ Public Class StartScreenTests
     ''' <summary>Runs one test of this class again in a child runner with BP763_DZIECKO=1 (and the
     ''' given Mono registry folder); returns its exit code and output.</summary>
     Private Shared Function Dziecko(metoda As String, rejestr As String) As (Integer, String)
+        ' Puts the shipped data back for the child, which takes the folders as it finds them.
         Using New Okna()
         End Using
         Dim p As New ProcessStartInfo("mono", "xunit.console.exe BP763.Tests.dll -noappdomain -verbose -method BP763.Tests.StartScreenTests." & metoda) With {
@@ -177,7 +178,8 @@ Public Class StartScreenTests
         Public Function Czekaj(tytul As String, sekundy As Integer) As IntPtr
             Dim koniec = DateTime.Now.AddSeconds(sekundy)
             Do While DateTime.Now < koniec
-                For Each w In Dzieci(XDefaultRootWindow(d))
+                ' A window manager, if there is one, puts each top-level window in a frame.
+                For Each w In Dzieci(XDefaultRootWindow(d)).SelectMany(Function(r) {r}.Concat(Dzieci(r)))
                     If Nazwa(w) = tytul Then Return w
                 Next
                 Thread.Sleep(100)

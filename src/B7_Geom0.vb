@@ -749,6 +749,8 @@ ZnowOby:
 
                     End If
                     Zapisz_B7cfg()
+                    ' Dostat.cfg, Loads.cfg and the node arrays, for both paths below.
+                    Zapisz_Stat()
                     Dim Czytr As Boolean = True
                     ' With Ile_Pc = 0 there is one run of two passes, iil 0 and 1. MG_UG rows 1 to
                     ' 50 are zeroed before the first pass, and only the second pass is written, as

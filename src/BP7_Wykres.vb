@@ -152,11 +152,13 @@ Public Class BP7_Wykres
         ' Requests a repaint; Close below still runs within this same Load call.
         Me.Invalidate() 'przerysowanie okna po wyjściu z procedury Load
         'końcowe rysowanie
-        WykresVirt.Save(Application.StartupPath & "\Wykres.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
-        WykresVirt.Save(Application.StartupPath & "\Wykres.png", System.Drawing.Imaging.ImageFormat.Png)
-        WezlyVirt.Save(Application.StartupPath & "\Wezly.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
-        WezlyVirt.Save(Application.StartupPath & "\Wezly.png", System.Drawing.Imaging.ImageFormat.Png)
-        SilyVirt.Save(Application.StartupPath & "\Sily.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+        ' Image.Save hands the path to GDI+ as it is, so the names are joined with the platform's
+        ' separator rather than "\".
+        WykresVirt.Save(IO.Path.Combine(Application.StartupPath, "Wykres.bmp"), System.Drawing.Imaging.ImageFormat.Bmp)
+        WykresVirt.Save(IO.Path.Combine(Application.StartupPath, "Wykres.png"), System.Drawing.Imaging.ImageFormat.Png)
+        WezlyVirt.Save(IO.Path.Combine(Application.StartupPath, "Wezly.bmp"), System.Drawing.Imaging.ImageFormat.Bmp)
+        WezlyVirt.Save(IO.Path.Combine(Application.StartupPath, "Wezly.png"), System.Drawing.Imaging.ImageFormat.Png)
+        SilyVirt.Save(IO.Path.Combine(Application.StartupPath, "Sily.bmp"), System.Drawing.Imaging.ImageFormat.Bmp)
 
         Me.Close() 'zamknięcie okna wykresu
 

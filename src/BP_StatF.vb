@@ -876,6 +876,78 @@ LM:
 
     End Sub
     ''' <summary>
+    ''' Writes the statics input from the geometry and the loads, before either analysis path:
+    ''' Dostat.cfg (node, x in m, support code, J of the element to the next node, 0 on the last
+    ''' node), Loads.cfg (header 0 1 0, eight unused span loads, the count, then per load qa qb of
+    ''' the characteristic and the design run and a, b in mm; the self-weight first when Uw_cwl is
+    ''' set), and for the chart and the report Wspol_W (node x in m from 0), TypW (node types: the
+    ''' support's TypPodp, -1 and -2 at the lap ends), Jstat (element J), DoW2Z (lap in m) and
+    ''' L_przes (spans in mm). Nodes are the supports and, at a lap support (TypPodp 5), the lap's
+    ''' two ends, Zakl_LP left and right or Z_Zak times the longer neighbouring span on both sides;
+    ''' over a lap the two sheets' Jy add up. Two spans of 6000 with no laps give nodes 0, 6 and 12.
+    ''' </summary>
+    Public Sub Zapisz_Stat()
+        Dim i, n, kod As Integer, xs, ZL, ZP As Single
+        Dim xw(23), Jw(23) As Single
+        Dim zakl As Boolean
+        n = 0 : xs = 0
+        For i = 1 To 8
+            DoW2Z(i) = 0
+        Next
+        For i = 1 To Ile_L + 1
+            If i > 1 Then xs = xs + L(i - 1)
+            zakl = i > 1 And i <= Ile_L And TypPodp(i) = 5
+            If zakl Then
+                If Zakl_LP(1, i) > 0 Then
+                    ZL = Zakl_LP(1, i) : ZP = Zakl_LP(2, i)
+                Else
+                    ZL = Z_Zak * Math.Max(L(i - 1), L(i)) : ZP = ZL
+                End If
+                DoW2Z(i) = ZL / 1000
+                If ZL > 0 Then n = n + 1 : xw(n) = xs - ZL : TypW(n) = -1 : Jw(n - 1) = Jy(i - 1)
+            End If
+            ' The element ending at the support lies on the lap when a lap start came before it.
+            n = n + 1 : xw(n) = xs : TypW(n) = TypPodp(i)
+            If n > 1 Then
+                If TypW(n - 1) = -1 Then Jw(n - 1) = Jy(i - 1) + Jy(i) Else Jw(n - 1) = Jy(i - 1)
+            End If
+            If zakl And ZP > 0 Then n = n + 1 : xw(n) = xs + ZP : TypW(n) = -2 : Jw(n - 1) = Jy(i - 1) + Jy(i)
+        Next
+        For i = 1 To Ile_L
+            L_przes(i) = L(i)
+        Next
+
+        ' One record a line, numbers separated by single spaces with a dot for decimals.
+        FileOpen(1, App1 & "\Configs\Dostat.cfg", OpenMode.Output)
+        For i = 1 To n
+            ' Laps' ends carry no support; supports 5 and 6 are plain vertical supports.
+            Select Case TypW(i)
+                Case -1, -2 : kod = 0
+                Case 5, 6 : kod = 1
+                Case Else : kod = TypW(i)
+            End Select
+            Print(1, CStr(i) & " " & NaszFor(xw(i) / 1000, "0.000") & " " & CStr(kod) & " " & NaszFor(Jw(i), "0.000") & Ctrl)
+            Wspol_W(i - 1) = xw(i) / 1000
+            If i < n Then Jstat(i) = Jw(i)
+        Next
+        FileClose(1)
+
+        FileOpen(1, App1 & "\Configs\Loads.cfg", OpenMode.Output)
+        Print(1, "0 1 0" & Ctrl)
+        Print(1, "0 0 0 0 0 0 0 0" & Ctrl)
+        Print(1, CStr(Ile_qc + Math.Sign(Uw_cwl)) & Ctrl)
+        If Uw_cwl > 0 Then
+            Print(1, NaszFor(gk(Wybr_t_nr), "0.0000") & " " & NaszFor(gk(Wybr_t_nr), "0.0000") & " " & NaszFor(GammaCwla * gk(Wybr_t_nr), "0.0000") & " " &
+                  NaszFor(GammaCwla * gk(Wybr_t_nr), "0.0000") & " 0 " & NaszFor(TotalL1, "0") & Ctrl)
+        End If
+        For i = 1 To Ile_qc
+            Print(1, NaszFor(q1c(i), "0.0000") & " " & NaszFor(q2c(i), "0.0000") & " " & NaszFor(q1o(i), "0.0000") & " " &
+                  NaszFor(q2o(i), "0.0000") & " " & NaszFor(x1q(i), "0") & " " & NaszFor(x2q(i), "0") & Ctrl)
+        Next
+        FileClose(1)
+    End Sub
+
+    ''' <summary>
     ''' Reads Dostat.cfg as node number, x, support code and section value; each positive section
     ''' value makes an element from that node to the next, and the first non-positive one ends the
     ''' list and sets NK. Then builds the fixed-DOF list, division counts and span data from

@@ -1,0 +1,197 @@
+Imports System.Drawing
+Imports System.Collections.Generic
+
+''' <summary>
+''' The statics as B7_Geom0.btnDalej runs them after the loads dialog: Zapisz_Stat writes the
+''' analysis input from the geometry and the loads, then the path without point loads (Belka_Intrf_F
+''' and BelkaR_F for fold 0, passes 0 and 1) or the fold path (BelkaR_F fold by fold), then the chart.
+''' </summary>
+Public Class StatykaTests
+
+    ''' <summary>Geometry and loads as B7_Geom0 and the loads dialog leave them: spans of 6000 mm on
+    ''' plain supports, J 25 cm4/m, one load q over the whole length with factor 1.00, no self-weight.
+    ''' Geo.cfg as B7_Geom0.Zapisz_Geo writes it.</summary>
+    Private Shared Sub Belka(przesla As Integer, q As Single)
+        App1 = Application.StartupPath
+        Ile_L = przesla
+        TotalL1 = 0
+        For i = 1 To 8
+            L(i) = If(i <= przesla, 6000, 0) : Jy(i) = 25 : TypPrzes(i) = 1
+            If i <= przesla Then TotalL1 += 6000
+        Next
+        For i = 1 To 9
+            TypPodp(i) = 1 : Zakl_LP(1, i) = 0 : Zakl_LP(2, i) = 0
+        Next
+        Z_Zak = 0.1
+        Uw_cwl = 0
+        Ile_qc = 1
+        q1c(1) = q : q2c(1) = q : q1o(1) = q : q2o(1) = q : x1q(1) = 0 : x2q(1) = TotalL1 : Wspqc(1) = 1
+        Ile_Pc = 0
+        Using w As New StreamWriter(Okna.Plik("Configs\Geo.cfg"))
+            w.WriteLine(przesla & " Liczba_pretow")
+            For i = 1 To 8
+                w.WriteLine(L(i) & " 1 25.00 L" & i)
+            Next
+            For i = 1 To 9
+                w.WriteLine("1 P" & i)
+            Next
+            For i = 1 To 8
+                w.WriteLine("0 0 0")
+            Next
+        End Using
+    End Sub
+
+    ''' <summary>The path without point loads, as btnDalej runs it.</summary>
+    Private Shared Sub BezSkupionych()
+        Dim ii_f As Integer
+        Zapisz_Stat()
+        podzia = 1 : j_nf = 1
+        Belka_Intrf_F()
+        ii_f = 0
+        For iil = 0 To 1
+            If iil = 0 Then
+                For i = 1 To 50
+                    MG_UG(i, 1) = 0
+                    MG_UG(i, 2) = 0
+                Next
+            End If
+            BelkaR_F(ii_f, iil, NP, NL, NR, MG_RR, MG_SW, MG_DS, MG_MP, MG_RE, MG_UG, MG_UGP, MG_MPP)
+        Next
+    End Sub
+
+    ''' <summary>The fold path as btnDalej runs it, for the folds 1 to n_fald; returns the folds
+    ''' that were analysed (BelkaR_F left jj_f non-zero), with fold 1's results left in MG_.</summary>
+    Private Shared Function Faldy() As List(Of Integer)
+        Dim liczone As New List(Of Integer)
+        Zapisz_Stat()
+        podzia = podzia_kop : j_nf = j_nf_kop
+        For ip = 1 To 7
+            For jp = 1 To 10
+                Pc_nf_0(ip, jp) = 0
+                Pc_nf_1(ip, jp) = 0
+            Next
+        Next
+        For ii_f = 1 To n_fald
+            jj_f = ii_f
+            For KT1 = 0 To 1
+                For ip = 1 To 7
+                    For jp = 1 To 10
+                        Pc_nf(ip, jp) = If(KT1 = 0, Pc_nf_0(ip, jp), Pc_nf_1(ip, jp))
+                    Next
+                Next
+                BelkaR_F(jj_f, KT1, NP, NL, NR, MG_RR, MG_SW, MG_DS, MG_MP, MG_RE, MG_UG, MG_UGP, MG_MPP)
+                If jj_f = 0 Then Exit For
+                For ip = 1 To 7
+                    For jp = 1 To 10
+                        If KT1 = 0 Then Pc_nf_0(ip, jp) = Pc_nf(ip, jp) Else Pc_nf_1(ip, jp) = Pc_nf(ip, jp)
+                    Next
+                Next
+            Next
+            If jj_f <> 0 Then liczone.Add(ii_f)
+        Next
+        Return liczone
+    End Function
+
+    Private Shared Function Suma_reakcji() As Single
+        Dim s As Single = 0
+        For r = 1 To NR
+            s += MG_RE(r, 2)
+        Next
+        Return s
+    End Function
+
+    <Fact>
+    Public Sub Dwa_przesla_daja_moment_podporowy_reakcje_i_wykres()
+        Using o As New Okna()
+            Belka(2, 1.0!)
+            BezSkupionych()
+            Assert.Equal(3, NP)
+            Assert.Equal(-4.5, MG_SW(1, 6), 3)
+            Assert.Equal(-4.5, MG_SW(2, 5), 3)
+            Assert.Equal(3, NR)
+            Assert.Equal(2.25, MG_RE(1, 2), 3)
+            Assert.Equal(7.5, MG_RE(2, 2), 3)
+            Assert.Equal(2.25, MG_RE(3, 2), 3)
+
+            File.Delete(Okna.Plik("Wykres.bmp"))
+            Using w As New BP7_Wykres()
+                w.ShowDialog()
+            End Using
+            ' Deflection green, moment magenta, shear red.
+            Dim kolory As New HashSet(Of Integer)
+            Using b As New Bitmap(Okna.Plik("Wykres.bmp"))
+                For x = 0 To b.Width - 1
+                    For y = 0 To b.Height - 1
+                        kolory.Add(b.GetPixel(x, y).ToArgb())
+                    Next
+                Next
+            End Using
+            Assert.Contains(Color.Green.ToArgb(), kolory)
+            Assert.Contains(Color.Magenta.ToArgb(), kolory)
+            Assert.Contains(Color.Red.ToArgb(), kolory)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Jedno_przeslo_daje_moment_przeslowy_a_ciezar_wlasny_dochodzi_z_GammaCwla()
+        Using o As New Okna()
+            Belka(1, 1.0!)
+            BezSkupionych()
+            Assert.Equal(2, NP)
+            Assert.Equal(4.5, MG_MP(1), 3)
+
+            ' Self-weight gk 0.2 over the whole beam: characteristic 1.2, design 1.5 + 1.35 * 0.2.
+            Uw_cwl = 1 : GammaCwla = 1.35 : Wybr_t_nr = 2 : gk(2) = 0.2
+            q1o(1) = 1.5 : q2o(1) = 1.5
+            BezSkupionych()
+            Assert.Equal((1.5 + 0.27) * 4.5, MG_MP(1), 3)
+            Assert.Equal(5 * 1.2 * 6 ^ 4 / 384 / (210000000.0 * 25 * 0.00000001) * 1000, MG_UG(1, 1), 1)
+        End Using
+    End Sub
+
+    ''' <summary>A lap at support 2 (Z_Zak 0.1 of 6000 each side) adds the lap's ends as nodes, with
+    ''' both sheets' J over the lap, as the report and the chart read them; laps at every support of
+    ''' eight spans fill the node arrays.</summary>
+    <Fact>
+    Public Sub Zaklad_dodaje_wezly_na_koncach_z_podwojnym_J()
+        Using o As New Okna()
+            Belka(2, 1.0!)
+            TypPodp(2) = 5
+            BezSkupionych()
+            Assert.Equal(5, NP)
+            Assert.Equal({1, -1, 5, -2, 1}, TypW.Skip(1).Take(5).ToArray())
+            Assert.Equal({0!, 5.4!, 6.0!, 6.6!, 12.0!}, Wspol_W.Take(5).Select(Function(x) CSng(Math.Round(x, 3))).ToArray())
+            Assert.Equal({25.0!, 50.0!, 50.0!, 25.0!}, Jstat.Skip(1).Take(4).ToArray())
+            Assert.Equal(0.6!, DoW2Z(2), 3)
+            Assert.Equal({"1 0.000 1 25.000", "2 5.400 0 50.000", "3 6.000 1 50.000", "4 6.600 0 25.000", "5 12.000 1 0.000"},
+                         File.ReadAllLines(Okna.Plik("Configs\Dostat.cfg")))
+            Assert.Equal(12.0, Suma_reakcji(), 3)
+            Assert.Equal(3, NR)
+
+            ' The most the form allows: 8 spans with laps at all 7 inner supports, 23 nodes.
+            Belka(8, 1.0!)
+            For i = 2 To 8
+                TypPodp(i) = 5
+            Next
+            BezSkupionych()
+            Assert.Equal(23, NP)
+            Assert.Equal(9, NR)
+            Assert.Equal(48.0, Suma_reakcji(), 2)
+        End Using
+    End Sub
+
+    ''' <summary>A point load of 2 kN at mid-span 1 on fold 1 (pitch 0.2 m, 4 folds): only fold 1 is
+    ''' analysed, and its reactions carry the strip's 1.00 x 0.2 x 12 plus 0.52 of the load.</summary>
+    <Fact>
+    Public Sub Sila_skupiona_na_faldzie_liczona_na_sciezce_fald()
+        Using o As New Okna()
+            Belka(2, 1.0!)
+            Ile_Pc = 1
+            obc_P(1, 1) = 2 : obc_P(2, 1) = 2 : obc_P(3, 1) = 3000 : obc_P(4, 1) = 1 : obc_P(5, 1) = 1 : obc_P(6, 1) = 0
+            n_fald = 4 : podzia_kop = 0.2 : j_nf_kop = 0.2 : s_fald = 200
+            Assert.Equal({1}, Faldy())
+            Assert.Equal(0.2 * 12 + 0.52 * 2, Suma_reakcji(), 3)
+            Assert.True(File.ReadAllText(Okna.Plik("Strn\A0.dan")).Contains("Sila"))
+        End Using
+    End Sub
+End Class

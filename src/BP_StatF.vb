@@ -93,11 +93,11 @@ Module BP_StatF
     ''' For case and element, pretS counts recorded point-load sections, and the other arrays hold
     ''' each section's element, absolute position, load and moment.
     ''' </summary>
-    Public pretS(6, 50) As Integer
-    Public pretS_nr(6, 30, 50) As Integer
-    Public pretS_X(6, 30, 50) As Single
-    Public pretS_S(6, 30, 50) As Single
-    Public pretS_M(6, 30, 50) As Single
+    Public pretS(7, 50) As Integer
+    Public pretS_nr(7, 30, 50) As Integer
+    Public pretS_X(7, 30, 50) As Single
+    Public pretS_S(7, 30, 50) As Single
+    Public pretS_M(7, 30, 50) As Single
 #End Region
 
     ''' <summary>
@@ -1313,9 +1313,9 @@ LM:
 20:
                     End If
 
-                ' Strips 2 to 6 put the main share on Pod_Nab and the side share on Pod_Nab-1, and
+                ' Strips 2 to 7 put the main share on Pod_Nab and the side share on Pod_Nab-1, and
                 ' also on Pod_Nab+1 when it is below n_fald.
-                Case 2 To 6
+                Case 2 To 7
                     If Pod_Nab = n_fald And skrajna Then
                         Zmx = (240.0# - 0.6 * s_fald) * (xp / aa - 0.5) * (xp / aa - 0.5) + (40.0# + 0.15 * s_fald)
                         Zmx_i = (60.0# - 0.15 * s_fald) * (1.0# - 4.0# * (xp / aa - 0.5) * (xp / aa - 0.5))

@@ -192,6 +192,11 @@ Public Class StatykaTests
             Assert.Equal({1}, Faldy())
             Assert.Equal(0.2 * 12 + 0.52 * 2, Suma_reakcji(), 3)
             Assert.True(File.ReadAllText(Okna.Plik("Strn\A0.dan")).Contains("Sila"))
+
+            ' The same load on the last fold of a sheet with 7 folds.
+            obc_P(5, 1) = 7 : n_fald = 7
+            Assert.Equal({7}, Faldy())
+            Assert.Equal(0.2 * 12 + 0.52 * 2, Suma_reakcji(), 3)
         End Using
     End Sub
     ''' <summary>The whole path as a user takes it from the geometry form: two spans of 6000 mm, the

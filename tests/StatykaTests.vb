@@ -60,7 +60,7 @@ Public Class StatykaTests
     End Sub
 
     ''' <summary>The fold path as btnDalej runs it, for the folds 1 to n_fald; returns the folds
-    ''' that were analysed (BelkaR_F left jj_f non-zero), with fold 1's results left in MG_.</summary>
+    ''' that were analysed (BelkaR_F left jj_f non-zero), with the last one's results left in MG_.</summary>
     Private Shared Function Faldy() As List(Of Integer)
         Dim liczone As New List(Of Integer)
         Zapisz_Stat()
@@ -199,6 +199,7 @@ Public Class StatykaTests
             Assert.Equal(0.2 * 12 + 0.52 * 2, Suma_reakcji(), 3)
         End Using
     End Sub
+
     ''' <summary>The whole path as a user takes it from the geometry form: two spans of 6000 mm, the
     ''' loads dialog answered with 1.00 kN/m2 over the whole length, then the statics, the chart
     ''' and the report, which is closed with Exit.</summary>

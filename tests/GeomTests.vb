@@ -18,12 +18,21 @@ Public Class GeomTests
         Z_Zak = 0.1
         Ile_L = 0
         Ile_Z = 0
+        ' The data dialog clears the loads on the way in.
+        Ile_qc = 0 : Ile_Pc = 0
         o.Gdy(Of B7_Geom0)(akcja)
         If dialogi IsNot Nothing Then dialogi()
         ' Windows raises Load again on every ShowDialog of a closed dialog; Mono raises it only
         ' for a new window, so each opening gets a fresh default instance.
         Global.BP763.My.MyProject.Forms.B7_Geom0 = Nothing
         Global.BP763.My.MyProject.Forms.B7_Geom0.ShowDialog()
+        ' Closed dialogs are only hidden. Disposed here, while their owner lives, they are not left
+        ' to Mono's finalizer, which lays out the disposed owner at exit and ends the run.
+        With Global.BP763.My.MyProject.Forms
+            .BP7_DodajZ = Nothing : .BP7_UsunZ = Nothing : .BP7_Pytanie2 = Nothing
+            .BP7_WzmocPr = Nothing : .BP71_ZaduzeL = Nothing : .BP7_Obciaz = Nothing
+            .B7_Geom0 = Nothing
+        End With
         Assert.True(o.Wszystko)
         Assert.Empty(o.Zamkniete)
     End Sub

@@ -692,6 +692,7 @@ Public Class B7_Geom0
     End Sub
 
     Private Sub rbL2_CheckedChanged(sender As Object, e As EventArgs) Handles rbL2.CheckedChanged
+        Sprawdz_podp(2)
         Ile_L = 2
         Pierwsza_Geo()
 
@@ -809,7 +810,8 @@ Public Class B7_Geom0
         ' Adds a lap at every inner support except one next to a code-3 end and one whose
         ' neighbouring spans differ by more than a factor of 4; spans 2000 and 9000 give 4.5 and
         ' are skipped. Two zero spans give 0/0, which is not greater than 4, so that support gets
-        ' a lap. Rysuj_belke then recounts Ile_Z and caps it at 7.
+        ' a lap. The spans beside each lap are marked in TypSzcze as BP7_DodajZ marks them.
+        ' Rysuj_belke then recounts Ile_Z and caps it at 7.
         For i As Integer = 2 To Ile_L
             If i = 2 And TypPodp(1) = 3 Then Continue For
             If i = Ile_L And TypPodp(Ile_L + 1) = 3 Then Continue For
@@ -818,6 +820,8 @@ Public Class B7_Geom0
             Else
                 Ile_Z = Ile_Z + 1
                 TypPodp(i) = 5
+                If TypSzcze(i - 1) = 10 Then TypSzcze(i - 1) = 30 Else TypSzcze(i - 1) = 20
+                If TypSzcze(i) = 20 Then TypSzcze(i) = 30 Else TypSzcze(i) = 10
             End If
         Next
         btnDodajWZ.Visible = False
@@ -1540,13 +1544,16 @@ Oby:
 
     Private Sub btnUsunWZ_Click(sender As Object, e As EventArgs) Handles btnUsunWZ.Click
         ' Turns every code-5 support from 2 to 8 back into code 1, clears their stored lap lengths
-        ' and resets the count before redrawing.
+        ' and, as BP7_UsunZ does, the TypSzcze marks beside them, and resets the count before
+        ' redrawing.
         Ile_Z = 0
         For i = 2 To 8
             If TypPodp(i) = 5 Then
                 TypPodp(i) = 1
                 Zakl_LP(1, i) = 0
                 Zakl_LP(2, i) = 0
+                If TypSzcze(i - 1) = 30 Then TypSzcze(i - 1) = 10 Else TypSzcze(i - 1) = 0
+                If TypSzcze(i) = 30 Then TypSzcze(i) = 20 Else TypSzcze(i) = 0
             End If
         Next
 

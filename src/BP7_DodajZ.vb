@@ -260,9 +260,6 @@ Public Class BP7_DodajZ
                     TextZP.Visible = BP761
                     Label5.Visible = BP761
                     Label5.Text = Format((Max(L(NrP - 1), L(NrP)) * Zak_Mi), "0") & Zak_mi_ma & Format((Max(L(NrP - 1), L(NrP)) * Zak_Ma), "0") & " mm"
-
-                    If TypSzcze(NrP - 1) = 10 Then TypSzcze(NrP - 1) = 30 Else TypSzcze(NrP - 1) = 20
-                    If TypSzcze(NrP) = 20 Then TypSzcze(NrP) = 30 Else TypSzcze(NrP) = 10
                 End If
         End Select
         ' Only the support message is shown here, since lengths are not checked until the click.

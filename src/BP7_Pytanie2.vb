@@ -93,7 +93,8 @@ Public Class BP7_Pytanie2
                 Komunikat6 = "Odstranit zesílení?"
                 Komunikat7 = "Rozpětí není vyztužené!"
         End Select
-        ' Empty input only warns and clears Kontynuacja; the dialog stays open for another try.
+        ' Empty input only warns and clears Kontynuacja; the dialog stays open for another try, and an
+        ' accepted number sets Kontynuacja again.
         If txbNumer.Text = "" Then
             MessageBox.Show(Komunikat1, Komunikat2, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Kontynuacja = False
@@ -123,7 +124,7 @@ Public Class BP7_Pytanie2
                                 If TypPodp(Nr_prze_edy) = 5 And TypPodp(Nr_prze_edy + 1) <> 5 Then TypSzcze(Nr_prze_edy) = 10 'szczelina od lewej upada
                                 If TypPodp(Nr_prze_edy) <> 5 And TypPodp(Nr_prze_edy + 1) = 5 Then TypSzcze(Nr_prze_edy) = 20  'szczelina od prawej upada
                                 If TypPodp(Nr_prze_edy) = 5 And TypPodp(Nr_prze_edy + 1) = 5 Then TypSzcze(Nr_prze_edy) = 30 'szczelina od lewej i prawej upada
-                                Tryb_powrotu = 0
+                                Tryb_powrotu = 0 : Kontynuacja = True
                                 Me.Close()
                             Else
                                 MsgBox(Komunikat5, MsgBoxStyle.Exclamation, Komunikat2)

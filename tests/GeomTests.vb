@@ -144,6 +144,21 @@ Public Class GeomTests
     End Sub
 
     <Fact>
+    Public Sub Drugie_przeslo_nie_dziedziczy_konca_jako_podpory_posredniej()
+        Using o As New Okna()
+            Otworz(o, Sub(f)
+                          f.btnZmienP.PerformClick()
+                          Kliknij(f.P_2)
+                          f.rbL2.PerformClick()
+                          f.btnWroc.PerformClick()
+                      End Sub)
+            ' The sliding right end of one span does not stay on as the inner support of two.
+            Assert.Equal(2, Ile_L)
+            Assert.Equal({1, 1}, {TypPodp(2), TypPodp(3)})
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Zaklad_na_podporze_2_rysuje_sie_i_znika()
         Using o As New Okna()
             Dim z = 0, bez = 0, typ = 0
@@ -171,6 +186,56 @@ Public Class GeomTests
             Assert.True(z > 0)
             Assert.Equal(1, TypPodp(2))
             Assert.Equal(0, bez)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Zaklady_z_obu_stron_przesla_2()
+        Using o As New Okna()
+            ' Span 2 lies between the laps at supports 2 and 3: 30 marks it lapped on both sides.
+            Otworz(o, Sub(f)
+                          TrzyPrzesla(f)
+                          f.btnDodajZ.PerformClick()
+                          f.btnDodajZ.PerformClick()
+                          f.btnDodajZ.PerformClick()
+                          f.btnWroc.PerformClick()
+                      End Sub, Sub()
+                          ' Lap at 2; support 3 typed and left with Back, which changes nothing; lap at 3.
+                          o.Gdy(Of BP7_DodajZ)(Sub(d)
+                                                   d.txbNr_podp_edy.Text = "2"
+                                                   d.btnDalej.PerformClick()
+                                               End Sub)
+                          o.Gdy(Of BP7_DodajZ)(Sub(d)
+                                                   d.txbNr_podp_edy.Text = "3"
+                                                   d.btnWroc.PerformClick()
+                                               End Sub)
+                          o.Gdy(Of BP7_DodajZ)(Sub(d)
+                                                   d.txbNr_podp_edy.Text = "3"
+                                                   d.btnDalej.PerformClick()
+                                               End Sub)
+                      End Sub)
+            Assert.Equal({20, 30, 10}, {TypSzcze(1), TypSzcze(2), TypSzcze(3)})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Wszystkie_zaklady_dodane_i_usuniete()
+        Using o As New Okna()
+            Dim podpory(), szczeliny() As Integer
+            Otworz(o, Sub(f)
+                          TrzyPrzesla(f)
+                          f.btnDodajWZ.PerformClick()
+                          podpory = {TypPodp(2), TypPodp(3)}
+                          szczeliny = {TypSzcze(1), TypSzcze(2), TypSzcze(3)}
+                          Application.DoEvents()
+                          f.btnUsunWZ.PerformClick()
+                          f.btnWroc.PerformClick()
+                      End Sub)
+            ' The spans beside the laps are marked as adding one lap at a time marks them.
+            Assert.Equal({5, 5}, podpory)
+            Assert.Equal({20, 30, 10}, szczeliny)
+            Assert.Equal({1, 1}, {TypPodp(2), TypPodp(3)})
+            Assert.Equal({0, 0, 0}, {TypSzcze(1), TypSzcze(2), TypSzcze(3)})
         End Using
     End Sub
 
@@ -212,6 +277,28 @@ Public Class GeomTests
             Assert.Equal(1, TypPrzes(2))
             Assert.Equal(0, bez)
             Assert.Equal(3, o.Komunikaty.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Wzmocnienie_po_pustym_numerze_przesla()
+        Using o As New Okna()
+            Otworz(o, Sub(f)
+                          f.btnWzmoP.PerformClick()
+                          f.btnWroc.PerformClick()
+                      End Sub, Sub()
+                          o.Gdy(Of BP7_Pytanie2)(Sub(p)
+                                                     p.txbNumer.Text = ""
+                                                     p.btnDalej.PerformClick()
+                                                 End Sub)
+                          o.GdyKomunikat()
+                          o.Gdy(Of BP7_Pytanie2)(Sub(p)
+                                                     p.txbNumer.Text = "1"
+                                                     p.btnDalej.PerformClick()
+                                                 End Sub)
+                          o.Gdy(Of BP7_WzmocPr)(Sub(w) w.btnWroc.PerformClick())
+                      End Sub)
+            Assert.Contains("numer", o.Komunikaty(0))
         End Using
     End Sub
 

@@ -1316,8 +1316,10 @@ Oby:
 
         Dim i As Integer
         ' A first span reading 0 with more spans present offers to delete span 1. On Yes, every
-        ' per-span and per-support value moves one place left, support 1 becomes code 1 with no
-        ' lap, and the span count drops by one; for example 0, 5000, 6000 become 5000, 6000.
+        ' per-span and per-support value moves one place left, the right end included, support 1
+        ' becomes code 1 with no lap, and the span count drops by one through its radio button
+        ' (checked while Ile_L is still the old count, so Sprawdz_podp leaves the supports alone);
+        ' for example 0, 5000, 6000 become 5000, 6000.
         If Ile_L > 1 And CzytajSng(WartL(1).Text) = 0 Then
             Dim ix1 As Integer
             ix1 = MsgBox(Usu_1, MsgBoxStyle.YesNo + MsgBoxStyle.Information, TextS1)
@@ -1337,7 +1339,8 @@ Oby:
                 Zakl_LP(1, 1) = 0
                 Zakl_LP(2, 1) = 0
                 TypPodp(1) = 1
-                Ile_L = Ile_L - 1
+                TypPodp(Ile_L) = TypPodp(Ile_L + 1)
+                IlePrzes(Ile_L - 1).Checked = True
                 Rysuj_belke()
             End If
         Else

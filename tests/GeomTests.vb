@@ -159,6 +159,29 @@ Public Class GeomTests
     End Sub
 
     <Fact>
+    Public Sub Usuniecie_przesla_1_zostawia_prawy_koniec()
+        Using o As New Okna()
+            Dim tekst = "", zaznaczone = False, widoczneL3 = True
+            Otworz(o, Sub(f)
+                          TrzyPrzesla(f)
+                          f.btnZmienP.PerformClick()
+                          Kliknij(f.P_2)
+                          ' Span 1 set to 0 and left: the question is answered Yes.
+                          f.txbL1.Text = "0"
+                          GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txbL1, {EventArgs.Empty})
+                          tekst = f.lblTotal.Text : zaznaczone = f.rbL2.Checked : widoczneL3 = f.txbL3.Visible
+                          f.btnWroc.PerformClick()
+                      End Sub, Sub() o.GdyKomunikat(DialogResult.Yes))
+            Assert.Equal(2, Ile_L)
+            Assert.Equal({5000, 6000}, {L(1), L(2)})
+            Assert.Equal({1, 1, 2}, {TypPodp(1), TypPodp(2), TypPodp(3)})
+            Assert.Equal("Σ L = 11 000 mm", tekst)
+            Assert.True(zaznaczone)
+            Assert.False(widoczneL3)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Zaklad_na_podporze_2_rysuje_sie_i_znika()
         Using o As New Okna()
             Dim z = 0, bez = 0, typ = 0

@@ -22,8 +22,8 @@ Public Class GeomTests
         Ile_qc = 0 : Ile_Pc = 0
         o.Gdy(Of B7_Geom0)(akcja)
         If dialogi IsNot Nothing Then dialogi()
-        ' Windows raises Load again on every ShowDialog of a closed dialog; Mono raises it only
-        ' for a new window, so each opening gets a fresh default instance.
+        ' Mono raises Load only the first time a form object is shown, so each opening gets a fresh
+        ' default instance and its Load runs.
         Global.BP763.My.MyProject.Forms.B7_Geom0 = Nothing
         Global.BP763.My.MyProject.Forms.B7_Geom0.ShowDialog()
         ' Closed dialogs are only hidden. Disposed here, while their owner lives, they are not left

@@ -369,7 +369,7 @@ Public Class GeomTests
                                                End Sub)
                           o.Gdy(Of BP7_Obciaz)(Sub(b)
                                                    obciaz = b.Visible
-                                                   b.Close()
+                                                   b.btnDalej.PerformClick()
                                                End Sub)
                           o.GdyKomunikat()
                       End Sub)

@@ -20,6 +20,10 @@ Public Class ObciazTests
     Private Shared Function Pokaz() As Boolean
         Kontynuacja = True
         Global.BP763.My.MyProject.Forms.BP7_Obciaz.ShowDialog()
+        ' Closed dialogs are only hidden; disposed here, they are not left to Mono's finalizer.
+        With Global.BP763.My.MyProject.Forms
+            .BP7_Belka_qc = Nothing : .DBM_Dl14 = Nothing : .BP7_PodpSkPr = Nothing : .BP7_Obciaz = Nothing
+        End With
         Return Kontynuacja
     End Function
 

@@ -13,7 +13,8 @@ Public Class Okna
     Implements IDisposable
 
     Private Shared ReadOnly Katalog As String = Application.StartupPath
-    Private Shared ReadOnly Wzorzec As String = Path.Combine(Path.GetTempPath(), "BP763-dane-" & Process.GetCurrentProcess().Id)
+    ' A fresh name per run: process ids come again, and another run's copy would be restored.
+    Private Shared ReadOnly Wzorzec As String = Path.Combine(Path.GetTempPath(), "BP763-dane-" & Guid.NewGuid().ToString("N"))
     Private Shared ReadOnly Foldery() As String = {"Configs", "Baza", "BazaN", "Strn", "Styki", "Perfor"}
 
     Private ReadOnly Kolejka As New List(Of KeyValuePair(Of Type, Action(Of Form)))

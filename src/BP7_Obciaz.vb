@@ -303,13 +303,17 @@ Public Class BP7_Obciaz
 
     ''' <summary>
     ''' The 2022 checks need the end-support data (Podpar, l_bl, l_end, ...) that only BP7_PodpSkPr
-    ''' sets; its Back leaves Kontynuacja False, and then the choice goes back to 2010.
+    ''' sets; its Back leaves Kontynuacja False, and then the choice goes back to 2010. Its
+    ''' Tryb_powrotu = 5 is cleared, since B7_Geom0 would read it after the results as "close".
     ''' </summary>
     Private Sub rbtNorma2022_CheckedChanged(sender As Object, e As EventArgs) Handles rbtNorma2022.CheckedChanged
         Norma = 2022
         If rbtNorma2022.Checked And Not Ladowanie Then
             BP7_PodpSkPr.ShowDialog()
-            If Not Kontynuacja Then rbtNorma2010.Checked = True
+            If Not Kontynuacja Then
+                Tryb_powrotu = 0
+                rbtNorma2010.Checked = True
+            End If
         End If
     End Sub
 

@@ -525,11 +525,13 @@ Public Class BP7_PodpSkPr
     End Sub
 
     ''' <summary>
-    ''' Leaves with Tryb_powrotu = 5 and without writing the configuration file.
+    ''' Leaves with Tryb_powrotu = 5 and without writing the configuration file. The timer stops as
+    ''' in btnDalej, so that zegare is 0 again for B7_Geom0's own timer.
     ''' </summary>
     Private Sub btnWroc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWroc.Click
         Tryb_powrotu = 5
         kontynuacja = False
+        Timer1.Stop() : zegare = 0
         Me.Close()
     End Sub
 

@@ -191,6 +191,9 @@ Public Class ObciazTests
             o.Gdy(Of BP7_Obciaz)(Sub(f)
                                      normy.Add(Norma)
                                      normy.Add(If(f.rbtNorma2010.Checked, 2010, 0))
+                                     ' B7_Geom0 restarts its own timer after a Back only when zegare is 0.
+                                     normy.Add(zegare)
+                                     normy.Add(Tryb_powrotu)
                                      f.rbtNorma2022.Checked = True
                                  End Sub)
             o.Gdy(Of BP7_PodpSkPr)(Sub(f) f.btnDalej.PerformClick())
@@ -201,7 +204,7 @@ Public Class ObciazTests
             Assert.False(Pokaz())
             Assert.True(o.Wszystko)
             Assert.Empty(o.Zamkniete)
-            Assert.Equal({2010, 2010, 2022}, normy.ToArray())
+            Assert.Equal({2010, 2010, 0, 0, 2022}, normy.ToArray())
         End Using
     End Sub
 End Class

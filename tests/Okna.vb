@@ -132,11 +132,28 @@ Public Class Okna
     Public Sub Dispose() Implements IDisposable.Dispose
         Zegar.Stop()
         Zegar.Dispose()
+        ' Dialogs closed after ShowDialog stay hidden, not disposed; Mono's finalizer would dispose
+        ' them later, after their owner, and crash the run. Dispose the default instances now.
+        Dim formy = Global.BP763.My.MyProject.Forms
+        Dim pola = formy.GetType().GetFields(BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(p) TypeOf p.GetValue(formy) Is Form).ToList()
+        For Each p In pola
+            DirectCast(p.GetValue(formy), Form).Owner = Nothing
+        Next
+        For Each p In pola
+            If Not DirectCast(p.GetValue(formy), Form).Visible Then DirectCast(p.GetValue(formy), Form).Dispose() : p.SetValue(formy, Nothing)
+        Next
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
             f.Close()
             f.Dispose()
         Next
         Application.DoEvents()
         FileClose()
+        ' The build copies the data only when newer, so a test's saves left here would become the
+        ' next run's starting data: put the shipped data back.
+        For Each f In Foldery
+            Dim cel = Path.Combine(Katalog, f)
+            If Directory.Exists(cel) Then Directory.Delete(cel, True)
+            If Directory.Exists(Path.Combine(Wzorzec, f)) Then Kopiuj(Path.Combine(Wzorzec, f), cel)
+        Next
     End Sub
 End Class

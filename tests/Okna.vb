@@ -13,7 +13,7 @@ Public Class Okna
     Implements IDisposable
 
     Private Shared ReadOnly Katalog As String = Application.StartupPath
-    Private Shared ReadOnly Wzorzec As String = Path.Combine(Path.GetTempPath(), "BP763-dane-" & Process.GetCurrentProcess().Id)
+    Private Shared ReadOnly Wzorzec As String = Path.Combine(Path.GetTempPath(), "BP763-dane-" & Process.GetCurrentProcess().Id & "-" & Process.GetCurrentProcess().StartTime.Ticks)
     Private Shared ReadOnly Foldery() As String = {"Configs", "Baza", "BazaN", "Strn", "Styki", "Perfor"}
 
     Private ReadOnly Kolejka As New List(Of KeyValuePair(Of Type, Action(Of Form)))
@@ -148,8 +148,8 @@ Public Class Okna
         Next
         Application.DoEvents()
         FileClose()
-        ' The build copies the data only when newer, so a test's saves left here would become the
-        ' next run's starting data: put the shipped data back.
+        ' The data go back as shipped also at the end: the next run's template is copied from here,
+        ' and the build does not overwrite a file a test left newer.
         For Each f In Foldery
             Dim cel = Path.Combine(Katalog, f)
             If Directory.Exists(cel) Then Directory.Delete(cel, True)

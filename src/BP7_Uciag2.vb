@@ -722,11 +722,11 @@ Public Class BP7_Uciag2
             ' File number 1 is used directly here, not one taken from FreeFile.
             FileOpen(1, Application.StartupPath & "\Styki\Laczni2.txt", OpenMode.Input)
 
-            ' Skips Numer-1 fields so the next read starts the record for this connector. It then
-            ' reads NrNos and one value per thickness step from ist to iet; slots of trz outside
-            ' that range stay 0.
+            ' Skips Numer-1 records (one a line) so the next read starts the record for this
+            ' connector. It then reads NrNos and one value per thickness step from ist to iet;
+            ' slots of trz outside that range stay 0.
             For i = 1 To Numer_zaakcept(Wybr_lacz) - 1
-                Input(1, robS)
+                LineInput(1)
             Next i
 
             Input(1, NrNos)
@@ -736,7 +736,7 @@ Public Class BP7_Uciag2
             Next i
             FileClose(1)
             ' 1.2 is not among the tpl values, so it is mapped to slot 14, the 1.15 position.
-            If t_do_lacz = 1.2 Then
+            If t_do_lacz = 1.2F Then
                 kst = 14
             Else
                 For i = 1 To 16
@@ -753,6 +753,9 @@ Public Class BP7_Uciag2
         Else
             ' A user connector is defined in BP7_LaczniU, which is shown modally.
             My.Forms.BP7_LaczniU.ShowDialog()
+            If Not Kontynuacja Then Exit Sub
+            ' Its capacity, given for t_do_lacz, stands for every thickness below.
+            For i = 0 To 16 : trz(i) = Nos_lacz : Next i
 
         End If
 
@@ -761,7 +764,7 @@ Public Class BP7_Uciag2
         ' step the connector covers.
         If (PrzypadUci2 >= 4) And (PrzypadUci2 <= 7) Then
             Nos_lacz3 = Nos_lacz
-            If t1A = 1.2 Then
+            If t1A = 1.2F Then
                 kst = 14
             Else
                 t_do_lacz = t1A
@@ -778,7 +781,7 @@ Public Class BP7_Uciag2
             End If
             Nos_lacz1 = trz(kst)
 
-            If t2B = 1.2 Then
+            If t2B = 1.2F Then
                 kst = 14
             Else
                 t_do_lacz = t2B
@@ -808,7 +811,7 @@ Public Class BP7_Uciag2
             ' Case 8, both extra sheets: Nos_lacz3 comes from the thinner extra sheet, Nos_lacz2
             ' from the thicker one and Nos_lacz1 from t1A, each limited to tpl(iet) as above.
             t_do_lacz = Math.Min(t3L, t3P)
-            If t_do_lacz = 1.2 Then
+            If t_do_lacz = 1.2F Then
                 kst = 14
             Else
                 If tpl(iet) <= t_do_lacz Then
@@ -826,7 +829,7 @@ Public Class BP7_Uciag2
 
             t_do_lacz = Math.Max(t3L, t3P)
 
-            If t_do_lacz = 1.2 Then
+            If t_do_lacz = 1.2F Then
                 kst = 14
             Else
                 If tpl(iet) <= t_do_lacz Then
@@ -842,7 +845,7 @@ Public Class BP7_Uciag2
             End If
             Nos_lacz2 = trz(kst)
 
-            If t1A = 1.2 Then
+            If t1A = 1.2F Then
                 kst = 14
             Else
                 If tpl(iet) <= t1A Then

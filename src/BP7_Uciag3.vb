@@ -213,9 +213,9 @@ Public Class BP7_Uciag3
             Kontynuacja = False
             Exit Sub
         End If
-        ' The next support in shifted numbering, TypPodp(AktPU + n_do + 1), must be of type 1;
-        ' otherwise the number is rejected the same way.
-        If TypPodp(AktPU + n_do + 1) <> 1 Then
+        ' The support in shifted numbering, TypPodp(AktPU + n_do), must be of type 1; otherwise
+        ' the number is rejected the same way.
+        If TypPodp(AktPU + n_do) <> 1 Then
             MsgBox(TextS, MsgBoxStyle.Critical, TextS1)
             TextBox1.Text = Format(AktPU_old, "0")
             Kontynuacja = False
@@ -565,12 +565,12 @@ Public Class BP7_Uciag3
                 End If
             Next i1
             n6 = n5 + Ile_t_laczz(Wybr_lacz) - 1
-            ' Laczni2.txt is read as one stream of values: Numer - 1 values are skipped, then n2
-            ' is read, then one value per tabulated thickness into nostal(n5) to nostal(n6).
+            ' Laczni2.txt holds one record a line: Numer - 1 lines are skipped, then n2 is read,
+            ' then one value per tabulated thickness into nostal(n5) to nostal(n6).
             FileOpen(1, System.Windows.Forms.Application.StartupPath & "\" & "Styki\Laczni2.txt", OpenMode.Input)
             n3 = Numer_zaakcept(Wybr_lacz) - 1
             For i1 = 1 To n3
-                Input(1, robS)
+                LineInput(1)
             Next i1
             Input(1, n2)
             For i1 = n5 To n6
@@ -579,7 +579,7 @@ Public Class BP7_Uciag3
             FileClose(1)
             ' Looks up the grid position of the thinnest sheet. Its nostal value becomes Nos_lacz,
             ' which every case not recomputed below keeps.
-            If t_do_lacz = 1.2 Then
+            If t_do_lacz = 1.2F Then
                 n1 = 14
             Else
                 For i1 = 1 To 16
@@ -594,6 +594,9 @@ Public Class BP7_Uciag3
         Else
             ' On this path nostal is never read from the file.
             BP7_LaczniU.ShowDialog()
+            If Not Kontynuacja Then Exit Sub
+            ' Its capacity, given for t_do_lacz, stands for every thickness below.
+            For i1 = 0 To 16 : nostal(i1) = Nos_lacz : Next i1
         End If
         Select Case PrzypadUci2
             ' Joints with one extra sheet. Nos_lacz3 keeps the value for the thinnest sheet, and
@@ -601,7 +604,7 @@ Public Class BP7_Uciag3
             ' connector's last tabulated one uses position n6.
             Case 4, 5, 6, 7
                 Nos_lacz3 = Nos_lacz
-                If t1A = 1.2 Then
+                If t1A = 1.2F Then
                     n1 = 14
                 Else
                     t_do_lacz = t1A
@@ -617,7 +620,7 @@ Public Class BP7_Uciag3
                     End If
                 End If
                 Nos_lacz1 = nostal(n1)
-                If t2B = 1.2 Then
+                If t2B = 1.2F Then
                     n1 = 14
                 Else
                     t_do_lacz = t2B
@@ -642,7 +645,7 @@ Public Class BP7_Uciag3
             ' Example: 1.0, 0.7 and 0.5 give 1.5. t_do_lacz is overwritten along the way.
             Case 8
                 t_do_lacz = Min(t3L, t3P)
-                If t_do_lacz = 1.2 Then
+                If t_do_lacz = 1.2F Then
                     n1 = 14
                 Else
                     If d(n6) <= t_do_lacz Then
@@ -659,7 +662,7 @@ Public Class BP7_Uciag3
                 Nos_lacz3 = nostal(n1)
 
                 t_do_lacz = Max(t3L, t3P)
-                If t_do_lacz = 1.2 Then
+                If t_do_lacz = 1.2F Then
                     n1 = 14
                 Else
                     If d(n6) <= t_do_lacz Then
@@ -675,7 +678,7 @@ Public Class BP7_Uciag3
                 End If
                 Nos_lacz2 = nostal(n1)
 
-                If t1A = 1.2 Then
+                If t1A = 1.2F Then
                     n1 = 14
                 Else
                     If d(n6) <= t1A Then

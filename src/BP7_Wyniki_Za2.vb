@@ -184,7 +184,6 @@ Public Class BP7_Wyniki_Za2
         Else
             kan.WriteLine("   L = " & Format(Math.Max(L(Nr_podp_Uc - 1), L(Nr_podp_Uc)) & " mm", ""))
         End If
-        kan.WriteLine("   L = " & Format(Math.Max(L(Nr_podp_Uc - 1), L(Nr_podp_Uc)) & " mm", ""))
         Akty = Akty + 4.5
         kan.WriteLine("3,3.," & NaszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5")
         kan.WriteLine(Msgtxt(32) & "  " & NazwaWkr)

@@ -620,10 +620,10 @@ Public Class BP7_Zaklad2
 
             '------------ odczytanie nośności wybranego łącznika-----------------
             FileOpen(1, Application.StartupPath & "\Styki\Laczni2.txt", OpenMode.Input)
-            ' Skips Numer − 1 fields, reads the maker field and then exactly Ile_t_laczz capacity
+            ' Skips Numer − 1 lines, reads the maker field and then exactly Ile_t_laczz capacity
             ' values, stored at NosLi(Nrprob) to NosLi(Nrkonw2) to match the Trozn positions.
             For i = 1 To Numer_zaakcept(Wybr_lacz) - 1
-                Input(1, Nazwap)
+                LineInput(1)
             Next i
             Input(1, Producent)
             For i = Nrprob To Nrkonw2
@@ -651,6 +651,9 @@ Public Class BP7_Zaklad2
             ' For the user item, the capacity used below is whatever Nos_lacz holds after this
             ' dialog closes.
             BP7_LaczniU.ShowDialog()
+            If Not Kontynuacja Then Exit Sub
+            ' Its capacity, given for t_do_lacz, stands for every thickness below.
+            For i = 0 To 16 : NosLi(i) = Nos_lacz : Next i
         End If
         ' First pass uses the lever arm Zlok − 30. The force Nuc(1) = |MomZak| / (0.002 × A_ram) +
         ' SipZak1: with MomZak 1.2, Zlok 400 (A_ram 370) and SipZak1 0.5, Nuc(1) = 1.2 / 0.74 +

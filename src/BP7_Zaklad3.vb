@@ -86,7 +86,7 @@ Public Class BP7_Zaklad3
     ''' </summary>
     Dim o1, o2, o3, o4 As Single
     ''' <summary>
-    ''' Np_l and Np_p are AktPZ-1 and AktPZ+1, shown in lblIndex1/lblIndex2 and as the subscripts of
+    ''' Np_l and Np_p are AktPZ and AktPZ+1, shown in lblIndex1/lblIndex2 and as the subscripts of
     ''' the L labels in the sketch. AktPZ_old is the last support that Zmiana_podpZ accepted; it is
     ''' used to restore TextBox1.
     ''' </summary>
@@ -240,8 +240,8 @@ Public Class BP7_Zaklad3
         lblL1.Text = Format(L(AktPZ), "#####0") & " mm"
         lblL2.Text = Format(L(AktPZ + 1), "#####0") & " mm"
 
-        ' The neighbours are numbered AktPZ-1 and AktPZ+1; example: support 3 shows 2 and 4.
-        Np_l = AktPZ - 1
+        ' The spans shown are numbered AktPZ and AktPZ+1; example: support 3 shows 3 and 4.
+        Np_l = AktPZ
         Np_p = AktPZ + 1
 
         lblIndex1.Text = Np_l
@@ -688,12 +688,12 @@ Public Class BP7_Zaklad3
 
             ' szukanie rekordu nosnosci
             jj = Numer_zaakcept(Wybr_lacz) - 1
-            ' Numer-1 fields are read into kom1 and discarded to reach the connector's record,
-            ' then temax and the consecutive values for indices tmin to tmax. Example: Numer 4
-            ' skips 3 fields.
+            ' Numer-1 lines are read and discarded to reach the connector's record, then temax
+            ' and the consecutive values for indices tmin to tmax. Example: Numer 4 skips 3
+            ' lines.
             b = 1
             Do While b <= jj
-                Input(1, kom1)
+                LineInput(1)
                 b = b + 1
             Loop
             Input(1, temax)
@@ -707,7 +707,7 @@ Public Class BP7_Zaklad3
             ' 1.2 is not in tminN, so it is sent straight to index 14. Other values need an exact
             ' match between tmin and tmax; without one, g keeps its earlier value, which is 0 at
             ' the start.
-            If t_do_lacz = 1.2 Then
+            If t_do_lacz = 1.2F Then
                 g = 14
             Else
                 For b = tmin To tmax
@@ -725,6 +725,9 @@ Public Class BP7_Zaklad3
             ' For the user's connector, no file lookup happens; Nos_lacz and the other shared
             ' values are whatever they hold after BP7_LaczniU closes.
             BP7_LaczniU.ShowDialog()
+            If Not Kontynuacja Then Exit Sub
+            ' Its capacity, given for t_do_lacz, stands for every thickness below.
+            For b = 0 To 16 : wytrz(b) = Nos_lacz : Next b
         End If
 
         ' The lever arm starts at Zlok minus 30 and is later shortened to Zlok minus 55, so Zlok
@@ -776,7 +779,7 @@ Public Class BP7_Zaklad3
                 A_ram = Zlok - 30
                 Nos_lacz2 = Nos_lacz
 
-                If t1A = 1.2 Then
+                If t1A = 1.2F Then
                     g = 14
                 Else
                     ' A thickness at or above the connector's highest table entry uses tmax. A
@@ -827,7 +830,7 @@ Public Class BP7_Zaklad3
                 ' t3: t=var
                 A_ram = Zlok - 30
                 Nos_lacz3 = Nos_lacz
-                If t1A = 1.2 Then
+                If t1A = 1.2F Then
                     g = 14
                 Else
                     If tminN(tmax) <= t1A Then                    ' warunek ten spowoduje szukanie elementu od razu tam gdzie skonczy sie w poprzednim szukaniu
@@ -843,7 +846,7 @@ Public Class BP7_Zaklad3
                 End If
                 Nos_lacz1 = wytrz(g)
 
-                If t2B = 1.2 Then
+                If t2B = 1.2F Then
                     g = 14
                 Else
                     If tminN(tmax) <= t2B Then                   ' warunek ten spowoduje szukanie elementu od razu tam gdzie skonczy sie w poprzednim szukaniu
@@ -884,7 +887,7 @@ Public Class BP7_Zaklad3
                 ' t3: t=var
                 A_ram = Zlok - 30
                 Nos_lacz3 = Nos_lacz
-                If t1A = 1.2 Then
+                If t1A = 1.2F Then
                     g = 14
                 Else
                     If tminN(tmax) <= t1A Then                    ' warunek ten spowoduje szukanie elementu od razu tam gdzie skonczy sie w poprzednim szukaniu
@@ -900,7 +903,7 @@ Public Class BP7_Zaklad3
                 End If
                 Nos_lacz2 = wytrz(g)
 
-                If t2B = 1.2 Then
+                If t2B = 1.2F Then
                     g = 14
                 Else
                     If tminN(tmax) <= t2B Then                   ' warunek ten spowoduje szukanie elementu od razu tam gdzie skonczy sie w poprzednim szukaniu
@@ -946,7 +949,7 @@ Public Class BP7_Zaklad3
                 If t3L < 0.01 Then t_do_lacz = t3P
                 If t3P < 0.01 Then t_do_lacz = t3L
 
-                If t_do_lacz = 1.2 Then
+                If t_do_lacz = 1.2F Then
                     g = 14
                 Else
                     If tminN(tmax) <= t_do_lacz Then                   ' warunek ten spowoduje szukanie elementu od razu tam gdzie skonczy sie w poprzednim szukaniu
@@ -964,7 +967,7 @@ Public Class BP7_Zaklad3
 
                 t_do_lacz = System.Math.Max(t3L, t3P)
 
-                If t_do_lacz = 1.2 Then
+                If t_do_lacz = 1.2F Then
                     g = 14
                 Else
                     If tminN(tmax) <= t_do_lacz Then                  ' warunek ten spowoduje szukanie elementu od razu tam gdzie skonczy sie w poprzednim szukaniu
@@ -980,7 +983,7 @@ Public Class BP7_Zaklad3
                 End If
                 Nos_lacz2 = wytrz(g)
 
-                If t1A = 1.2 Then
+                If t1A = 1.2F Then
                     g = 14
                 Else
                     If tminN(tmax) <= t1A Then                    ' warunek ten spowoduje szukanie elementu od razu tam gdzie skonczy sie w poprzednim szukaniu

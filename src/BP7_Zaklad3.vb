@@ -285,9 +285,6 @@ Public Class BP7_Zaklad3
             LPLP = ""
         End If
 
-        ' After either branch, lblZ is overwritten with Zopt; lblZp keeps the right-side overlap.
-        lblZ.Text = Format(Zopt, "###0") & " mm"
-
         ' Visibility is reset to the two-sheet layout; the GrupZ cases below show the extra rows
         ' for t3 and t4.
         lblt2.Visible = True
@@ -1033,20 +1030,20 @@ Public Class BP7_Zaklad3
             ' Overlap storage is considered only when BP761 is set; otherwise the results open
             ' without asking.
             If BP761 = True Then
-                If Zakl_LP(1, AktPZ) > 0 Then 'jesli byla ustawiona optymalizacja zakladu Z, zapytalnik
+                If Zakl_LP(1, AktPZ + n_do) > 0 Then 'jesli byla ustawiona optymalizacja zakladu Z, zapytalnik
                     ' With a stored pair, the question appears only when the current values differ
                     ' from it. A Yes with both sides equal to Zopt stores 0, which Zmiana_podpZ
                     ' reads as "use Zopt".
-                    If (ZlokL <> Zakl_LP(1, AktPZ)) Or (ZlokP <> Zakl_LP(2, AktPZ)) Then
+                    If (ZlokL <> Zakl_LP(1, AktPZ + n_do)) Or (ZlokP <> Zakl_LP(2, AktPZ + n_do)) Then
                         powtor = MsgBox(Zmi_Z, MsgBoxStyle.Information + MsgBoxStyle.YesNo, TextS1)
                         If powtor = MsgBoxResult.Yes Then
                             Zgoda3 = True
                             If ZlokL = Zopt And ZlokP = Zopt Then
-                                Zakl_LP(1, AktPZ) = 0.0
-                                Zakl_LP(2, AktPZ) = 0.0
+                                Zakl_LP(1, AktPZ + n_do) = 0.0
+                                Zakl_LP(2, AktPZ + n_do) = 0.0
                             Else
-                                Zakl_LP(1, AktPZ) = ZlokL
-                                Zakl_LP(2, AktPZ) = ZlokP
+                                Zakl_LP(1, AktPZ + n_do) = ZlokL
+                                Zakl_LP(2, AktPZ + n_do) = ZlokP
                             End If
                         End If
                     End If
@@ -1057,8 +1054,8 @@ Public Class BP7_Zaklad3
                         powtor = MsgBox(Zmi_Z, MsgBoxStyle.Information + MsgBoxStyle.YesNo, TextS1)
                         If powtor = MsgBoxResult.Yes Then
                             Zgoda3 = True
-                            Zakl_LP(1, AktPZ) = ZlokL
-                            Zakl_LP(2, AktPZ) = ZlokP
+                            Zakl_LP(1, AktPZ + n_do) = ZlokL
+                            Zakl_LP(2, AktPZ + n_do) = ZlokP
                         End If
                     End If
                 End If
@@ -1142,12 +1139,12 @@ Public Class BP7_Zaklad3
     End Sub
 
     ''' <summary>
-    ''' After BP7_ZmianaZZ closes, the labels are reloaded from Zlok and ZlokP with general
-    ''' formatting, so decimals are kept. lblZ then shows Zlok rather than Zopt.
+    ''' After BP7_ZmianaZZ closes, the labels are reloaded from ZlokL and ZlokP with general
+    ''' formatting, so decimals are kept.
     ''' </summary>
     Private Sub btnZ_Click(sender As Object, e As EventArgs) Handles btnZ.Click
         BP7_ZmianaZZ.ShowDialog()
-        lblZ.Text = Format(Zlok, "") & " mm"
+        lblZ.Text = Format(ZlokL, "") & " mm"
         lblZp.Text = Format(ZlokP, "") & " mm"
     End Sub
     ''' <summary>

@@ -13,7 +13,7 @@ Public Class Okna
     Implements IDisposable
 
     Private Shared ReadOnly Katalog As String = Application.StartupPath
-    Private Shared ReadOnly Wzorzec As String = Path.Combine(Path.GetTempPath(), "BP763-dane-" & Process.GetCurrentProcess().Id)
+    Private Shared ReadOnly Wzorzec As String = Path.Combine(Path.GetTempPath(), "BP763-dane-" & Process.GetCurrentProcess().Id & "-" & Process.GetCurrentProcess().StartTime.Ticks)
     Private Shared ReadOnly Foldery() As String = {"Configs", "Baza", "BazaN", "Strn", "Styki", "Perfor"}
 
     Private ReadOnly Kolejka As New List(Of KeyValuePair(Of Type, Action(Of Form)))

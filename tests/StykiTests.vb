@@ -14,12 +14,26 @@ Public Class StykiTests
     Private Shared Sub Belka(typ2 As Integer, t As Single, M As Single, V As Single)
         Ident = "BT55 (test)" : IdentGr = Format(t, "0.00") : Jezyk = 0 : StalWyb = 2 : b = 1000
         Ile_L = 2 : L(1) = 4000 : L(2) = 4000
+        BP761 = True ' Strn\A.dan there: a changed lap may be kept for the statics
         TypPodp(1) = 1 : TypPodp(2) = typ2 : TypPodp(3) = 1
         TypPrzes(1) = 1 : TypPrzes(2) = 1 : Wybr_t_nr = 1 : tt(1) = t
         Zakl_LP(1, 2) = 0 : Zakl_LP(2, 2) = 0
         ListaPZ(1) = 2 : ListaPSt(1) = 2
         PW(1) = 1 : PW(2) = 5 : PW(3) = 9
         Sily(5, M, V)
+    End Sub
+
+    ''' <summary>An overhang, then three 4000 mm spans: support 3 plain, support 4 a lap (in the
+    ''' report's numbering of supports without the overhang's end, elements 7 and 11).</summary>
+    Private Shared Sub Wspornik()
+        Belka(1, 0.75, -1.5, 3)
+        Ile_L = 4 : L(1) = 1000 : L(2) = 4000 : L(3) = 4000 : L(4) = 4000
+        TypPodp(1) = 3 : TypPodp(2) = 1 : TypPodp(3) = 1 : TypPodp(4) = 5 : TypPodp(5) = 1
+        TypPrzes(3) = 1 : TypPrzes(4) = 1
+        Zakl_LP(1, 3) = 0 : Zakl_LP(2, 3) = 0 : Zakl_LP(1, 4) = 0 : Zakl_LP(2, 4) = 0
+        ListaPSt(1) = 2 : ListaPSt(2) = 3 : ListaPZ(1) = 4
+        PW(1) = 3 : PW(2) = 7 : PW(3) = 11 : PW(4) = 15
+        Sily(7, -1.5, 3) : Sily(11, -4, 4)
     End Sub
 
     Private Shared Sub Sily(e As Integer, M As Single, V As Single)
@@ -43,6 +57,12 @@ Public Class StykiTests
         For Each d In dalej : d() : Next
         Using f As New T()
             f.ShowDialog()
+            ' The dialogs it opened are the program's default instances, owned by it: they go before
+            ' it, or Mono's finalizer lays out the disposed owner when the run ends, and fails it.
+            With Global.BP763.My.MyProject.Forms
+                .BP7_LaczniU = Nothing : .BP7_ZmianaZ = Nothing : .BP7_ZmianaZZ = Nothing
+                .BP7_Wyniki_Uc2 = Nothing : .BP7_Wyniki_Za2 = Nothing
+            End With
         End Using
         Return blad
     End Function
@@ -125,6 +145,7 @@ Public Class StykiTests
             Assert.Contains(Msgtxt(40) & "  600 mm", Raport())
             ' Not kept for the statics: the support keeps no stored overlap.
             Assert.Equal(0, Zakl_LP(1, 2))
+            Assert.True(o.Wszystko)
         End Using
     End Sub
 
@@ -232,21 +253,13 @@ Public Class StykiTests
         End Using
     End Sub
 
-    ''' <summary>An overhang, then three 4000 mm spans: support 3 plain, support 4 a lap. The "3"
-    ''' forms count supports without the overhang's end (support 3 is their 2) and keep the spans'
-    ''' numbers.</summary>
+    ''' <summary>On the overhang beam the "3" forms count supports without the overhang's end
+    ''' (support 3 is their 2) and keep the spans' numbers.</summary>
     <Fact>
     Public Sub Belka_ze_wspornikiem_otwiera_formy_3()
         Using o As New Okna()
             o.Start()
-            Belka(1, 0.75, -1.5, 3)
-            Ile_L = 4 : L(1) = 1000 : L(2) = 4000 : L(3) = 4000 : L(4) = 4000
-            TypPodp(1) = 3 : TypPodp(2) = 1 : TypPodp(3) = 1 : TypPodp(4) = 5 : TypPodp(5) = 1
-            TypPrzes(3) = 1 : TypPrzes(4) = 1
-            Zakl_LP(1, 4) = 0 : Zakl_LP(2, 4) = 0
-            ListaPSt(1) = 2 : ListaPSt(2) = 3 : ListaPZ(1) = 4
-            PW(1) = 3 : PW(2) = 7 : PW(3) = 11 : PW(4) = 15
-            Sily(7, -1.5, 3) : Sily(11, -4, 4)
+            Wspornik()
 
             Dim uc = ""
             Dim blad = Uruchom(Of BP7_Uciag3)(o, Sub(f)
@@ -271,6 +284,42 @@ Public Class StykiTests
             Assert.Equal("3|3|4", za)
             Assert.Equal(3, Ile_wkr)
             Assert.Contains(Msgtxt(39) & "  3", Raport())
+        End Using
+    End Sub
+    ''' <summary>On the overhang beam, a changed lap at support 4 kept for the statics is stored
+    ''' for support 4 (Zakl_LP, Geo.cfg), and the "3" lap form shows it when opened again.</summary>
+    <Fact>
+    Public Sub Zaklad_ze_wspornikiem_zapisany_dla_statyki_trafia_na_swoja_podpore()
+        Using o As New Okna()
+            o.Start()
+            Wspornik()
+            Dim poZmianie = "", ponownie = ""
+            Dim blad = Uruchom(Of BP7_Zaklad3)(o, Sub(f)
+                                                     f.btnZ.PerformClick()
+                                                     poZmianie = f.lblZ.Text & "|" & f.lblZp.Text
+                                                     f.btnAkcept.PerformClick()
+                                                     f.btnDalej.PerformClick()
+                                                 End Sub,
+                                               Sub() o.Gdy(Of BP7_ZmianaZZ)(Sub(z)
+                                                                                z.txbZ.Text = "450"
+                                                                                z.txbZp.Text = "420"
+                                                                                z.btnDalej.PerformClick()
+                                                                            End Sub),
+                                               Sub() o.GdyKomunikat(DialogResult.Yes),
+                                               Zamknij(Of BP7_Wyniki_Za2)(o))
+            RaportOtwarty(blad)
+            Assert.True(o.Wszystko)
+            Assert.Equal("450 mm|420 mm", poZmianie)
+            Assert.Equal(420, Zlok)
+            Assert.Equal(450, Zakl_LP(1, 4))
+            Assert.Equal(420, Zakl_LP(2, 4))
+            Assert.Equal(0, Zakl_LP(1, 3))
+            Assert.Contains("5   450    420    P4", File.ReadAllText(Okna.Plik("Configs\Geo.cfg")))
+            Uruchom(Of BP7_Zaklad3)(o, Sub(f)
+                                          ponownie = f.lblZ.Text & "|" & f.lblZp.Text
+                                          f.btnWroc.PerformClick()
+                                      End Sub)
+            Assert.Equal("450 mm|420 mm", ponownie)
         End Using
     End Sub
 End Class

@@ -138,5 +138,12 @@ Public Class Okna
         Next
         Application.DoEvents()
         FileClose()
+        ' The data go back as shipped also at the end: the next run's template is copied from here,
+        ' and the build does not overwrite a file a test left newer.
+        For Each f In Foldery
+            Dim cel = Path.Combine(Katalog, f)
+            If Directory.Exists(cel) Then Directory.Delete(cel, True)
+            If Directory.Exists(Path.Combine(Wzorzec, f)) Then Kopiuj(Path.Combine(Wzorzec, f), cel)
+        Next
     End Sub
 End Class

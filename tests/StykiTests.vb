@@ -12,9 +12,10 @@ Public Class StykiTests
     ''' support 2 of type typ2 (5 lap, 1 plain) and the statics' moment M and shear V there (support
     ''' 2 is element 5 of MG_SW).</summary>
     Private Shared Sub Belka(typ2 As Integer, t As Single, M As Single, V As Single)
-        Ident = "BT55 (test)" : IdentGr = Format(t, "0.00") : Jezyk = 0 : StalWyb = 2 : b = 1000
+        Ident = "BT55 (test)" : IdentGr = Format(t, "0.00") : Jezyk = 0 : StalWyb = 1 : b = 1000
         Ile_L = 2 : L(1) = 4000 : L(2) = 4000
         BP761 = True ' Strn\A.dan there: a changed lap may be kept for the statics
+        podzia = 1 ' as B7_Geom0 leaves it without point loads: po is the rib pitch from blSty
         TypPodp(1) = 1 : TypPodp(2) = typ2 : TypPodp(3) = 1
         TypPrzes(1) = 1 : TypPrzes(2) = 1 : Wybr_t_nr = 1 : tt(1) = t
         Zakl_LP(1, 2) = 0 : Zakl_LP(2, 2) = 0
@@ -26,14 +27,14 @@ Public Class StykiTests
     ''' <summary>An overhang, then three 4000 mm spans: support 3 plain, support 4 a lap (in the
     ''' report's numbering of supports without the overhang's end, elements 7 and 11).</summary>
     Private Shared Sub Wspornik()
-        Belka(1, 0.75, -1.5, 3)
+        Belka(1, 0.75, -8, 16)
         Ile_L = 4 : L(1) = 1000 : L(2) = 4000 : L(3) = 4000 : L(4) = 4000
         TypPodp(1) = 3 : TypPodp(2) = 1 : TypPodp(3) = 1 : TypPodp(4) = 5 : TypPodp(5) = 1
         TypPrzes(3) = 1 : TypPrzes(4) = 1
         Zakl_LP(1, 3) = 0 : Zakl_LP(2, 3) = 0 : Zakl_LP(1, 4) = 0 : Zakl_LP(2, 4) = 0
         ListaPSt(1) = 2 : ListaPSt(2) = 3 : ListaPZ(1) = 4
         PW(1) = 3 : PW(2) = 7 : PW(3) = 11 : PW(4) = 15
-        Sily(7, -1.5, 3) : Sily(11, -4, 4)
+        Sily(7, -8, 16) : Sily(11, -20, 20)
     End Sub
 
     Private Shared Sub Sily(e As Integer, M As Single, V As Single)
@@ -91,7 +92,7 @@ Public Class StykiTests
     Public Sub Zaklad_na_podporze_2_liczy_laczniki_z_katalogu_i_pisze_raport()
         Using o As New Okna()
             o.Start()
-            Belka(5, 0.75, -4, 4)
+            Belka(5, 0.75, -20, 20)
             Dim podpora = "", przesla = "", lista As String() = Nothing
             Dim blad = Uruchom(Of BP7_Zaklad2)(o, Sub(f)
                                                      podpora = f.TextBox1.Text
@@ -104,7 +105,7 @@ Public Class StykiTests
             RaportOtwarty(blad)
             Assert.Equal("2", podpora)
             Assert.Equal("4000 mm|4000 mm", przesla)
-            ' The 320 MPa rivet is left out for steel 280; the user's connector comes last.
+            ' The rivet (280 MPa) is left out for steel 250; the user's connector comes last.
             Assert.Equal(3, lista.Length)
             Assert.StartsWith("Wkret samowiercacy 4.8x20", lista(0))
             Assert.StartsWith("Wkret samowiercacy 5.5x25", lista(1))
@@ -115,7 +116,7 @@ Public Class StykiTests
             Assert.Equal(3, Ile_wkr)
             Dim r = Raport()
             Assert.Contains(Msgtxt(39) & "  2", r)
-            Assert.Contains("Wkret samowiercacy 5.5x25     (EJOT)", r)
+            Assert.Contains("Wkret samowiercacy 5.5x25     (Producent A)", r)
             Assert.Contains(Msgtxt(41) & " A:  3", r)
             Assert.Equal(1, r.Split({vbLf}, StringSplitOptions.None).Count(Function(w) w.StartsWith("   L = ")))
         End Using
@@ -125,7 +126,7 @@ Public Class StykiTests
     Public Sub Zmieniony_zaklad_zmienia_liczbe_lacznikow()
         Using o As New Okna()
             o.Start()
-            Belka(5, 0.75, -4, 4)
+            Belka(5, 0.75, -20, 20)
             Dim blad = Uruchom(Of BP7_Zaklad2)(o, Sub(f)
                                                      f.btnZ.PerformClick()
                                                      f.btnAkcept.PerformClick()
@@ -153,7 +154,7 @@ Public Class StykiTests
     Public Sub Uciag_na_podporze_2_bez_zakladu_liczy_laczniki_i_pisze_raport()
         Using o As New Okna()
             o.Start()
-            Belka(1, 0.75, -1.5, 3)
+            Belka(1, 0.75, -8, 16)
             Dim podpora = "", lista As String() = Nothing
             Dim blad = Uruchom(Of BP7_Uciag2)(o, Sub(f)
                                                     podpora = f.TextBox1.Text
@@ -178,7 +179,7 @@ Public Class StykiTests
     Public Sub Blacha_1_2_mm_dostaje_wynik()
         Using o As New Okna()
             o.Start()
-            Belka(1, 1.2, -1.5, 3)
+            Belka(1, 1.2, -8, 16)
             Dim blad = Uruchom(Of BP7_Uciag2)(o, Sub(f)
                                                     f.btnAkcept.PerformClick()
                                                     f.btnDalej.PerformClick()
@@ -195,7 +196,7 @@ Public Class StykiTests
     Public Sub Lacznik_uzytkownika_z_nosnoscia_daje_raport_z_jego_nazwa()
         Using o As New Okna()
             o.Start()
-            Belka(1, 0.75, -1.5, 3)
+            Belka(1, 0.75, -8, 16)
             TypPrzes(2) = 3 : Nr_doda(2) = 2 : tt(2) = 0.63
             Dim tekst = ""
             Dim blad = Uruchom(Of BP7_Uciag2)(o, Sub(f)
@@ -227,7 +228,7 @@ Public Class StykiTests
     Public Sub Wstecz_z_lacznika_uzytkownika_nie_liczy()
         Using o As New Okna()
             o.Start()
-            Belka(5, 0.75, -4, 4)
+            Belka(5, 0.75, -20, 20)
             Nos_lacz = 0 : Ile_wkr = -1
             Dim otwarta As Boolean
             Dim blad = Uruchom(Of BP7_Zaklad2)(o, Sub(f)

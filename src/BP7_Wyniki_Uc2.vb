@@ -177,7 +177,7 @@ Public Class BP7_Wyniki_Uc2
                 Lacz1 = Format(Nos_lacz, "#0.00")
             Case 4, 5
                 NazwaStyku = Format(t1A, "#0.00") + " / " + Format(t2B, "#0.00") + " / " + Format(t3P, "#0.00")
-                Lacz1 = Format(Nos_lacz1, "#0.00") + " / " + Format(Nos_lacz1, "#0.00") + " / " + Format(Nos_lacz3, "#0.00")
+                Lacz1 = Format(Nos_lacz1, "#0.00") + " / " + Format(Nos_lacz2, "#0.00") + " / " + Format(Nos_lacz3, "#0.00")
             Case 6, 7
                 NazwaStyku = Format(t2B, "#0.00") + " / " + Format(t1A, "#0.00") + " / " + Format(t3L, "#0.00")
                 Lacz1 = Format(Nos_lacz1, "#0.00") + " / " + Format(Nos_lacz2, "#0.00") + " / " + Format(Nos_lacz3, "#0.00")

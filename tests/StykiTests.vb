@@ -190,6 +190,31 @@ Public Class StykiTests
         End Using
     End Sub
 
+    ''' <summary>A sheet of type 2 (own thickness) on the left and one with an added sheet on the
+    ''' right (case 5): each sheet's capacity comes from its own thickness and the report lists
+    ''' them in the thicknesses' order.</summary>
+    <Fact>
+    Public Sub Uciag_z_dodatkowa_blacha_laczy_nosnosci_blach()
+        Using o As New Okna()
+            o.Start()
+            Belka(1, 0.75, -8, 16)
+            TypPrzes(1) = 2 : Nr_plus(1) = 3 : tt(3) = 1.0
+            TypPrzes(2) = 3 : Nr_doda(2) = 2 : tt(2) = 0.63
+            Dim blad = Uruchom(Of BP7_Uciag2)(o, Sub(f)
+                                                    f.btnAkcept.PerformClick()
+                                                    f.btnDalej.PerformClick()
+                                                End Sub, Zamknij(Of BP7_Wyniki_Uc2)(o))
+            RaportOtwarty(blad)
+            Assert.Equal(5, PrzypadUci2)
+            ' min(N(1.00), N(0.75) + N(0.63)) = min(2.35, 1.76 + 1.48)
+            Assert.Equal(2.35F, Nos_lacz)
+            Assert.Equal(2, Ile_wkr)
+            Dim r = Raport()
+            Assert.Contains("t = 1.00 / 0.75 / 0.63 mm", r)
+            Assert.Contains("2.35 / 1.76 / 1.48 kN", r)
+        End Using
+    End Sub
+
     ''' <summary>The user's connector on a joint with an added sheet on the right (case 4): its
     ''' capacity, typed for the thinnest sheet, is used for all three.</summary>
     <Fact>

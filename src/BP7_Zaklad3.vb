@@ -86,7 +86,7 @@ Public Class BP7_Zaklad3
     ''' </summary>
     Dim o1, o2, o3, o4 As Single
     ''' <summary>
-    ''' Np_l and Np_p are AktPZ-1 and AktPZ+1, shown in lblIndex1/lblIndex2 and as the subscripts of
+    ''' Np_l and Np_p are AktPZ and AktPZ+1, shown in lblIndex1/lblIndex2 and as the subscripts of
     ''' the L labels in the sketch. AktPZ_old is the last support that Zmiana_podpZ accepted; it is
     ''' used to restore TextBox1.
     ''' </summary>
@@ -240,8 +240,8 @@ Public Class BP7_Zaklad3
         lblL1.Text = Format(L(AktPZ), "#####0") & " mm"
         lblL2.Text = Format(L(AktPZ + 1), "#####0") & " mm"
 
-        ' The neighbours are numbered AktPZ-1 and AktPZ+1; example: support 3 shows 2 and 4.
-        Np_l = AktPZ - 1
+        ' The spans shown are numbered AktPZ and AktPZ+1; example: support 3 shows 3 and 4.
+        Np_l = AktPZ
         Np_p = AktPZ + 1
 
         lblIndex1.Text = Np_l
@@ -284,9 +284,6 @@ Public Class BP7_Zaklad3
             ZlokP = Zopt
             LPLP = ""
         End If
-
-        ' After either branch, lblZ is overwritten with Zopt; lblZp keeps the right-side overlap.
-        lblZ.Text = Format(Zopt, "###0") & " mm"
 
         ' Visibility is reset to the two-sheet layout; the GrupZ cases below show the extra rows
         ' for t3 and t4.
@@ -688,12 +685,12 @@ Public Class BP7_Zaklad3
 
             ' szukanie rekordu nosnosci
             jj = Numer_zaakcept(Wybr_lacz) - 1
-            ' Numer-1 fields are read into kom1 and discarded to reach the connector's record,
-            ' then temax and the consecutive values for indices tmin to tmax. Example: Numer 4
-            ' skips 3 fields.
+            ' Numer-1 lines are read and discarded to reach the connector's record, then temax
+            ' and the consecutive values for indices tmin to tmax. Example: Numer 4 skips 3
+            ' lines.
             b = 1
             Do While b <= jj
-                Input(1, kom1)
+                LineInput(1)
                 b = b + 1
             Loop
             Input(1, temax)
@@ -707,7 +704,7 @@ Public Class BP7_Zaklad3
             ' 1.2 is not in tminN, so it is sent straight to index 14. Other values need an exact
             ' match between tmin and tmax; without one, g keeps its earlier value, which is 0 at
             ' the start.
-            If t_do_lacz = 1.2 Then
+            If t_do_lacz = 1.2F Then
                 g = 14
             Else
                 For b = tmin To tmax
@@ -725,6 +722,9 @@ Public Class BP7_Zaklad3
             ' For the user's connector, no file lookup happens; Nos_lacz and the other shared
             ' values are whatever they hold after BP7_LaczniU closes.
             BP7_LaczniU.ShowDialog()
+            If Not Kontynuacja Then Exit Sub
+            ' Its capacity, given for t_do_lacz, stands for every thickness below.
+            For b = 0 To 16 : wytrz(b) = Nos_lacz : Next b
         End If
 
         ' The lever arm starts at Zlok minus 30 and is later shortened to Zlok minus 55, so Zlok
@@ -776,7 +776,7 @@ Public Class BP7_Zaklad3
                 A_ram = Zlok - 30
                 Nos_lacz2 = Nos_lacz
 
-                If t1A = 1.2 Then
+                If t1A = 1.2F Then
                     g = 14
                 Else
                     ' A thickness at or above the connector's highest table entry uses tmax. A
@@ -827,7 +827,7 @@ Public Class BP7_Zaklad3
                 ' t3: t=var
                 A_ram = Zlok - 30
                 Nos_lacz3 = Nos_lacz
-                If t1A = 1.2 Then
+                If t1A = 1.2F Then
                     g = 14
                 Else
                     If tminN(tmax) <= t1A Then                    ' warunek ten spowoduje szukanie elementu od razu tam gdzie skonczy sie w poprzednim szukaniu
@@ -843,7 +843,7 @@ Public Class BP7_Zaklad3
                 End If
                 Nos_lacz1 = wytrz(g)
 
-                If t2B = 1.2 Then
+                If t2B = 1.2F Then
                     g = 14
                 Else
                     If tminN(tmax) <= t2B Then                   ' warunek ten spowoduje szukanie elementu od razu tam gdzie skonczy sie w poprzednim szukaniu
@@ -884,7 +884,7 @@ Public Class BP7_Zaklad3
                 ' t3: t=var
                 A_ram = Zlok - 30
                 Nos_lacz3 = Nos_lacz
-                If t1A = 1.2 Then
+                If t1A = 1.2F Then
                     g = 14
                 Else
                     If tminN(tmax) <= t1A Then                    ' warunek ten spowoduje szukanie elementu od razu tam gdzie skonczy sie w poprzednim szukaniu
@@ -900,7 +900,7 @@ Public Class BP7_Zaklad3
                 End If
                 Nos_lacz2 = wytrz(g)
 
-                If t2B = 1.2 Then
+                If t2B = 1.2F Then
                     g = 14
                 Else
                     If tminN(tmax) <= t2B Then                   ' warunek ten spowoduje szukanie elementu od razu tam gdzie skonczy sie w poprzednim szukaniu
@@ -946,7 +946,7 @@ Public Class BP7_Zaklad3
                 If t3L < 0.01 Then t_do_lacz = t3P
                 If t3P < 0.01 Then t_do_lacz = t3L
 
-                If t_do_lacz = 1.2 Then
+                If t_do_lacz = 1.2F Then
                     g = 14
                 Else
                     If tminN(tmax) <= t_do_lacz Then                   ' warunek ten spowoduje szukanie elementu od razu tam gdzie skonczy sie w poprzednim szukaniu
@@ -964,7 +964,7 @@ Public Class BP7_Zaklad3
 
                 t_do_lacz = System.Math.Max(t3L, t3P)
 
-                If t_do_lacz = 1.2 Then
+                If t_do_lacz = 1.2F Then
                     g = 14
                 Else
                     If tminN(tmax) <= t_do_lacz Then                  ' warunek ten spowoduje szukanie elementu od razu tam gdzie skonczy sie w poprzednim szukaniu
@@ -980,7 +980,7 @@ Public Class BP7_Zaklad3
                 End If
                 Nos_lacz2 = wytrz(g)
 
-                If t1A = 1.2 Then
+                If t1A = 1.2F Then
                     g = 14
                 Else
                     If tminN(tmax) <= t1A Then                    ' warunek ten spowoduje szukanie elementu od razu tam gdzie skonczy sie w poprzednim szukaniu
@@ -1030,20 +1030,20 @@ Public Class BP7_Zaklad3
             ' Overlap storage is considered only when BP761 is set; otherwise the results open
             ' without asking.
             If BP761 = True Then
-                If Zakl_LP(1, AktPZ) > 0 Then 'jesli byla ustawiona optymalizacja zakladu Z, zapytalnik
+                If Zakl_LP(1, AktPZ + n_do) > 0 Then 'jesli byla ustawiona optymalizacja zakladu Z, zapytalnik
                     ' With a stored pair, the question appears only when the current values differ
                     ' from it. A Yes with both sides equal to Zopt stores 0, which Zmiana_podpZ
                     ' reads as "use Zopt".
-                    If (ZlokL <> Zakl_LP(1, AktPZ)) Or (ZlokP <> Zakl_LP(2, AktPZ)) Then
+                    If (ZlokL <> Zakl_LP(1, AktPZ + n_do)) Or (ZlokP <> Zakl_LP(2, AktPZ + n_do)) Then
                         powtor = MsgBox(Zmi_Z, MsgBoxStyle.Information + MsgBoxStyle.YesNo, TextS1)
                         If powtor = MsgBoxResult.Yes Then
                             Zgoda3 = True
                             If ZlokL = Zopt And ZlokP = Zopt Then
-                                Zakl_LP(1, AktPZ) = 0.0
-                                Zakl_LP(2, AktPZ) = 0.0
+                                Zakl_LP(1, AktPZ + n_do) = 0.0
+                                Zakl_LP(2, AktPZ + n_do) = 0.0
                             Else
-                                Zakl_LP(1, AktPZ) = ZlokL
-                                Zakl_LP(2, AktPZ) = ZlokP
+                                Zakl_LP(1, AktPZ + n_do) = ZlokL
+                                Zakl_LP(2, AktPZ + n_do) = ZlokP
                             End If
                         End If
                     End If
@@ -1054,8 +1054,8 @@ Public Class BP7_Zaklad3
                         powtor = MsgBox(Zmi_Z, MsgBoxStyle.Information + MsgBoxStyle.YesNo, TextS1)
                         If powtor = MsgBoxResult.Yes Then
                             Zgoda3 = True
-                            Zakl_LP(1, AktPZ) = ZlokL
-                            Zakl_LP(2, AktPZ) = ZlokP
+                            Zakl_LP(1, AktPZ + n_do) = ZlokL
+                            Zakl_LP(2, AktPZ + n_do) = ZlokP
                         End If
                     End If
                 End If
@@ -1139,12 +1139,12 @@ Public Class BP7_Zaklad3
     End Sub
 
     ''' <summary>
-    ''' After BP7_ZmianaZZ closes, the labels are reloaded from Zlok and ZlokP with general
-    ''' formatting, so decimals are kept. lblZ then shows Zlok rather than Zopt.
+    ''' After BP7_ZmianaZZ closes, the labels are reloaded from ZlokL and ZlokP with general
+    ''' formatting, so decimals are kept.
     ''' </summary>
     Private Sub btnZ_Click(sender As Object, e As EventArgs) Handles btnZ.Click
         BP7_ZmianaZZ.ShowDialog()
-        lblZ.Text = Format(Zlok, "") & " mm"
+        lblZ.Text = Format(ZlokL, "") & " mm"
         lblZp.Text = Format(ZlokP, "") & " mm"
     End Sub
     ''' <summary>

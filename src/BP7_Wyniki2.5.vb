@@ -104,7 +104,7 @@ Partial Public Class BP7_Wyniki2
         Print(1, Application.StartupPath + "\BP.wyd" & vbCrLf)
         Print(1, Application.StartupPath + "\BP1.wyd" & vbCrLf)
         FileClose(1)
-        Dim De As Integer = Shell("""" + Application.StartupPath + "\W98_prt.exe""" + "  """ + Application.StartupPath + "W_KK.txt""", AppWinStyle.Hide, True)
+        Dim De As Integer = Shell("""" + Application.StartupPath + "\W98_prt.exe""" + "  """ + Application.StartupPath + "\W_KK.txt""", AppWinStyle.Hide, True)
         ' The EMF must already exist, written by the helper run just before; a missing file throws
         ' here.
         fs = New FileStream(Application.StartupPath + "\$a2.emf", FileMode.Open, FileAccess.Read)
@@ -116,7 +116,7 @@ Partial Public Class BP7_Wyniki2
         Print(1, Application.StartupPath + "\BP.wyd" & vbCrLf)
         Print(1, Application.StartupPath + "\BP1.wyd" & vbCrLf)
         FileClose(1)
-        Dim De2 As Integer = Shell("""" + Application.StartupPath + "\W98_prt.exe""" + "  """ + Application.StartupPath + "W_KK.txt""", AppWinStyle.Hide, True, 0)
+        Dim De2 As Integer = Shell("""" + Application.StartupPath + "\W98_prt.exe""" + "  """ + Application.StartupPath + "\W_KK.txt""", AppWinStyle.Hide, True, 0)
     End Sub
 
     ''' <summary>
@@ -163,7 +163,7 @@ Partial Public Class BP7_Wyniki2
         Print(1, Application.StartupPath + "\BP.wyd" & vbCrLf)
         Print(1, Application.StartupPath + "\BP1.wyd" & vbCrLf)
         FileClose(1)
-        Dim De As Integer = Shell("""" + Application.StartupPath + "\W98_prt.exe""" + "  """ + Application.StartupPath + "W_KK.txt""", AppWinStyle.Hide, True)
+        Dim De As Integer = Shell("""" + Application.StartupPath + "\W98_prt.exe""" + "  """ + Application.StartupPath + "\W_KK.txt""", AppWinStyle.Hide, True)
         fs = New FileStream(Application.StartupPath + "\$a2.emf", FileMode.Open, FileAccess.Read)
         Picture2.Image = Image.FromStream(fs)
         fs.Close()
@@ -172,7 +172,7 @@ Partial Public Class BP7_Wyniki2
         Print(1, Application.StartupPath + "\BP.wyd" & vbCrLf)
         Print(1, Application.StartupPath + "\BP1.wyd" & vbCrLf)
         FileClose(1)
-        Dim De2 As Integer = Shell("""" + Application.StartupPath + "\W98_prt.exe""" + "  """ + Application.StartupPath + "W_KK.txt""", AppWinStyle.Hide, True, 0)
+        Dim De2 As Integer = Shell("""" + Application.StartupPath + "\W98_prt.exe""" + "  """ + Application.StartupPath + "\W_KK.txt""", AppWinStyle.Hide, True, 0)
     End Sub
 
     Private Sub tbPrint_Click(sender As Object, e As EventArgs) Handles tbPrint.Click
@@ -185,7 +185,7 @@ Partial Public Class BP7_Wyniki2
         FileClose(1)
         DrukKK = 2
         Zapis_W2_dlaW98()
-        Dim De As Integer = Shell("""" + Application.StartupPath + "\W98_prt.exe""" + "  """ + Application.StartupPath + "W_KK.txt""", AppWinStyle.Hide, True)
+        Dim De As Integer = Shell("""" + Application.StartupPath + "\W98_prt.exe""" + "  """ + Application.StartupPath + "\W_KK.txt""", AppWinStyle.Hide, True)
     End Sub
 
     Private Sub tbPrintW_Click(sender As Object, e As EventArgs) Handles tbPrintW.Click
@@ -197,7 +197,7 @@ Partial Public Class BP7_Wyniki2
         FileClose(1)
         DrukKK = 2
         Zapis_W2_dlaW98()
-        Dim De As Integer = Shell("""" + Application.StartupPath + "\W98_prt.exe""" + "  """ + Application.StartupPath + "W_KK.txt""", AppWinStyle.Hide, True)
+        Dim De As Integer = Shell("""" + Application.StartupPath + "\W98_prt.exe""" + "  """ + Application.StartupPath + "\W_KK.txt""", AppWinStyle.Hide, True)
     End Sub
 
     Private Sub VScrollBar1_Scroll(sender As Object, e As ScrollEventArgs) Handles VScrollBar1.Scroll

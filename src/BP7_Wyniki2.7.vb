@@ -131,7 +131,7 @@ Partial Public Class BP7_Wyniki2
     ''' variants. Every ratio is folded into MaksWyk.
     ''' </summary>
     Private Sub Wyniki_MPrz()
-        For i = 1 To NL
+        For i As Integer = 1 To NL
             If ML(i) > 0 Then
                 j = ML(i)
 

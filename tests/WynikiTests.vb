@@ -1,0 +1,222 @@
+Imports System.Text
+Imports System.Drawing
+Imports System.Collections.Generic
+
+''' <summary>
+''' The results report BP7_Wyniki2 on the statics' two-span example (2 x 6000 mm, 1.00 kN/m2 over
+''' the whole length, no self-weight): its page, its toolbar (comment, logo, print, print with
+''' choice, export, back, exit) and the renderer stand-in stubs\W98_prt that draws and prints it.
+''' The sheet is chosen by BP7_Wybblachy from the shipped Baza tables; the geometry and the loads
+''' are set as the geometry form and the loads dialog leave them, and the statics run on the
+''' analysis inputs written here, as B7_Geom0 runs them.
+''' </summary>
+Public Class WynikiTests
+
+    Private Shared ReadOnly Wyjscia() As String = {"$a2.emf", "W98_prt_druk.png", "W98_prt_drukW.png", "W98_prt_eksport.png"}
+
+    ''' <summary>Runs the chain up to the report: sheet, geometry, loads, statics, chart.</summary>
+    Private Shared Sub DwaPrzesla(o As Okna)
+        o.Start()
+        Ister_wyb = 1
+        o.Gdy(Of BP7_Wybblachy)(Sub(f)
+                                     Ident = f.cmbBlachy.Text : IdentGr = f.cmbGrubosci.Text
+                                     f.btnWroc.PerformClick()
+                                 End Sub)
+        Using w As New BP7_Wybblachy() : w.ShowDialog() : End Using
+        Ile_L = 2 : L(1) = 6000 : L(2) = 6000 : L_przes(1) = 6000 : L_przes(2) = 6000 : TotalL1 = 12000
+        For i = 1 To 3
+            TypPodp(i) = 1 : TypW(i) = 1 : Jstat(i) = Jk(Wybr_t_nr) : Wspol_W(i - 1) = 6 * (i - 1)
+        Next
+        TypPrzes(1) = 1 : TypPrzes(2) = 1
+        Ile_qc = 1 : q1c(1) = 1 : q2c(1) = 1 : x1q(1) = 0 : x2q(1) = 12000 : Wspqc(1) = 1 : Ile_Pc = 0 : Uw_cwl = 0
+        Dim J = Jk(Wybr_t_nr).ToString(Globalization.CultureInfo.InvariantCulture)
+        File.WriteAllText(Okna.Plik("Configs\Dostat.cfg"), "1 0 1 " & J & vbLf & "2 6 1 " & J & vbLf & "3 12 1 0" & vbLf)
+        File.WriteAllText(Okna.Plik("Configs\Geo.cfg"), "2 Nprz" & vbLf & "6000 1 " & J & " L1" & vbLf & "6000 1 " & J & " L2" & vbLf &
+                          String.Concat(Enumerable.Repeat("0 1 0 L" & vbLf, 6)) & String.Concat(Enumerable.Repeat("1" & vbLf, 9)))
+        File.WriteAllText(Okna.Plik("Configs\Loads.cfg"), "0 1 0" & vbLf & "0 0 0 0 0 0 0 0" & vbLf & "1" & vbLf & "1 1 1 1 0 12000" & vbLf)
+        podzia = 1 : j_nf = 1
+        BP_StatF.Belka_Intrf_F()
+        Dim ii_f = 0
+        For iil = 0 To 1
+            BP_StatF.BelkaR_F(ii_f, iil, NP, NL, NR, MG_RR, MG_SW, MG_DS, MG_MP, MG_RE, MG_UG, MG_UGP, MG_MPP)
+        Next
+        Using w As New BP7_Wykres() : w.ShowDialog() : End Using
+        For Each p In Wyjscia
+            File.Delete(Okna.Plik(p))
+        Next
+    End Sub
+
+    Private Shared Function Raport() As String
+        Return File.ReadAllText(Okna.Plik("BP.wyd"), Encoding.Unicode)
+    End Function
+
+    ''' <summary>The report's texts (the line after each text record), joined by "|".</summary>
+    Private Shared Function Teksty() As String
+        Dim linie = File.ReadAllLines(Okna.Plik("BP.wyd"), Encoding.Unicode)
+        Dim t As New StringBuilder("|")
+        For k = 0 To linie.Length - 2
+            If linie(k).StartsWith("3,") Then t.Append(linie(k + 1)).Append("|")
+        Next
+        Return t.ToString()
+    End Function
+
+    <Fact>
+    Public Sub Raport_pokazuje_strone_z_danymi_wezlami_reakcjami_i_momentami_a_Wroc_wraca()
+        Using o As New Okna()
+            DwaPrzesla(o)
+            Dim obraz As Image = Nothing
+            o.Gdy(Of BP7_Wyniki2)(Sub(f)
+                                      obraz = f.Picture2.Image
+                                      f.tbWroc.PerformClick()
+                                  End Sub)
+            Kontynuacja = True
+            Using w As New BP7_Wyniki2() : w.ShowDialog() : End Using
+            Assert.True(o.Wszystko)
+            Assert.Empty(o.Zamkniete)
+            Assert.NotNull(obraz)
+            Assert.Equal(675, obraz.Width)
+            Dim t = Teksty()
+            Assert.Contains("|" & Nagl4 & "|", t)
+            Assert.Contains("| = 6000|", t)
+            ' The node table: numbers, x in mm, support codes.
+            Dim podp = Msgtxt(42)
+            Assert.Contains("|" & Msgtxt(77) & "|x =|" & Msgtxt(78) & "|1|0|2|6000|3|12000|" & podp & "|" & podp & "|" & podp & "|", t)
+            ' The support checks with the reactions and the support moment, then the span moments.
+            Assert.Contains("|1 : (6.13)        R|", t)
+            Assert.Contains("| = 2.25 / ", t)
+            Assert.Contains("| = 7.50 / ", t)
+            Assert.Contains("|2 : (6.7)          |M|", t)
+            Assert.Contains("| = 4.50 / ", t)
+            Assert.Contains("|3 : (6.13)        R|", t)
+            Assert.Contains("|1 - 2 (6.7)       M|", t)
+            Assert.Contains("|2 - 3 (6.7)       M|", t)
+            Assert.Equal(2, t.Split({"| = 2.53 / "}, StringSplitOptions.None).Length - 1)
+            ' Back: the caller goes on to the loads dialog again.
+            Assert.Equal(0, Tryb_powrotu)
+            Assert.True(Kontynuacja)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Komentarz_przebudowuje_raport_z_nowym_tytulem_a_Zakoncz_zapisuje_go_w_BP7cfg()
+        Using o As New Okna()
+            DwaPrzesla(o)
+            Dim przed As Byte() = Nothing, po As Byte() = Nothing
+            Dim zamknieta As BP7_Wyniki2 = Nothing
+            o.Gdy(Of BP7_Wyniki2)(Sub(f)
+                                      przed = File.ReadAllBytes(Okna.Plik("$a2.emf"))
+                                      f.tbKoment.PerformClick()
+                                  End Sub)
+            Dim pokazany As String = ""
+            o.Gdy(Of BP7_Koment)(Sub(f)
+                                     pokazany = f.txbNagl4.Text
+                                     f.txbNagl4.Text = "Hala magazynowa w Opolu"
+                                     f.txbNagl6.Text = "Dach, pole 2"
+                                     f.btnDalej.PerformClick()
+                                 End Sub)
+            o.Gdy(Of BP7_Wyniki2)(Sub(f)
+                                      po = File.ReadAllBytes(Okna.Plik("$a2.emf"))
+                                      zamknieta = f
+                                      f.tbExit.PerformClick()
+                                  End Sub)
+            Kontynuacja = True
+            Dim w As New BP7_Wyniki2()
+            w.ShowDialog()
+            Assert.True(o.Wszystko)
+            Assert.Empty(o.Zamkniete)
+            Assert.Equal("Obliczenia blachy trapezowej", pokazany)
+            Dim r = Raport()
+            Assert.Contains("Hala magazynowa w Opolu", r)
+            Assert.Contains("Dach, pole 2", r)
+            ' The preview was drawn again from the rebuilt report.
+            Assert.NotEqual(przed, po)
+            Dim cfg = File.ReadAllLines(Okna.Plik("Configs\BP7.cfg"))
+            Assert.Equal("Hala magazynowa w Opolu", cfg(10))
+            Assert.Equal("Dach, pole 2", cfg(11))
+            ' Exit: the caller closes the geometry form as well.
+            Assert.Equal(5, Tryb_powrotu)
+            Assert.False(Kontynuacja)
+            Assert.True(zamknieta.IsDisposed)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Komentarz_Wroc_zostawia_tytul()
+        Using o As New Okna()
+            DwaPrzesla(o)
+            Dim tytul = Nagl4, opis = Nagl6
+            o.Gdy(Of BP7_Wyniki2)(Sub(f) f.tbKoment.PerformClick())
+            o.Gdy(Of BP7_Koment)(Sub(f)
+                                     f.txbNagl4.Text = "Inny tytul"
+                                     f.txbNagl6.Text = "Inny opis"
+                                     f.btnWroc.PerformClick()
+                                 End Sub)
+            o.Gdy(Of BP7_Wyniki2)(Sub(f) f.tbWroc.PerformClick())
+            Using w As New BP7_Wyniki2() : w.ShowDialog() : End Using
+            Assert.True(o.Wszystko)
+            Assert.Equal(tytul, Nagl4)
+            Assert.Equal(opis, Nagl6)
+            Assert.DoesNotContain("Inny", Raport())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Logo_z_innym_wyborem_daje_inny_obraz_w_naglowku()
+        Using o As New Okna()
+            DwaPrzesla(o)
+            Dim naglowek As String = "", podglad As Boolean
+            o.Gdy(Of BP7_Wyniki2)(Sub(f)
+                                      File.Delete(Okna.Plik("$a2.emf"))
+                                      f.tbLogo.PerformClick()
+                                  End Sub)
+            o.Gdy(Of BP7_logo)(Sub(f)
+                                   If f.rbtLogo0.Checked Then f.rbtLogo3.Checked = True
+                                   f.btnDalej.PerformClick()
+                               End Sub)
+            o.Gdy(Of BP7_Wyniki2)(Sub(f)
+                                      naglowek = Raport()
+                                      podglad = File.Exists(Okna.Plik("$a2.emf"))
+                                      f.tbWroc.PerformClick()
+                                  End Sub)
+            JezykL = 0
+            Using w As New BP7_Wyniki2() : w.ShowDialog() : End Using
+            Assert.True(o.Wszystko)
+            Assert.Equal(3, JezykL)
+            Assert.Contains("\Logos\BPlogow.bmp", naglowek)
+            Assert.DoesNotContain("BPlogon", naglowek)
+            ' The preview was drawn again from the rebuilt report.
+            Assert.True(podglad)
+            Dim cfg = File.ReadAllLines(Okna.Plik("Configs\BP7.cfg"))(0).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
+            Assert.Equal("3", cfg(1))
+        End Using
+    End Sub
+
+    ''' <summary>Print, print with a printer choice and export each run the renderer with their
+    ''' mode, export on the report shown, print and print with choice on the report rebuilt for
+    ''' them. The stand-in keeps each page in its own file.</summary>
+    <Fact>
+    Public Sub Drukuj_DrukujZWyborem_i_Eksport_docieraja_do_renderera()
+        Using o As New Okna()
+            DwaPrzesla(o)
+            Dim wyniki As New List(Of Boolean)
+            o.Gdy(Of BP7_Wyniki2)(Sub(f)
+                                      f.tbEMF.PerformClick()
+                                      wyniki.Add(File.Exists(Okna.Plik("W98_prt_eksport.png")))
+                                      ' Each print rebuilds the report before the renderer runs.
+                                      File.Delete(Okna.Plik("BP.wyd"))
+                                      f.tbPrint.PerformClick()
+                                      wyniki.Add(File.Exists(Okna.Plik("W98_prt_druk.png")))
+                                      wyniki.Add(File.Exists(Okna.Plik("BP.wyd")))
+                                      File.Delete(Okna.Plik("BP.wyd"))
+                                      f.tbPrintW.PerformClick()
+                                      wyniki.Add(File.Exists(Okna.Plik("W98_prt_drukW.png")))
+                                      wyniki.Add(File.Exists(Okna.Plik("BP.wyd")))
+                                      f.tbWroc.PerformClick()
+                                  End Sub)
+            Using w As New BP7_Wyniki2() : w.ShowDialog() : End Using
+            Assert.True(o.Wszystko)
+            Assert.Equal({True, True, True, True, True}, wyniki.ToArray())
+            Assert.StartsWith("1,", File.ReadAllLines(Okna.Plik("W_KK.txt"))(0))
+        End Using
+    End Sub
+End Class

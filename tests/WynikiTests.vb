@@ -7,8 +7,8 @@ Imports System.Collections.Generic
 ''' the whole length, no self-weight): its page, its toolbar (comment, logo, print, print with
 ''' choice, export, back, exit) and the renderer stand-in stubs\W98_prt that draws and prints it.
 ''' The sheet is chosen by BP7_Wybblachy from the shipped Baza tables; the geometry and the loads
-''' are set as the geometry form and the loads dialog leave them, and the statics run on the
-''' analysis inputs written here, as B7_Geom0 runs them.
+''' are set as the geometry form and the loads dialog leave them, and the statics and the chart
+''' run as B7_Geom0 runs them.
 ''' </summary>
 Public Class WynikiTests
 
@@ -23,17 +23,20 @@ Public Class WynikiTests
                                      f.btnWroc.PerformClick()
                                  End Sub)
         Using w As New BP7_Wybblachy() : w.ShowDialog() : End Using
-        Ile_L = 2 : L(1) = 6000 : L(2) = 6000 : L_przes(1) = 6000 : L_przes(2) = 6000 : TotalL1 = 12000
-        For i = 1 To 3
-            TypPodp(i) = 1 : TypW(i) = 1 : Jstat(i) = Jk(Wybr_t_nr) : Wspol_W(i - 1) = 6 * (i - 1)
+        Ile_L = 2 : TotalL1 = 12000
+        For i = 1 To 8
+            L(i) = If(i <= 2, 6000, 0) : Jy(i) = Jk(Wybr_t_nr) : TypPrzes(i) = 1
         Next
-        TypPrzes(1) = 1 : TypPrzes(2) = 1
-        Ile_qc = 1 : q1c(1) = 1 : q2c(1) = 1 : x1q(1) = 0 : x2q(1) = 12000 : Wspqc(1) = 1 : Ile_Pc = 0 : Uw_cwl = 0
-        Dim J = Jk(Wybr_t_nr).ToString(Globalization.CultureInfo.InvariantCulture)
-        File.WriteAllText(Okna.Plik("Configs\Dostat.cfg"), "1 0 1 " & J & vbLf & "2 6 1 " & J & vbLf & "3 12 1 0" & vbLf)
-        File.WriteAllText(Okna.Plik("Configs\Geo.cfg"), "2 Nprz" & vbLf & "6000 1 " & J & " L1" & vbLf & "6000 1 " & J & " L2" & vbLf &
-                          String.Concat(Enumerable.Repeat("0 1 0 L" & vbLf, 6)) & String.Concat(Enumerable.Repeat("1" & vbLf, 9)))
-        File.WriteAllText(Okna.Plik("Configs\Loads.cfg"), "0 1 0" & vbLf & "0 0 0 0 0 0 0 0" & vbLf & "1" & vbLf & "1 1 1 1 0 12000" & vbLf)
+        For i = 1 To 9
+            TypPodp(i) = 1 : Zakl_LP(1, i) = 0 : Zakl_LP(2, i) = 0
+        Next
+        Ile_qc = 1 : q1c(1) = 1 : q2c(1) = 1 : q1o(1) = 1 : q2o(1) = 1 : x1q(1) = 0 : x2q(1) = 12000 : Wspqc(1) = 1
+        Ile_Pc = 0 : Uw_cwl = 0
+        Dim J = NaszFor(Jk(Wybr_t_nr), "0.00")
+        File.WriteAllText(Okna.Plik("Configs\Geo.cfg"), "2 Liczba_pretow" & vbLf & "6000 1 " & J & " L1" & vbLf & "6000 1 " & J & " L2" & vbLf &
+                          String.Concat(Enumerable.Range(3, 6).Select(Function(i) "0 1 " & J & " L" & i & vbLf)) &
+                          String.Concat(Enumerable.Range(1, 9).Select(Function(i) "1 P" & i & vbLf)))
+        Zapisz_Stat()
         podzia = 1 : j_nf = 1
         BP_StatF.Belka_Intrf_F()
         Dim ii_f = 0

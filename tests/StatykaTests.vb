@@ -11,7 +11,7 @@ Public Class StatykaTests
     ''' <summary>Geometry and loads as B7_Geom0 and the loads dialog leave them: spans of 6000 mm on
     ''' plain supports, J 25 cm4/m, one load q over the whole length with factor 1.00, no self-weight.
     ''' Geo.cfg as B7_Geom0.Zapisz_Geo writes it.</summary>
-    Private Shared Sub Belka(przesla As Integer, q As Single)
+    Friend Shared Sub Belka(przesla As Integer, q As Single)
         App1 = Application.StartupPath
         Ile_L = przesla
         TotalL1 = 0
@@ -42,7 +42,7 @@ Public Class StatykaTests
     End Sub
 
     ''' <summary>The path without point loads, as btnDalej runs it.</summary>
-    Private Shared Sub BezSkupionych()
+    Friend Shared Sub BezSkupionych()
         Dim ii_f As Integer
         Zapisz_Stat()
         podzia = 1 : j_nf = 1

@@ -62,8 +62,7 @@ Public Class BP7_Pytanie3
                 Komunikat3 = "Neplatné číslo rozpětí"
         End Select
         ' Empty or out-of-range input warns, clears Kontynuacja and keeps the dialog open. A valid
-        ' number closes the dialog without setting Kontynuacja, so that flag keeps its previous
-        ' value.
+        ' number sets Kontynuacja and closes the dialog, so the caller goes on to the check.
         If txbNumer.Text = "" Then
             MessageBox.Show(Komunikat1, Komunikat2, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Kontynuacja = False
@@ -75,6 +74,7 @@ Public Class BP7_Pytanie3
                 MessageBox.Show(Komunikat3, Komunikat2, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Kontynuacja = False
             Else
+                Kontynuacja = True
                 Me.Close()
             End If
         End If

@@ -156,6 +156,9 @@ Public Class F627Tests
                 Assert.Contains("V_Rd = " & Format(p.VRd, "##0.00"), p.Teksty)
                 Assert.Contains(Format(100 * p.Wsp, "##0.0") & " %", p.Teksty)
             Next
+            ' The report's own check of the inner support's moment uses the same M_Rd.
+            Assert.Contains(" = " & Format(Math.Abs(p1.M), "##0.00") & " / " & Format(p1.MRd, "###0.00") & " = ",
+                            File.ReadAllText(Okna.Plik("BP.wyd"), Text.Encoding.Unicode))
             Assert.StartsWith("Przęsło nr 1|", p1.Teksty)
             Assert.StartsWith("Przęsło nr 2|", p2.Teksty)
         End Using

@@ -63,6 +63,37 @@ Public Class F627Tests
         End Using
     End Sub
 
+    ''' <summary>Span 2 reinforced with a second sheet (TypPrzes 3, Nr_doda 2), as the report takes it:
+    ''' both sheets' resistances add, Mp_Rd 5.125 + 15 * 2² / 8 * 1.025 = 12.8125 and V_Rd 6 + 4, so
+    ''' at the inner support |V_Ed| 3.75 stays under half of V_Rd and the ratio is 4.5 / 12.8125.
+    ''' Span 1 keeps the one sheet.</summary>
+    <Fact>
+    Public Sub Przeslo_wzmocnione_sumuje_nosnosci_obu_blach()
+        Using o As New Okna()
+            StatykaTests.Belka(2, 1.0!)
+            TypPrzes(2) = 3 : Nr_doda(2) = 2
+            StatykaTests.BezSkupionych()
+            Blacha("40.0, 10.0, 4.0", "6.0")
+            File.WriteAllLines(Okna.Plik("Baza\BT627.dan"), {"BT627 proba", "2, t [mm], gk [kN/m2]", "3", "L [mm]", "1000, 2000, 3000", "1.00, 0.10", "1.25, 0.12"})
+            File.AppendAllLines(Okna.Plik("Baza\BT627p.dan"), {"60.0, 18.0, 7.0", "-", "-", "-"})
+            File.AppendAllLines(Okna.Plik("Baza\BT627n.dan"), {"60.0, 15.0, 6.0", "-", "-", "-"})
+            File.WriteAllLines(Okna.Plik("BazaN\BT627V.dan"), {"6.0", "4.0"})
+            Ile_t = 2 : tt(2) = 1.25
+            Using f As New BP7_F627()
+                f.Sprawdz627(2)
+                Assert.Equal(0, f.x_627, 1)
+                Assert.Equal(-4.5, f.M_Ed, 3)
+                Assert.Equal(12.8125, f.M_Rd, 3)
+                Assert.Equal(10.0, f.V_Rd, 3)
+                Assert.False(f.Scinanie)
+                Assert.Equal(4.5 / 12.8125, f.Wsp627, 4)
+                f.Sprawdz627(1)
+                Assert.Equal(5.125, f.M_Rd, 3)
+                Assert.Equal(6.0, f.V_Rd, 3)
+            End Using
+        End Using
+    End Sub
+
     ''' <summary>A lap at support 2 (lap ends at 5400 and 6600 mm): the lap pieces are checked at the
     ''' support with both sheets, so span 1 ends at the lap end, which governs with the statics'
     ''' moment and shear there.</summary>

@@ -129,7 +129,7 @@ Public Class F627Tests
     ''' <summary>The job as a user does it: in the report, 627 with span 1 shows span 1's governing
     ''' point, span 2 its own, span 5 is refused with Pytanie3's message and a valid number afterwards
     ''' still opens the check.</summary>
-    <Fact(Skip:="needs issues 4 and 8 merged")>
+    <Fact>
     Public Sub Raport_627_pokazuje_punkt_miarodajny_wybranego_przesla()
         Using o As New Okna()
             o.Start()

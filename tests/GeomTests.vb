@@ -22,8 +22,7 @@ Public Class GeomTests
         Ile_qc = 0 : Ile_Pc = 0
         o.Gdy(Of B7_Geom0)(akcja)
         If dialogi IsNot Nothing Then dialogi()
-        ' Mono raises Load only the first time a form object is shown, so each opening gets a fresh
-        ' default instance and its Load runs.
+        ' Each opening gets a fresh default instance, as a new run of the program would.
         Global.BP763.My.MyProject.Forms.B7_Geom0 = Nothing
         Global.BP763.My.MyProject.Forms.B7_Geom0.ShowDialog()
         ' Closed dialogs are only hidden. Disposed here, while their owner lives, they are not left
@@ -390,6 +389,38 @@ Public Class GeomTests
             Assert.Equal(5, TypPodp(2))
             Assert.Equal(700.0F, Zakl_LP(1, 2))
             Assert.Equal(650.0F, Zakl_LP(2, 2))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Wroc_do_wyboru_blachy_i_znow_Dalej_otwiera_geometrie_nowej_blachy()
+        Using o As New Okna()
+            Dim wita = o.Start()
+            Dim pierwsza = "", druga = "", kont = False
+            o.Gdy(Of BP7_Danebc)(Sub(f) f.btnDalej.PerformClick())
+            o.Gdy(Of BP7_Wybblachy)(Sub(f)
+                                        f.cmbBlachy.SelectedIndex = 1
+                                        f.btnDalej.PerformClick()
+                                        f.cmbBlachy.SelectedIndex = 0
+                                        f.btnDalej.PerformClick()
+                                        f.btnWroc.PerformClick()
+                                    End Sub)
+            o.Gdy(Of B7_Geom0)(Sub(f)
+                                   pierwsza = f.lblIdent.Text
+                                   f.btnWroc.PerformClick()
+                               End Sub)
+            o.Gdy(Of B7_Geom0)(Sub(f)
+                                   druga = f.lblIdent.Text : kont = Kontynuacja
+                                   f.btnWroc.PerformClick()
+                               End Sub)
+            o.Gdy(Of BP7_Danebc)(Sub(f) f.btnExit.PerformClick())
+            wita.btnDalej.PerformClick()
+            Assert.True(o.Wszystko)
+            Assert.Empty(o.Zamkniete)
+            Assert.StartsWith("BT85", pierwsza)
+            ' The second opening shows the sheet chosen since, with Continue armed again.
+            Assert.StartsWith("BT55", druga)
+            Assert.True(kont)
         End Using
     End Sub
 End Class

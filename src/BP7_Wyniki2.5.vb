@@ -214,11 +214,10 @@ Partial Public Class BP7_Wyniki2
 
     Private Sub tbExit_Click(sender As Object, e As EventArgs) Handles tbExit.Click
         Zapisz_B7cfg()
-        ' The exit path also sets Tryb_powrotu to 5 and clears Kontynuacja before disposing, which
+        ' The exit path also sets Tryb_powrotu to 5 and clears Kontynuacja before closing, which
         ' the back button does not do.
         Tryb_powrotu = 5
         Kontynuacja = False
-        MyBase.Dispose()
         Close()
     End Sub
 

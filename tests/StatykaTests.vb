@@ -200,38 +200,32 @@ Public Class StatykaTests
         End Using
     End Sub
 
-    ''' <summary>The whole path as a user takes it from the geometry form: two spans of 6000 mm, the
-    ''' loads dialog answered with 1.00 kN/m2 over the whole length, then the statics, the chart
-    ''' and the report, which is closed with Exit.</summary>
-    <Fact(Skip:="Needs B7_Geom0_Load (issue 5), BP7_Obciaz (issue 6) and the report with W98_prt (issue 8) merged")>
+    ''' <summary>The whole path as a user takes it: start screen, Data II, the first S320 sheet,
+    ''' two spans of 6000 mm, one distributed load of 1.00 kN/m2 over the whole length (the loads
+    ''' dialog's defaults), then the statics, the chart and the report, which is closed with Exit.</summary>
+    <Fact>
     Public Sub Geometria_obciazenie_statyka_i_wykres_przez_B7_Geom0()
         Using o As New Okna()
-            o.Start()
-            ' The sheet as BP7_Wybblachy leaves it: thickness 1 with J 25 cm4/m, no self-weight.
-            Wybr_t_nr = 1 : Jk(1) = 25 : Uw_cwl = 0 : Ile_qc = 0 : Ile_Pc = 0 : Z_Zak = 0.1
-            For i = 1 To 9
-                TypPodp(i) = 1 : TypPrzes(Math.Min(i, 8)) = 1
-            Next
-            Kontynuacja = True
+            ' A new run of the program: the geometry form reads Geo.cfg.
+            Ile_L = 0
+            Dim wita = o.Start()
             Dim M_podp, R1, R2, R3 As Single
             File.Delete(Okna.Plik("Wykres.bmp"))
+            o.Gdy(Of BP7_Danebc)(Sub(f) f.btnDalej.PerformClick())
+            o.Gdy(Of BP7_Wybblachy)(Sub(f) f.btnDalej.PerformClick())
             o.Gdy(Of B7_Geom0)(Sub(f)
                                    f.rbL2.Checked = True
                                    f.txbL1.Text = "6000" : f.txbL2.Text = "6000"
                                    f.btnDalej.PerformClick()
                                End Sub)
-            o.Gdy(Of BP7_Obciaz)(Sub(f)
-                                     Ile_qc = 1
-                                     q1c(1) = 1 : q2c(1) = 1 : q1o(1) = 1 : q2o(1) = 1 : x1q(1) = 0 : x2q(1) = 12000 : Wspqc(1) = 1 : Typobc(1) = 1
-                                     f.btnDalej.PerformClick()
-                                     ' The placeholder has no Dalej of its own.
-                                     If f.Visible Then Kontynuacja = True : f.Close()
-                                 End Sub)
+            o.Gdy(Of BP7_Obciaz)(Sub(f) f.btnDodaj_obc.PerformClick())
+            o.Gdy(Of BP7_Belka_qc)(Sub(f) f.btnDalej.PerformClick())
+            o.Gdy(Of BP7_Obciaz)(Sub(f) f.btnDalej.PerformClick())
             o.Gdy(Of BP7_Wyniki2)(Sub(f)
                                       M_podp = MG_SW(1, 6) : R1 = MG_RE(1, 2) : R2 = MG_RE(2, 2) : R3 = MG_RE(3, 2)
                                       f.tbExit.PerformClick()
                                   End Sub)
-            Global.BP763.My.MyProject.Forms.B7_Geom0.ShowDialog()
+            wita.btnDalej.PerformClick()
             Assert.True(o.Wszystko)
             Assert.Empty(o.Zamkniete)
             Assert.Equal(-4.5, M_podp, 3)

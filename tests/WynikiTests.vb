@@ -139,7 +139,7 @@ Public Class WynikiTests
             ' Exit: the caller closes the geometry form as well.
             Assert.Equal(5, Tryb_powrotu)
             Assert.False(Kontynuacja)
-            Assert.True(zamknieta.IsDisposed)
+            Assert.False(zamknieta.Visible)
         End Using
     End Sub
 

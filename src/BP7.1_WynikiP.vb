@@ -805,11 +805,12 @@ Public Class BP71_WynikiP
 
                         If Math.Abs(S_M) > 0.001 Then
 
-                            If Math.Abs(S_M) > 0 Then
+                            If S_M > 0 Then
                                 If (Math.Abs(S_M) / Mymax(1) + Math.Abs(S_S) / R1) / 1.25 > MaksWyk_S Then
                                     MaksWyk_S = ((Math.Abs(S_M) / Mymax(1) + Math.Abs(S_S) / R1) / 1.25)
                                     liczl = j : ix1 = lk
                                 End If
+                            Else
                                 If (Math.Abs(S_M) / Mymax(2) + Math.Abs(S_S) / R1) / 1.25 > MaksWyk_S Then
                                     MaksWyk_S = ((Math.Abs(S_M) / Mymax(2) + Math.Abs(S_S) / R1) / 1.25)
                                     liczl = j : ix1 = lk
@@ -1289,8 +1290,8 @@ Public Class BP71_WynikiP
         MomentyTAKP()
 
         Akty = Akty + 5
-        ' siły skupione
-        Sily_Skupione()
+        ' siły skupione, only when there are point loads
+        If Ile_Pc > 0 Then Sily_Skupione()
         ' Example: MaksWyk 0.934 prints as 93.4 %.
         kan.WriteLine("3,50.," & NaszFor(Akty + 0.5, "##0.0") & ",1,1.8,3.6,1.,0.,0,0,0,700,5")
         kan.WriteLine(Msgtxt(50) & "  " & Format(100 * MaksWyk, "###0.0") & " %")

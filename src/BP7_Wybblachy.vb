@@ -13,6 +13,11 @@ Public Class BP7_Wybblachy
     ''' position Wybr_bla_nr maps to global index Idol + Wybr_bla_nr - 1.
     ''' </summary>
     Dim Idol, Igor As UInteger
+    ''' <summary>
+    ''' The catalogue the list and Pokaz_t read: the module's blstl, or the perforated blstlP when
+    ''' Load finds Perfo = 1 in mode 1.
+    ''' </summary>
+    Dim blstl() As String = BP7_Moddule.blstl
     Sub Pokaz_t()
         Dim Sciezka As String
         Dim j As UInteger
@@ -258,6 +263,14 @@ endinp2:
                             cmbBlachy.ForeColor = Color.Red
                     End Select
             End Select
+        End If
+        ' Perforated sheets come from blstlP, which holds only the 320 and 350 grades, blP320 first.
+        If Perfo = 1 And Ister_wyb = 1 Then
+            blstl = blstlP
+            Idol = If(StalWyb = 4, nblP320 + 1, 1)
+            Igor = If(StalWyb = 4, nblP320 + nblP350, nblP320)
+        Else
+            blstl = BP7_Moddule.blstl
         End If
         ' Each sheet file's first field is its display name, read into Ident and added, so list
         ' position i - Idol + 1 matches global index i.

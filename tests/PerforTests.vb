@@ -1,0 +1,184 @@
+Imports System.Text
+Imports System.Reflection
+
+''' <summary>
+''' Perforated sheets (start screen "Perforowane", Perfo = 1): the sheet choice lists the
+''' perforated catalogue blstlP (Baza\blP320.txt, blP350.txt) and reads their Baza tables, the
+''' blSty key is found by the number after "=" in the sheet's header, and the report BP71_WynikiP
+''' takes its resistances from the sheet's Perfor\BPer&lt;n&gt; tables.
+''' </summary>
+Public Class PerforTests
+
+    ''' <summary>Start screen with Perforowane and Nietypowy, as a user sets them.</summary>
+    Private Shared Function StartPerfor(o As Okna) As BP7_Wita
+        Dim wita = o.Start()
+        wita.rbt2.Checked = True
+        wita.rbt4.Checked = True
+        Return wita
+    End Function
+
+    ''' <summary>Continue from the start screen and the data form (S320, then S350 and Negatyw)
+    ''' reaches the sheet choice, which lists only the perforated sheet of that grade, reads its
+    ''' thicknesses and its p or n table, and finds its own blSty record (no pitch dialog).</summary>
+    <Fact>
+    Public Sub Wybor_blachy_pokazuje_blachy_perforowane_i_czyta_ich_tablice()
+        Using o As New Okna()
+            Dim wita = StartPerfor(o)
+            Dim lista1 As String() = Nothing, lista2 As String() = Nothing
+            Dim grub As String() = Nothing
+            Dim Jk1 As Single, Jk2 As Single, plik1 As String = "", plik2 As String = ""
+            Dim po1 As Single, fald1 As Integer, po2 As Single, fald2 As Integer
+            o.Gdy(Of BP7_Danebc)(Sub(f)
+                                     f.rbtS320.Checked = True : f.rbtPozytyw.Checked = True
+                                     f.btnDalej.PerformClick()
+                                 End Sub)
+            o.Gdy(Of BP7_Wybblachy)(Sub(f)
+                                        lista1 = f.cmbBlachy.Items.Cast(Of String).ToArray()
+                                        grub = f.cmbGrubosci.Items.Cast(Of String).ToArray()
+                                        f.cmbGrubosci.SelectedIndex = 2
+                                        Jk1 = Jk(Wybr_t_nr) : plik1 = Nr_plikuS
+                                        po1 = podzia_kop : fald1 = n_fald
+                                        f.btnWroc.PerformClick()
+                                    End Sub)
+            o.Gdy(Of BP7_Danebc)(Sub(f)
+                                     f.rbtS350.Checked = True : f.rbtNegatyw.Checked = True
+                                     f.btnDalej.PerformClick()
+                                 End Sub)
+            o.Gdy(Of BP7_Wybblachy)(Sub(f)
+                                        lista2 = f.cmbBlachy.Items.Cast(Of String).ToArray()
+                                        f.cmbGrubosci.SelectedIndex = 0
+                                        Jk2 = Jk(Wybr_t_nr) : plik2 = Nr_plikuS
+                                        po2 = podzia_kop : fald2 = n_fald
+                                        f.btnWroc.PerformClick()
+                                    End Sub)
+            o.Gdy(Of BP7_Danebc)(Sub(f) f.btnWroc.PerformClick())
+            wita.btnDalej.PerformClick()
+            Assert.True(o.Wszystko)
+            Assert.Empty(o.Zamkniete)
+            Assert.Equal({"BT55P=1 S320"}, lista1)
+            Assert.Equal({"0.75", "0.88", "1.00"}, grub)
+            ' Baza\BT55Pp.dan line 1, third thickness; Baza\BT85Pn.dan line 1, first thickness.
+            Assert.Equal(31.6!, Jk1)
+            Assert.Equal("1", plik1)
+            Assert.Equal({"BT85P=2 S350"}, lista2)
+            Assert.Equal(57.6!, Jk2)
+            Assert.Equal("2", plik2)
+            ' Baza\blSty.txt: BT55P=1, 0.1875, 70, 55, 5 and BT85P=2, 0.2800, 70, 85, 4.
+            Assert.Equal(0.1875!, po1) : Assert.Equal(5, fald1)
+            Assert.Equal(0.28!, po2) : Assert.Equal(4, fald2)
+        End Using
+    End Sub
+
+    ''' <summary>The report's texts (the line after each text record), joined by "|".</summary>
+    Private Shared Function Teksty() As String
+        Dim linie = File.ReadAllLines(Okna.Plik("BP.wyd"), Encoding.Unicode)
+        Dim t As New StringBuilder("|")
+        For k = 0 To linie.Length - 2
+            If linie(k).StartsWith("3,") Then t.Append(linie(k + 1)).Append("|")
+        Next
+        Return t.ToString()
+    End Function
+
+    ''' <summary>BT55P 0.75 mm (Pozytyw, b = 100 mm) chosen in the sheet choice, on two spans of
+    ''' 2000 mm with 1.00 kN/m2, as the geometry form and the loads dialog leave them; then
+    ''' Zapisz_Stat as B7_Geom0 runs it.</summary>
+    Private Shared Sub BT55P_dwa_przesla(o As Okna)
+        StartPerfor(o)
+        Ister_wyb = 1 : StalW(3) = 1 : StalW(4) = 0 : Pozytyw = True : Wybr_t_nr = 1
+        o.Gdy(Of BP7_Wybblachy)(Sub(f)
+                                    Ident = f.cmbBlachy.Text : IdentGr = f.cmbGrubosci.Text
+                                    f.btnWroc.PerformClick()
+                                End Sub)
+        Using w As New BP7_Wybblachy() : w.ShowDialog() : End Using
+        b = 100 : Norma = 2010 : Uw_cwl = 0
+        Ile_L = 2 : TotalL1 = 4000
+        For i = 1 To 8
+            L(i) = If(i <= 2, 2000, 0) : Jy(i) = Jk(Wybr_t_nr) : TypPrzes(i) = 1
+        Next
+        For i = 1 To 9
+            TypPodp(i) = 1 : Zakl_LP(1, i) = 0 : Zakl_LP(2, i) = 0
+        Next
+        Ile_qc = 1 : q1c(1) = 1 : q2c(1) = 1 : q1o(1) = 1 : q2o(1) = 1 : x1q(1) = 0 : x2q(1) = 4000 : Wspqc(1) = 1
+        Ile_Pc = 0
+        File.WriteAllText(Okna.Plik("Configs\Geo.cfg"), "2 Liczba_pretow" & vbLf &
+                          String.Concat(Enumerable.Range(1, 8).Select(Function(i) If(i <= 2, "2000", "0") & " 1 22.40 L" & i & vbLf)) &
+                          String.Concat(Enumerable.Range(1, 9).Select(Function(i) "1 P" & i & vbLf)))
+        Zapisz_Stat()
+    End Sub
+
+    ''' <summary>The chart, then the report as BP71_WynikiP's Load builds it before it has
+    ''' W98_prt.exe (issue 8) draw the page; returns the report's texts.</summary>
+    Private Shared Function Raport() As String
+        Using w As New BP7_Wykres() : w.ShowDialog() : End Using
+        File.Delete(Okna.Plik("BP.wyd"))
+        Using w As New BP71_WynikiP()
+            GetType(BP71_WynikiP).GetMethod("Zapis_WP_dlaW98", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w, Nothing)
+        End Using
+        Return Teksty()
+    End Function
+
+    ''' <summary>The path without point loads (podzia 1). From Perfor\BPer1.dan (spans 500, 750,
+    ''' 1000, ...): BPer1p.dan row 1 gives R_Rd = 28.00 x 500 / 2000 = 7.00 and, at 1000 mm where
+    ''' p x L first drops below 0.97 x 28.00 x 500, M_Rd = 12.80 x 1.0² / 8 x 1.025 = 1.64;
+    ''' BPer1n.dan row 1 gives Mp_Rd = 12.00 / 8 x 1.025 = 1.54; RB_Rd = 7.00 x 2 (0.5 + √(0.02 x
+    ''' 100 / 0.75)) / (0.5 + √(0.2 / 0.75)) = 29.38. The statics give reactions 0.75, 2.50, 0.75,
+    ''' support moment -0.50 and span moments 0.28.</summary>
+    <Fact>
+    Public Sub Raport_perforowany_ma_nosnosci_z_tablic_Perfor_i_wartosci_statyki()
+        Using o As New Okna()
+            BT55P_dwa_przesla(o)
+            podzia = 1 : j_nf = 1
+            BP_StatF.Belka_Intrf_F()
+            Dim ii_f = 0
+            For iil = 0 To 1
+                BP_StatF.BelkaR_F(ii_f, iil, NP, NL, NR, MG_RR, MG_SW, MG_DS, MG_MP, MG_RE, MG_UG, MG_UGP, MG_MPP)
+            Next
+            Dim t = Raport()
+            Assert.Contains("|BT55P=1 S320  t = 0.75 mm|", t)
+            Assert.Contains("| = 22.40|", t)
+            Assert.Contains("|1 (6.13)        R|", t)
+            Assert.Equal(2, t.Split({"| = 0.75 / 7.00 = 10.7%|"}, StringSplitOptions.None).Length - 1)
+            Assert.Contains("|2 (6.13)        R|", t)
+            Assert.Contains("| = 2.50 / 29.38 = 8.5%|", t)
+            Assert.Contains("|2 (6.7)          |M|", t)
+            Assert.Contains("| = 0.50 / 1.54 = 32.5 %|", t)
+            Assert.Contains("|) / 1.25 = (0.50 / 1.54 + 2.50 / 29.38) / 1.25 = |32.8 %|", t)
+            Assert.Contains("|1 - 2 (6.7)       M|", t)
+            Assert.Equal(2, t.Split({"| = 0.28 / 1.64|"}, StringSplitOptions.None).Length - 1)
+            Assert.Contains("|" & Msgtxt(50) & "  32.8 %|", t)
+            ' No point loads: no point-load checks.
+            Assert.DoesNotContain("|" & Msgtxt(72) & "|", t)
+        End Using
+    End Sub
+
+    ''' <summary>The fold path: 1 kN at x = 1000 mm on fold 1 (pitch 0.1875 m and 5 folds from the
+    ''' sheet's blSty record), as B7_Geom0 runs it. The resistances are per fold (R_Rd 7.00 x
+    ''' 0.1875 = 1.31, M_Rd 1.64 x 0.1875 = 0.31), and the worst point, with a positive moment, is
+    ''' checked against M_Rd; the maximum utilisation is that check's, not one against the smaller
+    ''' Mp_Rd.</summary>
+    <Fact>
+    Public Sub Sila_skupiona_na_faldzie_sprawdzana_z_nosnoscia_swojego_znaku()
+        Using o As New Okna()
+            BT55P_dwa_przesla(o)
+            Ile_Pc = 1
+            obc_P(1, 1) = 1 : obc_P(2, 1) = 1 : obc_P(3, 1) = 1000 : obc_P(4, 1) = 1 : obc_P(5, 1) = 1 : obc_P(6, 1) = 0
+            Assert.Equal(0.1875!, podzia_kop) : Assert.Equal(5, n_fald)
+            podzia = podzia_kop : j_nf = j_nf_kop
+            For ip = 1 To 7
+                For jp = 1 To 10
+                    Pc_nf(ip, jp) = 0
+                Next
+            Next
+            jj_f = 1
+            For KT1 = 0 To 1
+                BP_StatF.BelkaR_F(jj_f, KT1, NP, NL, NR, MG_RR, MG_SW, MG_DS, MG_MP, MG_RE, MG_UG, MG_UGP, MG_MPP)
+            Next
+            jj_f = -1
+            Dim t = Raport()
+            Assert.Contains("| = 0.34 / 1.31 = 26.0%|", t)
+            Assert.Contains("|" & Msgtxt(73) & " " & Msgtxt(74) & "  x=1000mm     |M|", t)
+            Assert.Contains("| = 0.25 / 0.31 = 80.6 %|", t)
+            Assert.Contains("| = 94.7%|" & Msgtxt(50) & "  94.7 %|", t)
+        End Using
+    End Sub
+End Class

@@ -1,5 +1,6 @@
 Imports System.Text
 Imports System.Reflection
+Imports System.Collections.Generic
 
 ''' <summary>
 ''' Perforated sheets (start screen "Perforowane", Perfo = 1): the sheet choice lists the
@@ -179,6 +180,62 @@ Public Class PerforTests
             Assert.Contains("|" & Msgtxt(73) & " " & Msgtxt(74) & "  x=1000mm     |M|", t)
             Assert.Contains("| = 0.25 / 0.31 = 80.6 %|", t)
             Assert.Contains("| = 94.7%|" & Msgtxt(50) & "  94.7 %|", t)
+        End Using
+    End Sub
+    ''' <summary>The whole path as a new user takes it: Perforowane and Nietypowy, Continue through
+    ''' the data form and the perforated sheet list to the geometry (two spans of 2000 mm), the
+    ''' loads (1.00 kN/m2 over the whole length), the statics and the perforated report; Back in
+    ''' the report shows the loads dialog again, and Exit closes everything but the start screen,
+    ''' as on the full-sheet path.</summary>
+    <Fact(Skip:="needs issues 4, 5, 6, 8 merged")>
+    Public Sub Perforowane_od_startu_do_raportu_a_Wroc_i_Zakoncz_jak_dla_pelnych()
+        Using o As New Okna()
+            Dim wita = StartPerfor(o)
+            Dim raporty As New List(Of String)
+            Dim obciazenie = Sub(f As BP7_Obciaz)
+                                 Ile_qc = 1
+                                 q1c(1) = 1 : q2c(1) = 1 : q1o(1) = 1 : q2o(1) = 1 : x1q(1) = 0 : x2q(1) = 4000 : Wspqc(1) = 1 : Typobc(1) = 1
+                                 f.btnDalej.PerformClick()
+                                 ' The placeholder has no Dalej of its own.
+                                 If f.Visible Then Kontynuacja = True : f.Close()
+                             End Sub
+            o.Gdy(Of BP7_Danebc)(Sub(f)
+                                     f.rbtS320.Checked = True : f.rbtPozytyw.Checked = True
+                                     f.txbB.Text = "100"
+                                     f.btnDalej.PerformClick()
+                                 End Sub)
+            o.Gdy(Of BP7_Wybblachy)(Sub(f)
+                                        f.cmbGrubosci.SelectedIndex = 0
+                                        f.btnDalej.PerformClick()
+                                    End Sub)
+            o.Gdy(Of B7_Geom0)(Sub(f)
+                                   f.rbL2.Checked = True
+                                   f.txbL1.Text = "2000" : f.txbL2.Text = "2000"
+                                   f.btnDalej.PerformClick()
+                               End Sub)
+            o.Gdy(Of BP7_Obciaz)(obciazenie)
+            o.Gdy(Of BP71_WynikiP)(Sub(f)
+                                       raporty.Add(Teksty())
+                                       f.tbWroc.PerformClick()
+                                   End Sub)
+            o.Gdy(Of BP7_Obciaz)(obciazenie)
+            o.Gdy(Of BP71_WynikiP)(Sub(f)
+                                       raporty.Add(Teksty())
+                                       f.tbExit.PerformClick()
+                                   End Sub)
+            wita.btnDalej.PerformClick()
+            Assert.True(o.Wszystko)
+            Assert.Empty(o.Zamkniete)
+            Assert.Equal(2, raporty.Count)
+            For Each t In raporty
+                Assert.Contains("|BT55P=1 S320  t = 0.75 mm|", t)
+                ' BPer1p.dan: R_Rd 7.00; the statics: end reactions 0.75 (see the report test above).
+                Assert.Equal(2, t.Split({"| = 0.75 / 7.00 = 10.7%|"}, StringSplitOptions.None).Length - 1)
+                Assert.Contains("| = 0.50 / 1.54 = 32.5 %|", t)
+                Assert.Contains("|" & Msgtxt(50) & "  32.8 %|", t)
+            Next
+            Assert.Equal(5, Tryb_powrotu)
+            Assert.Equal({"BP7_Wita"}, Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).Select(Function(f) f.GetType().Name).ToArray())
         End Using
     End Sub
 End Class

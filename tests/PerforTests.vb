@@ -13,6 +13,8 @@ Public Class PerforTests
     ''' <summary>Start screen with Perforowane and Nietypowy, as a user sets them.</summary>
     Private Shared Function StartPerfor(o As Okna) As BP7_Wita
         Dim wita = o.Start()
+        ' As a new run of the program leaves it, whatever an earlier test's report left.
+        Tryb_powrotu = 0
         wita.rbt2.Checked = True
         wita.rbt4.Checked = True
         Return wita
@@ -56,15 +58,15 @@ Public Class PerforTests
             wita.btnDalej.PerformClick()
             Assert.True(o.Wszystko)
             Assert.Empty(o.Zamkniete)
-            Assert.Equal({"BT55P=1 S320"}, lista1)
+            Assert.Equal({"BTP55=1 S320"}, lista1)
             Assert.Equal({"0.75", "0.88", "1.00"}, grub)
-            ' Baza\BT55Pp.dan line 1, third thickness; Baza\BT85Pn.dan line 1, first thickness.
+            ' Baza\BTP55p.dan line 1, third thickness; Baza\BTP85n.dan line 1, first thickness.
             Assert.Equal(31.6!, Jk1)
             Assert.Equal("1", plik1)
-            Assert.Equal({"BT85P=2 S350"}, lista2)
+            Assert.Equal({"BTP85=2 S350"}, lista2)
             Assert.Equal(57.6!, Jk2)
             Assert.Equal("2", plik2)
-            ' Baza\blSty.txt: BT55P=1, 0.1875, 70, 55, 5 and BT85P=2, 0.2800, 70, 85, 4.
+            ' Baza\blSty.txt: BTP55=1, 0.1875, 70, 55, 5 and BTP85=2, 0.2800, 70, 85, 4.
             Assert.Equal(0.1875!, po1) : Assert.Equal(5, fald1)
             Assert.Equal(0.28!, po2) : Assert.Equal(4, fald2)
         End Using
@@ -80,10 +82,10 @@ Public Class PerforTests
         Return t.ToString()
     End Function
 
-    ''' <summary>BT55P 0.75 mm (Pozytyw, b = 100 mm) chosen in the sheet choice, on two spans of
+    ''' <summary>BTP55 0.75 mm (Pozytyw, b = 100 mm) chosen in the sheet choice, on two spans of
     ''' 2000 mm with 1.00 kN/m2, as the geometry form and the loads dialog leave them; then
     ''' Zapisz_Stat as B7_Geom0 runs it.</summary>
-    Private Shared Sub BT55P_dwa_przesla(o As Okna)
+    Private Shared Sub BTP55_dwa_przesla(o As Okna)
         StartPerfor(o)
         Ister_wyb = 1 : StalW(3) = 1 : StalW(4) = 0 : Pozytyw = True : Wybr_t_nr = 1
         o.Gdy(Of BP7_Wybblachy)(Sub(f)
@@ -127,7 +129,7 @@ Public Class PerforTests
     <Fact>
     Public Sub Raport_perforowany_ma_nosnosci_z_tablic_Perfor_i_wartosci_statyki()
         Using o As New Okna()
-            BT55P_dwa_przesla(o)
+            BTP55_dwa_przesla(o)
             podzia = 1 : j_nf = 1
             BP_StatF.Belka_Intrf_F()
             Dim ii_f = 0
@@ -135,7 +137,7 @@ Public Class PerforTests
                 BP_StatF.BelkaR_F(ii_f, iil, NP, NL, NR, MG_RR, MG_SW, MG_DS, MG_MP, MG_RE, MG_UG, MG_UGP, MG_MPP)
             Next
             Dim t = Raport()
-            Assert.Contains("|BT55P=1 S320  t = 0.75 mm|", t)
+            Assert.Contains("|BTP55=1 S320  t = 0.75 mm|", t)
             Assert.Contains("| = 22.40|", t)
             Assert.Contains("|1 (6.13)        R|", t)
             Assert.Equal(2, t.Split({"| = 0.75 / 7.00 = 10.7%|"}, StringSplitOptions.None).Length - 1)
@@ -160,7 +162,7 @@ Public Class PerforTests
     <Fact>
     Public Sub Sila_skupiona_na_faldzie_sprawdzana_z_nosnoscia_swojego_znaku()
         Using o As New Okna()
-            BT55P_dwa_przesla(o)
+            BTP55_dwa_przesla(o)
             Ile_Pc = 1
             obc_P(1, 1) = 1 : obc_P(2, 1) = 1 : obc_P(3, 1) = 1000 : obc_P(4, 1) = 1 : obc_P(5, 1) = 1 : obc_P(6, 1) = 0
             Assert.Equal(0.1875!, podzia_kop) : Assert.Equal(5, n_fald)
@@ -228,7 +230,7 @@ Public Class PerforTests
             Assert.Empty(o.Zamkniete)
             Assert.Equal(2, raporty.Count)
             For Each t In raporty
-                Assert.Contains("|BT55P=1 S320  t = 0.75 mm|", t)
+                Assert.Contains("|BTP55=1 S320  t = 0.75 mm|", t)
                 ' BPer1p.dan: R_Rd 7.00; the statics: end reactions 0.75 (see the report test above).
                 Assert.Equal(2, t.Split({"| = 0.75 / 7.00 = 10.7%|"}, StringSplitOptions.None).Length - 1)
                 Assert.Contains("| = 0.50 / 1.54 = 32.5 %|", t)

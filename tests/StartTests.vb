@@ -14,7 +14,7 @@ Public Class StartTests
             Assert.Equal(2, nbl320)
             Assert.Equal(3, wsz_blaV)
             Assert.Equal(2, wsz_blaP)
-            Assert.Equal(3, nSty)
+            Assert.Equal(5, nSty)
         End Using
     End Sub
 End Class

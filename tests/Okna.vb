@@ -13,7 +13,7 @@ Public Class Okna
     Implements IDisposable
 
     Private Shared ReadOnly Katalog As String = Application.StartupPath
-    Private Shared ReadOnly Wzorzec As String = Path.Combine(Path.GetTempPath(), "BP763-dane-" & Process.GetCurrentProcess().Id)
+    Private Shared ReadOnly Wzorzec As String = Path.Combine(Path.GetTempPath(), "BP763-dane-" & Process.GetCurrentProcess().Id & "-" & Process.GetCurrentProcess().StartTime.Ticks)
     Private Shared ReadOnly Foldery() As String = {"Configs", "Baza", "BazaN", "Strn", "Styki", "Perfor"}
 
     Private ReadOnly Kolejka As New List(Of KeyValuePair(Of Type, Action(Of Form)))
@@ -132,11 +132,28 @@ Public Class Okna
     Public Sub Dispose() Implements IDisposable.Dispose
         Zegar.Stop()
         Zegar.Dispose()
+        ' Dialogs closed after ShowDialog stay hidden, not disposed; Mono's finalizer would dispose
+        ' them later, after their owner, and crash the run. Dispose the default instances now.
+        Dim formy = Global.BP763.My.MyProject.Forms
+        Dim pola = formy.GetType().GetFields(BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(p) TypeOf p.GetValue(formy) Is Form).ToList()
+        For Each p In pola
+            DirectCast(p.GetValue(formy), Form).Owner = Nothing
+        Next
+        For Each p In pola
+            If Not DirectCast(p.GetValue(formy), Form).Visible Then DirectCast(p.GetValue(formy), Form).Dispose() : p.SetValue(formy, Nothing)
+        Next
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
             f.Close()
             f.Dispose()
         Next
         Application.DoEvents()
         FileClose()
+        ' The data go back as shipped also at the end: the next run's template is copied from here,
+        ' and the build does not overwrite a file a test left newer.
+        For Each f In Foldery
+            Dim cel = Path.Combine(Katalog, f)
+            If Directory.Exists(cel) Then Directory.Delete(cel, True)
+            If Directory.Exists(Path.Combine(Wzorzec, f)) Then Kopiuj(Path.Combine(Wzorzec, f), cel)
+        Next
     End Sub
 End Class

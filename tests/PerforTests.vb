@@ -1,5 +1,4 @@
 Imports System.Text
-Imports System.Reflection
 Imports System.Collections.Generic
 
 ''' <summary>
@@ -22,7 +21,8 @@ Public Class PerforTests
 
     ''' <summary>Continue from the start screen and the data form (S320, then S350 and Negatyw)
     ''' reaches the sheet choice, which lists only the perforated sheet of that grade, reads its
-    ''' thicknesses and its p or n table, and finds its own blSty record (no pitch dialog).</summary>
+    ''' thicknesses and its p or n table, and finds its own blSty record (no pitch dialog). Back on
+    ''' the start screen with full sheets, the same sheet choice lists the full-sheet catalogue.</summary>
     <Fact>
     Public Sub Wybor_blachy_pokazuje_blachy_perforowane_i_czyta_ich_tablice()
         Using o As New Okna()
@@ -69,6 +69,21 @@ Public Class PerforTests
             ' Baza\blSty.txt: BTP55=1, 0.1875, 70, 55, 5 and BTP85=2, 0.2800, 70, 85, 4.
             Assert.Equal(0.1875!, po1) : Assert.Equal(5, fald1)
             Assert.Equal(0.28!, po2) : Assert.Equal(4, fald2)
+
+            Dim lista3 As String() = Nothing
+            wita.rbt1.Checked = True
+            o.Gdy(Of BP7_Danebc)(Sub(f)
+                                     f.rbtS320.Checked = True
+                                     f.btnDalej.PerformClick()
+                                 End Sub)
+            o.Gdy(Of BP7_Wybblachy)(Sub(f)
+                                        lista3 = f.cmbBlachy.Items.Cast(Of String).ToArray()
+                                        f.btnWroc.PerformClick()
+                                    End Sub)
+            o.Gdy(Of BP7_Danebc)(Sub(f) f.btnWroc.PerformClick())
+            wita.btnDalej.PerformClick()
+            Assert.True(o.Wszystko)
+            Assert.Equal({"BT55 S320", "BT85 S320"}, lista3)
         End Using
     End Sub
 
@@ -109,14 +124,18 @@ Public Class PerforTests
         Zapisz_Stat()
     End Sub
 
-    ''' <summary>The chart, then the report as BP71_WynikiP's Load builds it before it has
-    ''' W98_prt.exe (issue 8) draw the page; returns the report's texts.</summary>
-    Private Shared Function Raport() As String
+    ''' <summary>The chart, then the report window as B7_Geom0 shows them, left with Back; returns
+    ''' the report's texts.</summary>
+    Private Shared Function Raport(o As Okna) As String
         Using w As New BP7_Wykres() : w.ShowDialog() : End Using
         File.Delete(Okna.Plik("BP.wyd"))
-        Using w As New BP71_WynikiP()
-            GetType(BP71_WynikiP).GetMethod("Zapis_WP_dlaW98", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w, Nothing)
-        End Using
+        o.Gdy(Of BP71_WynikiP)(Sub(f) f.tbWroc.PerformClick())
+        Kontynuacja = True
+        Using w As New BP71_WynikiP() : w.ShowDialog() : End Using
+        Assert.True(o.Wszystko)
+        ' Back: B7_Geom0 shows the loads dialog again.
+        Assert.Equal(0, Tryb_powrotu)
+        Assert.True(Kontynuacja)
         Return Teksty()
     End Function
 
@@ -136,7 +155,7 @@ Public Class PerforTests
             For iil = 0 To 1
                 BP_StatF.BelkaR_F(ii_f, iil, NP, NL, NR, MG_RR, MG_SW, MG_DS, MG_MP, MG_RE, MG_UG, MG_UGP, MG_MPP)
             Next
-            Dim t = Raport()
+            Dim t = Raport(o)
             Assert.Contains("|BTP55=1 S320  t = 0.75 mm|", t)
             Assert.Contains("| = 22.40|", t)
             Assert.Contains("|1 (6.13)        R|", t)
@@ -177,30 +196,24 @@ Public Class PerforTests
                 BP_StatF.BelkaR_F(jj_f, KT1, NP, NL, NR, MG_RR, MG_SW, MG_DS, MG_MP, MG_RE, MG_UG, MG_UGP, MG_MPP)
             Next
             jj_f = -1
-            Dim t = Raport()
+            Dim t = Raport(o)
             Assert.Contains("| = 0.34 / 1.31 = 26.0%|", t)
             Assert.Contains("|" & Msgtxt(73) & " " & Msgtxt(74) & "  x=1000mm     |M|", t)
             Assert.Contains("| = 0.25 / 0.31 = 80.6 %|", t)
             Assert.Contains("| = 94.7%|" & Msgtxt(50) & "  94.7 %|", t)
         End Using
     End Sub
+
     ''' <summary>The whole path as a new user takes it: Perforowane and Nietypowy, Continue through
     ''' the data form and the perforated sheet list to the geometry (two spans of 2000 mm), the
     ''' loads (1.00 kN/m2 over the whole length), the statics and the perforated report; Back in
     ''' the report shows the loads dialog again, and Exit closes everything but the start screen,
     ''' as on the full-sheet path.</summary>
-    <Fact(Skip:="needs issues 4, 5, 6, 8 merged")>
+    <Fact>
     Public Sub Perforowane_od_startu_do_raportu_a_Wroc_i_Zakoncz_jak_dla_pelnych()
         Using o As New Okna()
             Dim wita = StartPerfor(o)
             Dim raporty As New List(Of String)
-            Dim obciazenie = Sub(f As BP7_Obciaz)
-                                 Ile_qc = 1
-                                 q1c(1) = 1 : q2c(1) = 1 : q1o(1) = 1 : q2o(1) = 1 : x1q(1) = 0 : x2q(1) = 4000 : Wspqc(1) = 1 : Typobc(1) = 1
-                                 f.btnDalej.PerformClick()
-                                 ' The placeholder has no Dalej of its own.
-                                 If f.Visible Then Kontynuacja = True : f.Close()
-                             End Sub
             o.Gdy(Of BP7_Danebc)(Sub(f)
                                      f.rbtS320.Checked = True : f.rbtPozytyw.Checked = True
                                      f.txbB.Text = "100"
@@ -215,12 +228,15 @@ Public Class PerforTests
                                    f.txbL1.Text = "2000" : f.txbL2.Text = "2000"
                                    f.btnDalej.PerformClick()
                                End Sub)
-            o.Gdy(Of BP7_Obciaz)(obciazenie)
+            ' The loads dialog's own load: 1.00 kN/m2 over the whole length, factor 1.00.
+            o.Gdy(Of BP7_Obciaz)(Sub(f) f.btnDodaj_obc.PerformClick())
+            o.Gdy(Of BP7_Belka_qc)(Sub(f) f.btnDalej.PerformClick())
+            o.Gdy(Of BP7_Obciaz)(Sub(f) f.btnDalej.PerformClick())
             o.Gdy(Of BP71_WynikiP)(Sub(f)
                                        raporty.Add(Teksty())
                                        f.tbWroc.PerformClick()
                                    End Sub)
-            o.Gdy(Of BP7_Obciaz)(obciazenie)
+            o.Gdy(Of BP7_Obciaz)(Sub(f) f.btnDalej.PerformClick())
             o.Gdy(Of BP71_WynikiP)(Sub(f)
                                        raporty.Add(Teksty())
                                        f.tbExit.PerformClick()

@@ -29,7 +29,7 @@ Public Class BP7_Wybblachy
                 NrParam = CInt(Nr_plikuS)
             Case 2
                 Select Case Kod_przes
-                    Case 1, 2, 5
+                    Case 0, 1, 2, 5
                         Nazwarob = blstl(Idol + Wybr_bla_nr - 1) & ".dan"
                         Nr_plikuS = Format(Idol + Wybr_bla_nr - 1, "00")
                         NrParam = Idol + Wybr_bla_nr - 1
@@ -86,7 +86,7 @@ endinp2:
                 Nr_plikuV = CStr(Idol + Wybr_bla_nr - nbl250 - nbl280 - 1)
             Case 2
                 Select Case Kod_przes
-                    Case 1, 2, 5
+                    Case 0, 1, 2, 5
                         If Pozytyw Then
                             Nazwarob = blstl(Idol + Wybr_bla_nr - 1) & "p.dan"
                         Else
@@ -124,7 +124,7 @@ endinp2:
             Wybr_bla134 = Idol + Wybr_bla_nr - 1
         Else
             Select Case Kod_przes
-                Case 1, 2, 5
+                Case 0, 1, 2, 5
                     Wybr_bla134 = Idol + Wybr_bla_nr - 1
                 Case 3, 4
                     Wybr_bla117 = Idol + Wybr_bla_nr - 1
@@ -227,7 +227,7 @@ endinp2:
             End Select
         Else
             Select Case Kod_przes
-                Case 1, 2, 5
+                Case 0, 1, 2, 5
                     Select Case StalWyb
                         Case 1
                             Idol = 1
@@ -274,7 +274,7 @@ endinp2:
                 Next i
             Case 2
                 Select Case Kod_przes
-                    Case 1, 2, 5
+                    Case 0, 1, 2, 5
                         For i = Idol To Igor
                             NumerCiaguL = blstl(i) & ".dan"
                             FileOpen(1, Sciezka & NumerCiaguL, OpenMode.Input)

@@ -40,6 +40,7 @@ Public Class TypoweTests
         Using o As New Okna()
             Dim w = StartTypowy(o)
             Dim zostal As Boolean
+            Dim cfg = File.ReadAllText(Okna.Plik("Configs\BP7.cfg"))
             ' Two spans of 7500 mm make a 15 m sheet.
             o.Gdy(Of BP7_Dane)(Sub(f)
                                    f.rbtSchemat1.Checked = True
@@ -55,7 +56,7 @@ Public Class TypoweTests
             Assert.True(zostal)
             Assert.Contains("14 m", o.Komunikaty.Single())
             Assert.Equal(6000, LKK)
-            Assert.StartsWith("6000", File.ReadAllLines(Okna.Plik("Configs\BP7.cfg"))(4))
+            Assert.Equal(cfg, File.ReadAllText(Okna.Plik("Configs\BP7.cfg")))
         End Using
     End Sub
 

@@ -138,12 +138,5 @@ Public Class Okna
         Next
         Application.DoEvents()
         FileClose()
-        ' Puts the shipped data back also on the way out, so that the next run's first snapshot is
-        ' not taken from data a test has saved.
-        For Each f In Foldery
-            Dim cel = Path.Combine(Katalog, f)
-            If Directory.Exists(cel) Then Directory.Delete(cel, True)
-            If Directory.Exists(Path.Combine(Wzorzec, f)) Then Kopiuj(Path.Combine(Wzorzec, f), cel)
-        Next
     End Sub
 End Class

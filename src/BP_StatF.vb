@@ -936,9 +936,13 @@ LM:
         Print(1, "0 1 0" & Ctrl)
         Print(1, "0 0 0 0 0 0 0 0" & Ctrl)
         Print(1, CStr(Ile_qc + Math.Sign(Uw_cwl)) & Ctrl)
+        ' In the typical task (Dane_Bp7 = 1) the self-weight counts WspolCwla(Kod_przes) times, more
+        ' than once where the scheme's sheets lap.
+        Dim cwl As Single = gk(Wybr_t_nr)
+        If Dane_Bp7 = 1 Then cwl = cwl * WspolCwla(Kod_przes)
         If Uw_cwl > 0 Then
-            Print(1, NaszFor(gk(Wybr_t_nr), "0.0000") & " " & NaszFor(gk(Wybr_t_nr), "0.0000") & " " & NaszFor(GammaCwla * gk(Wybr_t_nr), "0.0000") & " " &
-                  NaszFor(GammaCwla * gk(Wybr_t_nr), "0.0000") & " 0 " & NaszFor(TotalL1, "0") & Ctrl)
+            Print(1, NaszFor(cwl, "0.0000") & " " & NaszFor(cwl, "0.0000") & " " & NaszFor(GammaCwla * cwl, "0.0000") & " " &
+                  NaszFor(GammaCwla * cwl, "0.0000") & " 0 " & NaszFor(TotalL1, "0") & Ctrl)
         End If
         For i = 1 To Ile_qc
             Print(1, NaszFor(q1c(i), "0.0000") & " " & NaszFor(q2c(i), "0.0000") & " " & NaszFor(q1o(i), "0.0000") & " " &

@@ -92,6 +92,7 @@ endinp2:
                         Else
                             Nazwarob = blstl(Idol + Wybr_bla_nr - 1) & "n.dan"
                         End If
+                        Nr_plikuV = CStr(Idol + Wybr_bla_nr - nbl250 - nbl280 - 1)
                     Case 3, 4
                         If Pozytyw Then
                             Nazwarob = "BPZ" & Format((9 + Idol + Wybr_bla_nr - 1), "00") & "p.dan"

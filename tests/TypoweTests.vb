@@ -145,8 +145,8 @@ Public Class TypoweTests
     End Sub
 
     ''' <summary>Two spans of 6000 mm with 1.35 / 1.00 kN/m2 go through the sheet choice, the
-    ''' prefilled geometry and loads to the statics and the report; Exit on the report closes back
-    ''' to the start screen.</summary>
+    ''' prefilled geometry and loads to the statics and the report, then Back through each form to
+    ''' the start screen.</summary>
     <Fact(Skip:="needs issues 4-8 merged")>
     Public Sub Dwa_przesla_po_6000_do_raportu()
         Using o As New Okna(120)
@@ -169,12 +169,16 @@ Public Class TypoweTests
                                      obciazenie = String.Join(" ", Ile_qc, q1c(1), q1o(1), x1q(1), x2q(1))
                                      f.btnDalej.PerformClick()
                                  End Sub)
-            o.Gdy(Of BP7_Wykres)(Sub(f) f.Close())
             o.Gdy(Of BP7_Wyniki2)(Sub(f)
                                       reakcja = MG_RE(2, 2)
-                                      raport = File.ReadAllText(Okna.Plik("BP.wyd"))
-                                      f.tbExit.PerformClick()
+                                      raport = File.ReadAllText(Okna.Plik("BP.wyd"), Text.Encoding.Unicode)
+                                      f.tbWroc.PerformClick()
                                   End Sub)
+            ' Back from each form in turn: the loads dialog shows again, then the geometry, then
+            ' the typical data.
+            o.Gdy(Of BP7_Obciaz)(Sub(f) f.btnWroc.PerformClick())
+            o.Gdy(Of B7_Geom0)(Sub(f) f.btnWroc.PerformClick())
+            o.Gdy(Of BP7_Dane)(Sub(f) f.btnWroc.PerformClick())
             w.btnDalej.PerformClick()
             Assert.True(o.Wszystko)
             Assert.Empty(o.Zamkniete)

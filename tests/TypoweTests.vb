@@ -124,7 +124,7 @@ Public Class TypoweTests
         End Using
     End Sub
 
-    <Fact(Skip:="needs issue 4 merged (the Baza\BT*.dan sheet tables)")>
+    <Fact>
     Public Sub Jedno_przeslo_listuje_blachy_gatunku()
         Using o As New Okna()
             Dim w = StartTypowy(o)
@@ -147,7 +147,7 @@ Public Class TypoweTests
     ''' <summary>Two spans of 6000 mm with 1.35 / 1.00 kN/m2 go through the sheet choice, the
     ''' prefilled geometry and loads to the statics and the report, then Back through each form to
     ''' the start screen.</summary>
-    <Fact(Skip:="needs issues 4-8 merged")>
+    <Fact>
     Public Sub Dwa_przesla_po_6000_do_raportu()
         Using o As New Okna(120)
             Dim w = StartTypowy(o)

@@ -34,7 +34,7 @@ Public Class BP7_Wybblachy
                 NrParam = CInt(Nr_plikuS)
             Case 2
                 Select Case Kod_przes
-                    Case 1, 2, 5
+                    Case 0, 1, 2, 5
                         Nazwarob = blstl(Idol + Wybr_bla_nr - 1) & ".dan"
                         Nr_plikuS = Format(Idol + Wybr_bla_nr - 1, "00")
                         NrParam = Idol + Wybr_bla_nr - 1
@@ -91,12 +91,13 @@ endinp2:
                 Nr_plikuV = CStr(Idol + Wybr_bla_nr - nbl250 - nbl280 - 1)
             Case 2
                 Select Case Kod_przes
-                    Case 1, 2, 5
+                    Case 0, 1, 2, 5
                         If Pozytyw Then
                             Nazwarob = blstl(Idol + Wybr_bla_nr - 1) & "p.dan"
                         Else
                             Nazwarob = blstl(Idol + Wybr_bla_nr - 1) & "n.dan"
                         End If
+                        Nr_plikuV = CStr(Idol + Wybr_bla_nr - nbl250 - nbl280 - 1)
                     Case 3, 4
                         If Pozytyw Then
                             Nazwarob = "BPZ" & Format((9 + Idol + Wybr_bla_nr - 1), "00") & "p.dan"
@@ -129,7 +130,7 @@ endinp2:
             Wybr_bla134 = Idol + Wybr_bla_nr - 1
         Else
             Select Case Kod_przes
-                Case 1, 2, 5
+                Case 0, 1, 2, 5
                     Wybr_bla134 = Idol + Wybr_bla_nr - 1
                 Case 3, 4
                     Wybr_bla117 = Idol + Wybr_bla_nr - 1
@@ -232,7 +233,7 @@ endinp2:
             End Select
         Else
             Select Case Kod_przes
-                Case 1, 2, 5
+                Case 0, 1, 2, 5
                     Select Case StalWyb
                         Case 1
                             Idol = 1
@@ -287,7 +288,7 @@ endinp2:
                 Next i
             Case 2
                 Select Case Kod_przes
-                    Case 1, 2, 5
+                    Case 0, 1, 2, 5
                         For i = Idol To Igor
                             NumerCiaguL = blstl(i) & ".dan"
                             FileOpen(1, Sciezka & NumerCiaguL, OpenMode.Input)

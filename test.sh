@@ -8,8 +8,9 @@ cd tests/bin/Debug
 # The PDF viewer stand-in, registered where the brochure icon looks for a viewer.
 MONO_REGISTRY_PATH=$(../../../stubs/PodgladPdf/rejestruj.sh .)
 export MONO_REGISTRY_PATH
-run=(mono xunit.console.exe BP763.Tests.dll -noappdomain -parallel none -xml wyniki.xml "$@")
+run=(timeout 1800 mono xunit.console.exe BP763.Tests.dll -noappdomain -parallel none -xml wyniki.xml "$@")
 if [ -z "${DISPLAY:-}" ]; then run=(xvfb-run -a -s "-screen 0 1280x1024x24" "${run[@]}"); fi
+rm -f wyniki.xml
 set +e
 MONO_IOMAP=all "${run[@]}"
 rc=$?

@@ -221,6 +221,11 @@ Public Class StatykaTests
             o.Gdy(Of BP7_Obciaz)(Sub(f) f.btnDodaj_obc.PerformClick())
             o.Gdy(Of BP7_Belka_qc)(Sub(f) f.btnDalej.PerformClick())
             o.Gdy(Of BP7_Obciaz)(Sub(f) f.btnDalej.PerformClick())
+            ' Back on the report returns to the loads dialog; a second load doubles the results.
+            o.Gdy(Of BP7_Wyniki2)(Sub(f) f.tbWroc.PerformClick())
+            o.Gdy(Of BP7_Obciaz)(Sub(f) f.btnDodaj_obc.PerformClick())
+            o.Gdy(Of BP7_Belka_qc)(Sub(f) f.btnDalej.PerformClick())
+            o.Gdy(Of BP7_Obciaz)(Sub(f) f.btnDalej.PerformClick())
             o.Gdy(Of BP7_Wyniki2)(Sub(f)
                                       M_podp = MG_SW(1, 6) : R1 = MG_RE(1, 2) : R2 = MG_RE(2, 2) : R3 = MG_RE(3, 2)
                                       f.tbExit.PerformClick()
@@ -228,11 +233,12 @@ Public Class StatykaTests
             wita.btnDalej.PerformClick()
             Assert.True(o.Wszystko)
             Assert.Empty(o.Zamkniete)
-            Assert.Equal(-4.5, M_podp, 3)
-            Assert.Equal(2.25, R1, 3)
-            Assert.Equal(7.5, R2, 3)
-            Assert.Equal(2.25, R3, 3)
+            Assert.Equal(-9.0, M_podp, 3)
+            Assert.Equal(4.5, R1, 3)
+            Assert.Equal(15.0, R2, 3)
+            Assert.Equal(4.5, R3, 3)
             Assert.True(File.Exists(Okna.Plik("Wykres.bmp")))
+            Assert.Contains("15.00", File.ReadAllText(Okna.Plik("BP.wyd"), System.Text.Encoding.Unicode))
         End Using
     End Sub
 End Class

@@ -348,4 +348,50 @@ Public Class StykiTests
             Assert.Equal("450 mm|420 mm", ponownie)
         End Using
     End Sub
+
+    ''' <summary>The lap check as a user reaches it: start screen, Data II, the first sheet, two
+    ''' spans of 6000 mm with a lap added at support 2, the loads dialog's default load, the report,
+    ''' then its lap button, the first connector and the lap report.</summary>
+    <Fact>
+    Public Sub Z_raportu_sprawdzenie_zakladu_na_podporze_2()
+        Using o As New Okna()
+            Ile_L = 0
+            Dim wita = o.Start()
+            Dim podpora = "", lista As String() = Nothing
+            o.Gdy(Of BP7_Danebc)(Sub(f) f.btnDalej.PerformClick())
+            o.Gdy(Of BP7_Wybblachy)(Sub(f) f.btnDalej.PerformClick())
+            o.Gdy(Of B7_Geom0)(Sub(f)
+                                   f.rbL2.Checked = True
+                                   f.txbL1.Text = "6000" : f.txbL2.Text = "6000"
+                                   f.btnOdswiez.PerformClick()
+                                   f.btnDodajZ.PerformClick()
+                                   f.btnDalej.PerformClick()
+                               End Sub)
+            o.Gdy(Of BP7_DodajZ)(Sub(d)
+                                     d.txbNr_podp_edy.Text = "2"
+                                     d.btnDalej.PerformClick()
+                                 End Sub)
+            o.Gdy(Of BP7_Obciaz)(Sub(f) f.btnDodaj_obc.PerformClick())
+            o.Gdy(Of BP7_Belka_qc)(Sub(f) f.btnDalej.PerformClick())
+            o.Gdy(Of BP7_Obciaz)(Sub(f) f.btnDalej.PerformClick())
+            o.Gdy(Of BP7_Wyniki2)(Sub(f) f.tbZaklad.PerformClick())
+            o.Gdy(Of BP7_Zaklad2)(Sub(f)
+                                      podpora = f.TextBox1.Text
+                                      lista = Pozycje(f.cmbLaczniki)
+                                      f.btnAkcept.PerformClick()
+                                      f.cmbLaczniki.SelectedIndex = 0
+                                      f.btnDalej.PerformClick()
+                                  End Sub)
+            o.Gdy(Of BP7_Wyniki_Za2)(Sub(f) f.Close())
+            o.Gdy(Of BP7_Wyniki2)(Sub(f) f.tbExit.PerformClick())
+            wita.btnDalej.PerformClick()
+            Assert.True(o.Wszystko)
+            Assert.Empty(o.Zamkniete)
+            Assert.Equal(5, TypPodp(2))
+            Assert.Equal("2", podpora)
+            Assert.Equal("Łącznik użytkownika", lista.Last())
+            Assert.True(Ile_wkr > 0)
+            Assert.Contains(Msgtxt(39) & "  2", Raport())
+        End Using
+    End Sub
 End Class

@@ -24,9 +24,20 @@ Public Class Okna
     ''' <summary>Names of the forms the watchdog had to close.</summary>
     Public ReadOnly Zamkniete As New List(Of String)
 
-    ''' <summary>Puts the shipped data back as the build left it, so that one test's saves do not
-    ''' reach the next.</summary>
+    ''' <summary>The modules' shared variables as the program starts with them.</summary>
+    Private Shared Stan As Dictionary(Of FieldInfo, Object)
+
+    ''' <summary>Puts the shipped data and the modules' shared variables back as a new run of the
+    ''' program finds them, so that one test's saves and settings do not reach the next.</summary>
     Public Sub New(Optional sekundy As Integer = 60)
+        Dim pola = {GetType(BP7_Moddule), GetType(BP_StatF)}.SelectMany(Function(t) t.GetFields(BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic)).Where(Function(p) Not p.IsLiteral AndAlso Not p.IsInitOnly)
+        If Stan Is Nothing Then
+            Stan = pola.ToDictionary(Function(p) p, Function(p) Kopia(p.GetValue(Nothing)))
+        Else
+            For Each p In Stan
+                p.Key.SetValue(Nothing, Kopia(p.Value))
+            Next
+        End If
         If Not Directory.Exists(Wzorzec) Then
             For Each f In Foldery
                 If Directory.Exists(Path.Combine(Katalog, f)) Then Kopiuj(Path.Combine(Katalog, f), Path.Combine(Wzorzec, f))
@@ -42,6 +53,11 @@ Public Class Okna
         AddHandler Zegar.Tick, AddressOf Tyk
         Zegar.Start()
     End Sub
+
+    Private Shared Function Kopia(w As Object) As Object
+        Dim t = TryCast(w, Array)
+        Return If(t Is Nothing, w, t.Clone())
+    End Function
 
     Private Shared Sub Kopiuj(z As String, doK As String)
         Directory.CreateDirectory(doK)

@@ -270,19 +270,13 @@ Public Class BP7_Obciaz
         Pokaz_obc()
     End Sub
 
-    ''' <summary>
-    ''' DBM_LoadPc and DBM_EdytPc end with Dispose instead of Close. Under Mono the modal loop then
-    ''' leaves this form disabled, so it is enabled again here.
-    ''' </summary>
     Private Sub btnDodaj_Pc_Click(sender As Object, e As EventArgs) Handles btnDodaj_Pc.Click
         DBM_LoadPc.ShowDialog()
-        Me.Enabled = True
         Pokaz_obc()
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         DBM_EdytPc.ShowDialog()
-        Me.Enabled = True
         Pokaz_obc()
     End Sub
 

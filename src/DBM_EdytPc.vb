@@ -286,8 +286,8 @@ Public Class DBM_EdytPc
             End If
         End If
 
-        ' obc_P and Ile_Pc are already updated before the form is disposed.
-        MyBase.Dispose()
+        ' obc_P and Ile_Pc are already updated before the form is closed.
+        Me.Close()
     End Sub
 
     ''' <summary>

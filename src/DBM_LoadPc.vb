@@ -6,7 +6,7 @@
 ''' load in Text1_1 as force times factor. Each enables cmdOK only when the fold, force, distance
 ''' and factor are all filled and n_F is nonzero. cmdOK_Click checks the factor range, then merges
 ''' the load into an existing column or inserts it in distance order, and finally updates BP7_Obciaz
-''' and disposes the dialog.
+''' and closes the dialog.
 ''' </summary>
 Public Class DBM_LoadPc
 
@@ -288,7 +288,7 @@ k1:
             BP7_Obciaz.RadioButton1.Visible = True
             BP7_Obciaz.RadioButton2.Visible = True
         End If
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     ''' <summary>

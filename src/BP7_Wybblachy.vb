@@ -104,6 +104,7 @@ endinp2:
                         Else
                             Nazwarob = "BPZ" & Format((9 + Idol + Wybr_bla_nr - 1), "00") & "n.dan"
                         End If
+                        Nr_plikuV = CStr(NrParam - nbl250 - nbl280)
                 End Select
         End Select
 

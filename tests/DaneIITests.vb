@@ -60,14 +60,14 @@ Public Class DaneIITests
     Public Sub Wybor_blachy_listuje_blachy_gatunku_i_grubosci_a_Dalej_otwiera_geometrie()
         Using o As New Okna()
             Dim wita = o.Start()
-            Dim bl320 As String() = {}, gr55 As String() = {}, gr85 As String() = {}, bl350 As String() = {}, gr135 As String() = {}
-            Dim jk85 As Single = 0, gk85 As Single = 0, sf55 As Single = 0, nf55 = 0, geom = 0
-            Dim bazaN135 = "", identGeom = ""
+            Dim bl320 As String() = {}, gr20 As String() = {}, gr85 As String() = {}, bl350 As String() = {}, gr350 As String() = {}
+            Dim jk85 As Single = 0, gk85 As Single = 0, sf20 As Single = 0, nf20 = 0, geom = 0
+            Dim bazaN350 = "", identGeom = ""
             o.Gdy(Of BP7_Danebc)(Sub(f) f.btnDalej.PerformClick())
             o.Gdy(Of BP7_Wybblachy)(Sub(f)
-                                        bl320 = Pozycje(f.cmbBlachy) : gr55 = Pozycje(f.cmbGrubosci)
-                                        sf55 = s_fald : nf55 = n_fald
-                                        f.cmbBlachy.SelectedIndex = 1
+                                        bl320 = Pozycje(f.cmbBlachy) : gr20 = Pozycje(f.cmbGrubosci)
+                                        sf20 = s_fald : nf20 = n_fald
+                                        f.cmbBlachy.SelectedIndex = 10
                                         gr85 = Pozycje(f.cmbGrubosci) : jk85 = Jk(2) : gk85 = gk(2)
                                         f.btnDalej.PerformClick()
                                     End Sub)
@@ -82,8 +82,8 @@ Public Class DaneIITests
                 f.btnDalej.PerformClick()
             End Sub)
             o.Gdy(Of BP7_Wybblachy)(Sub(f)
-                                        bl350 = Pozycje(f.cmbBlachy) : gr135 = Pozycje(f.cmbGrubosci)
-                                        bazaN135 = blstlV(CInt(Nr_plikuV))
+                                        bl350 = Pozycje(f.cmbBlachy) : gr350 = Pozycje(f.cmbGrubosci)
+                                        bazaN350 = blstlV(CInt(Nr_plikuV))
                                         f.btnWroc.PerformClick()
                                     End Sub)
             o.Gdy(Of BP7_Danebc)(Sub(f) f.btnExit.PerformClick())
@@ -91,21 +91,24 @@ Public Class DaneIITests
 
             Assert.True(o.Wszystko)
             Assert.Empty(o.Zamkniete)
-            Assert.Equal({"BT55 S320", "BT85 S320"}, bl320)
-            Assert.Equal({"0.75", "0.88", "1.00"}, gr55)
-            ' BT55 is in blSty.txt: pitch 0.1875 m, 5 folds.
-            Assert.Equal(187.5!, sf55)
-            Assert.Equal(5, nf55)
+            Assert.Equal(15, bl320.Length)
+            Assert.Equal({"BT20 S320", "BT85 S320"}, {bl320(0), bl320(10)})
+            Assert.Equal({"0.75", "0.88", "1.00"}, gr20)
+            ' BT20 is in blSty.txt: pitch 0.1375 m, 7 folds.
+            Assert.Equal(137.5!, sf20)
+            Assert.Equal(7, nf20)
             Assert.Equal({"0.75", "0.88", "1.00"}, gr85)
             Assert.Equal(95.0!, jk85)
             Assert.Equal(0.1!, gk85)
             Assert.Equal(1, geom)
             Assert.Equal("BT85 S320", identGeom)
-            Assert.Equal({"BT135 S350"}, bl350)
-            Assert.Equal({"0.88", "1.00"}, gr135)
-            ' The report reads the shear table of the chosen sheet from BazaN by the same position.
-            Assert.Equal("BT135V", bazaN135)
-            Assert.True(File.Exists(Okna.Plik("BazaN\BT135V.dan")))
+            Assert.Equal(14, bl350.Length)
+            Assert.Equal("BT25 S350", bl350(0))
+            Assert.Equal({"0.75", "0.88", "1.00"}, gr350)
+            ' The remembered eleventh place gives BT100 S350, whose shear table the report reads from
+            ' BazaN by the same position.
+            Assert.Equal("BT100_350V", bazaN350)
+            Assert.True(File.Exists(Okna.Plik("BazaN\BT100_350V.dan")))
         End Using
     End Sub
 
@@ -113,17 +116,17 @@ Public Class DaneIITests
     Public Sub Blacha_spoza_blSty_pyta_BP7_Podz_i_bierze_jej_wartosci_a_Wroc_lub_ujemna_podzialka_rezygnuje()
         Using o As New Okna()
             Dim sty = Okna.Plik("Baza\blSty.txt")
-            File.WriteAllLines(sty, File.ReadAllLines(sty).Where(Function(l) Not l.StartsWith("BT85,")).ToArray())
+            File.WriteAllLines(sty, File.ReadAllLines(sty).Where(Function(l) Not l.StartsWith("BT25,")).ToArray())
             Dim wita = o.Start()
             Dim po, hb, sf, jn As Single, nf = 0, grub As String() = {}, wysWidac = False
-            Dim poWroc, poUjemna, sf55 As Single, nfWroc = 0
+            Dim poWroc, poUjemna, sf20 As Single, nfWroc = 0
             o.Gdy(Of BP7_Danebc)(Sub(f) f.btnDalej.PerformClick())
             o.Gdy(Of BP7_Wybblachy)(Sub(f)
                                         f.cmbBlachy.SelectedIndex = 1
                                         po = podzia_kop : hb = w_hbl : nf = n_fald : sf = s_fald : jn = j_nf
                                         grub = Pozycje(f.cmbGrubosci)
                                         f.cmbBlachy.SelectedIndex = 0
-                                        sf55 = s_fald
+                                        sf20 = s_fald
                                         f.cmbBlachy.SelectedIndex = 1
                                         poWroc = podzia_kop : nfWroc = n_fald
                                         f.cmbBlachy.SelectedIndex = 0
@@ -158,8 +161,8 @@ Public Class DaneIITests
             Assert.Equal(250.0!, sf)
             Assert.Equal(0.25!, jn)
             Assert.Equal({"0.75", "0.88", "1.00"}, grub)
-            ' BT55 stays in blSty.txt and is not asked about.
-            Assert.Equal(187.5!, sf55)
+            ' BT20 stays in blSty.txt and is not asked about.
+            Assert.Equal(137.5!, sf20)
             ' Back, or a negative pitch, leaves a negative pitch: cancelled.
             Assert.True(poWroc < 0)
             Assert.Equal(0, nfWroc)

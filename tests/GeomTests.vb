@@ -417,9 +417,9 @@ Public Class GeomTests
             wita.btnDalej.PerformClick()
             Assert.True(o.Wszystko)
             Assert.Empty(o.Zamkniete)
-            Assert.StartsWith("BT85", pierwsza)
+            Assert.StartsWith("BT25", pierwsza)
             ' The second opening shows the sheet chosen since, with Continue armed again.
-            Assert.StartsWith("BT55", druga)
+            Assert.StartsWith("BT20", druga)
             Assert.True(kont)
         End Using
     End Sub

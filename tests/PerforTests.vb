@@ -83,7 +83,7 @@ Public Class PerforTests
             o.Gdy(Of BP7_Danebc)(Sub(f) f.btnWroc.PerformClick())
             wita.btnDalej.PerformClick()
             Assert.True(o.Wszystko)
-            Assert.Equal({"BT55 S320", "BT85 S320"}, lista3)
+            Assert.Equal({"BT20 S320", "BT150 S320"}, {lista3.First(), lista3.Last()})
         End Using
     End Sub
 

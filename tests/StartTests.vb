@@ -10,11 +10,11 @@ Public Class StartTests
             Assert.Contains("Maj", f.Text)
             Assert.Contains("2025", f.Text)
             Assert.True(Msgtxt.Length > 100)
-            Assert.Equal(3, wsz_bla)
-            Assert.Equal(2, nbl320)
-            Assert.Equal(3, wsz_blaV)
+            Assert.Equal(38, wsz_bla)
+            Assert.Equal(15, nbl320)
+            Assert.Equal(29, wsz_blaV)
             Assert.Equal(2, wsz_blaP)
-            Assert.Equal(5, nSty)
+            Assert.Equal(17, nSty)
         End Using
     End Sub
 End Class

@@ -190,4 +190,45 @@ Public Class TypoweTests
             Assert.True(w.Visible)
         End Using
     End Sub
+
+    ''' <summary>Lapped scheme 3, three spans of 4000 mm, 2.00 / 1.50 kN/m2, BTZ85 S320 1.00 mm
+    ''' (BPZ20): the report takes its resistances from the tables of the sheet at blstl(20), BT85,
+    ''' and its shear table from BazaN by the same position.</summary>
+    <Fact>
+    Public Sub Zakladkowy_schemat_do_raportu_z_nosnosciami_blachy()
+        Using o As New Okna(120)
+            Dim w = StartTypowy(o)
+            Dim t As String = "", plik As String = ""
+            o.Gdy(Of BP7_Dane)(Sub(f)
+                                   f.rbtSchemat3.Checked = True
+                                   f.nudPrzes.Value = 3
+                                   f.txbL.Text = "4000"
+                                   f.txbObcOb.Text = "2.00"
+                                   f.txbObcCh.Text = "1.50"
+                                   f.btnDalej.PerformClick()
+                               End Sub)
+            o.Gdy(Of BP7_Wybblachy)(Sub(f)
+                                        f.cmbBlachy.SelectedIndex = 10
+                                        f.cmbGrubosci.SelectedIndex = 2
+                                        plik = blstl(Nr_plikuS) & " " & blstlV(Nr_plikuV)
+                                        f.btnDalej.PerformClick()
+                                    End Sub)
+            o.Gdy(Of B7_Geom0)(Sub(f) f.btnDalej.PerformClick())
+            o.Gdy(Of BP7_Obciaz)(Sub(f) f.btnDalej.PerformClick())
+            o.Gdy(Of BP7_Wyniki2)(Sub(f)
+                                      t = String.Join("|", File.ReadAllLines(Okna.Plik("BP.wyd"), Text.Encoding.Unicode))
+                                      f.tbExit.PerformClick()
+                                  End Sub)
+            w.btnDalej.PerformClick()
+            Assert.True(o.Wszystko)
+            Assert.Empty(o.Zamkniete)
+            Assert.Equal("BT85 BT85V", plik)
+            Assert.Contains("|BTZ85 S320  t = 1.00 mm|", t)
+            ' Baza\BT85p.dan, 1.00 mm: R_Rd = 104.00 x 500 / 2000, M_Rd = 23.00 x 2.0² / 8 x 1.025;
+            ' BazaN\BT85V.dan: V_Rd 60.00. The statics: end reaction 3.16, span moment 2.49.
+            Assert.Contains("| = 3.16 / 26.00 = 12.1%|", t)
+            Assert.Contains("| = 2.49 / 11.79|", t)
+            Assert.Contains("| = 4.44 / 60.00 = 7.4 %|", t)
+        End Using
+    End Sub
 End Class

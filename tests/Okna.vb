@@ -116,6 +116,9 @@ Public Class Okna
             Return
         End If
         If Kolejka.Count = 0 OrElse otwarte.Count = 0 Then Return
+        ' A closed dialog stays modal until its loop has ended; a window answered before that would
+        ' open its next dialog inside that loop, where ShowDialog refuses it.
+        If Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Modal AndAlso Not f.Visible) Then Return
         ' The newest open window is the one a user would be looking at.
         Dim gora = otwarte.Last()
         Dim t = Typ(gora)

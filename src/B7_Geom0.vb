@@ -972,7 +972,7 @@ ZnowOby:
                         Next
 
                         BP7_Wykres.ShowDialog()
-                        If Perfo = 1 Then BP71_WynikiP.ShowDialog() Else BP7_Wyniki2.ShowDialog()
+                        If Blacha_perfor() Then BP71_WynikiP.ShowDialog() Else BP7_Wyniki2.ShowDialog()
                         ' Tryb_powrotu 5 or a cancelled results dialog closes the form. Otherwise
                         ' CheckBox1 is cleared and the loop shows the load dialog again.
                         If Tryb_powrotu = 5 Or Not Kontynuacja Then
@@ -1057,7 +1057,7 @@ ZnowOby:
                             End If
 
                             BP7_Wykres.ShowDialog()
-                            If Perfo = 1 Then BP71_WynikiP.ShowDialog() Else BP7_Wyniki2.ShowDialog()
+                            If Blacha_perfor() Then BP71_WynikiP.ShowDialog() Else BP7_Wyniki2.ShowDialog()
 
                             ' Closing here ends the fold loop. Control then reaches KoniecBelk,
                             ' which stops the timer and leaves the Do loop.

@@ -457,6 +457,14 @@ asty: 'ze skierowania na poczatku nasze nowe oznaczenie nbl
     End Sub
 
     ''' <summary>
+    ''' True when the sheet comes from the perforated catalogue blstlP and its report is BP71_WynikiP:
+    ''' Perfo = 1, but for the typical task's lapped schemes 3 and 4, whose sheets are the full
+    ''' sheets' BPZ tables.
+    ''' </summary>
+    Public Function Blacha_perfor() As Boolean
+        Return Perfo = 1 And (Ister_wyb = 1 Or (Kod_przes <> 3 And Kod_przes <> 4))
+    End Function
+    ''' <summary>
     ''' Appends the non-empty fields of Baza\&lt;blname&gt;.txt to blstl starting after wsz_bla.
     ''' wsz_bla is not reset, so several catalogues can be stacked in one array. i_bla counts only
     ''' this file. Example: wsz_bla 12 and a file with 5 names fill entries 13 to 17 and leave

@@ -15,7 +15,7 @@ Public Class BP7_Wybblachy
     Dim Idol, Igor As UInteger
     ''' <summary>
     ''' The catalogue the list and Pokaz_t read: the module's blstl, or the perforated blstlP when
-    ''' Load finds Perfo = 1 in mode 1.
+    ''' Load finds Blacha_perfor.
     ''' </summary>
     Dim blstl() As String = BP7_Moddule.blstl
     Sub Pokaz_t()
@@ -26,7 +26,8 @@ Public Class BP7_Wybblachy
         Sciezka = Application.StartupPath & "\Baza\"
         ' Example: with Idol 6 and the second item picked, blstl(7).dan is opened. For Kod_przes 3
         ' or 4 the index is offset by 9, so Idol 1 with the first item opens BPZ10.dan. Nr_plikuS
-        ' keeps the number as text, plain in mode 1 and two-digit in mode 2.
+        ' keeps the number as text, two-digit for the BPZ tables and plain otherwise, as the
+        ' perforated report's Perfor\BPer<Nr_plikuS>.dan takes it.
         Select Case Ister_wyb
             Case 1
                 Nazwarob = blstl(Idol + Wybr_bla_nr - 1) & ".dan"
@@ -36,7 +37,7 @@ Public Class BP7_Wybblachy
                 Select Case Kod_przes
                     Case 0, 1, 2, 5
                         Nazwarob = blstl(Idol + Wybr_bla_nr - 1) & ".dan"
-                        Nr_plikuS = Format(Idol + Wybr_bla_nr - 1, "00")
+                        Nr_plikuS = CStr(Idol + Wybr_bla_nr - 1)
                         NrParam = Idol + Wybr_bla_nr - 1
                     Case 3, 4
                         Nazwarob = "BPZ" & Format((9 + Idol + Wybr_bla_nr - 1), "00") & ".dan"
@@ -267,7 +268,7 @@ endinp2:
             End Select
         End If
         ' Perforated sheets come from blstlP, which holds only the 320 and 350 grades, blP320 first.
-        If Perfo = 1 And Ister_wyb = 1 Then
+        If Blacha_perfor() Then
             blstl = blstlP
             Idol = If(StalWyb = 4, nblP320 + 1, 1)
             Igor = If(StalWyb = 4, nblP320 + nblP350, nblP320)

@@ -256,4 +256,41 @@ Public Class PerforTests
             Assert.Equal({"BP7_Wita"}, Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).Select(Function(f) f.GetType().Name).ToArray())
         End Using
     End Sub
+
+    ''' <summary>Perforowane and Typowy: the typical data (two spans of 2000 mm, 1.00 kN/m2), the
+    ''' perforated sheet list, the prefilled geometry and loads and the statics reach the perforated
+    ''' report with the BPer1 resistances, as on the non-typical path.</summary>
+    <Fact>
+    Public Sub Perforowane_typowe_do_raportu_z_tablic_Perfor()
+        Using o As New Okna(120)
+            Dim wita = StartPerfor(o)
+            wita.rbt3.Checked = True
+            Dim t As String = "", lista As String() = Nothing
+            o.Gdy(Of BP7_Dane)(Sub(f)
+                                   f.rbtSchemat1.Checked = True
+                                   f.txbL.Text = "2000"
+                                   f.txbObcOb.Text = "1.00"
+                                   f.txbObcCh.Text = "1.00"
+                                   f.btnDalej.PerformClick()
+                               End Sub)
+            o.Gdy(Of BP7_Wybblachy)(Sub(f)
+                                        lista = f.cmbBlachy.Items.Cast(Of String).ToArray()
+                                        f.cmbGrubosci.SelectedIndex = 0
+                                        f.btnDalej.PerformClick()
+                                    End Sub)
+            o.Gdy(Of B7_Geom0)(Sub(f) f.btnDalej.PerformClick())
+            o.Gdy(Of BP7_Obciaz)(Sub(f) f.btnDalej.PerformClick())
+            o.Gdy(Of BP71_WynikiP)(Sub(f)
+                                       t = Teksty()
+                                       f.tbExit.PerformClick()
+                                   End Sub)
+            wita.btnDalej.PerformClick()
+            Assert.True(o.Wszystko)
+            Assert.Empty(o.Zamkniete)
+            Assert.Equal({"BTP55=1 S320"}, lista)
+            Assert.Contains("|BTP55=1 S320  t = 0.75 mm|", t)
+            Assert.Equal(2, t.Split({"| = 0.75 / 7.00 = 10.7%|"}, StringSplitOptions.None).Length - 1)
+            Assert.Contains("| = 0.50 / 1.54 = 32.5 %|", t)
+        End Using
+    End Sub
 End Class

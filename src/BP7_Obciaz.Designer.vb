@@ -218,8 +218,7 @@ Partial Class BP7_Obciaz
         '
         'BP7_Obciaz
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(820, 402)
         Me.Controls.Add(Me.lblNaglowek)
         Me.Controls.Add(Me.lstObc)

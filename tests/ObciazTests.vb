@@ -121,7 +121,8 @@ Public Class ObciazTests
                                  End Sub)
             o.Gdy(Of BP7_Obciaz)(Sub(f)
                                      listy.Add(Lista(f))
-                                     przyciski = f.Button1.Visible AndAlso f.RadioButton1.Visible AndAlso f.btnDodaj_obc.Left = 220
+                                     przyciski = f.Button1.Visible AndAlso f.RadioButton1.Visible AndAlso f.btnDodaj_obc.Left = 220 AndAlso
+                                         f.Controls.Cast(Of Control)().All(Function(c) Not c.Visible OrElse f.ClientRectangle.Contains(c.Bounds))
                                      f.Button1.PerformClick()
                                  End Sub)
             ' A position beyond the 6000 mm beam brings DBM_Dl14 and the box gets the load's own

@@ -8,7 +8,8 @@
 ' page image, 3.75 px per mm (the report's 180 mm make 675 px, the width of the results window's
 ' picture), as tall as the report, and saves it as PNG bytes in the folder of W_KK.txt, which
 ' the callers write beside the program (their Windows path, "...\W98_prt.exe", gives Mono no
-' folder of this program to go by):
+' folder of this program to go by), in 32-bit ARGB (under Mono a 24-bit picture at least as
+' wide as the window's PictureBox and taller than it stays blank there):
 '   -20  $a2.emf                      (the preview that the results window loads)
 '    -2  $a1.emf                      (the joint reports' preview)
 '    -1  W98_prt_druk.png             (print on the default printer: the printed page)
@@ -82,7 +83,7 @@ Module W98_prt
                 If y + 15 > maxY Then maxY = y + 15
             End If
         Next
-        Dim bmp As New Bitmap(CInt(Szer * Skala), CInt(maxY * Skala), PixelFormat.Format24bppRgb)
+        Dim bmp As New Bitmap(CInt(Szer * Skala), CInt(maxY * Skala), PixelFormat.Format32bppArgb)
         Using g = Graphics.FromImage(bmp), pioro As New Pen(Color.Black, 1)
             g.Clear(Color.White)
             g.TextRenderingHint = Text.TextRenderingHint.AntiAlias

@@ -73,6 +73,17 @@ Public Class StykiTests
         Return Sub() If File.Exists(Okna.Plik("W98_prt.exe")) Then o.Gdy(Of R)(Sub(f) f.Close())
     End Function
 
+    ''' <summary>The dark pixels of the upper left quarter of the control as the screen shows it,
+    ''' once the window's messages have run for half a second to bring it up.</summary>
+    Private Shared Function Ciemne(c As Control) As Integer
+        Dim k = DateTime.Now.AddSeconds(0.5)
+        Do While DateTime.Now < k : Application.DoEvents() : Threading.Thread.Sleep(20) : Loop
+        Using b As New Drawing.Bitmap(c.Width \ 2, c.Height \ 2), g = Drawing.Graphics.FromImage(b)
+            g.CopyFromScreen(c.PointToScreen(Drawing.Point.Empty), Drawing.Point.Empty, b.Size)
+            Return Enumerable.Range(0, b.Width * b.Height).Count(Function(i) b.GetPixel(i Mod b.Width, i \ b.Width).R < 128)
+        End Using
+    End Function
+
     ''' <summary>The report form opens when W98_prt.exe draws its picture; without it the only
     ''' failure allowed is that one, after BP.wyd was written.</summary>
     Private Shared Sub RaportOtwarty(blad As Exception)
@@ -155,14 +166,21 @@ Public Class StykiTests
         Using o As New Okna()
             o.Start()
             Belka(1, 0.75, -8, 16)
-            Dim podpora = "", lista As String() = Nothing
+            Dim podpora = "", lista As String() = Nothing, ekran As New List(Of Integer)
             Dim blad = Uruchom(Of BP7_Uciag2)(o, Sub(f)
                                                     podpora = f.TextBox1.Text
                                                     lista = Pozycje(f.cmbLaczniki)
                                                     f.btnAkcept.PerformClick()
                                                     f.btnDalej.PerformClick()
-                                                End Sub, Zamknij(Of BP7_Wyniki_Uc2)(o))
+                                                End Sub, Sub() o.Gdy(Of BP7_Wyniki_Uc2)(Sub(w)
+                                                                                          ekran.Add(Ciemne(w.PictureBox1))
+                                                                                          w.tbPrint.PerformClick()
+                                                                                          ekran.Add(Ciemne(w.PictureBox1))
+                                                                                          w.Close()
+                                                                                      End Sub))
             RaportOtwarty(blad)
+            ' The window shows the report's page, on opening and after print.
+            Assert.True(ekran.All(Function(n) n > 0), String.Join(",", ekran))
             Assert.Equal("2", podpora)
             Assert.Equal(3, lista.Length)
             Assert.Equal(1.76F, Nos_lacz)

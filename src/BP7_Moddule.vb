@@ -464,6 +464,7 @@ asty: 'ze skierowania na poczatku nasze nowe oznaczenie nbl
     Public Function Blacha_perfor() As Boolean
         Return Perfo = 1 And (Ister_wyb = 1 Or (Kod_przes <> 3 And Kod_przes <> 4))
     End Function
+
     ''' <summary>
     ''' Appends the non-empty fields of Baza\&lt;blname&gt;.txt to blstl starting after wsz_bla.
     ''' wsz_bla is not reset, so several catalogues can be stacked in one array. i_bla counts only

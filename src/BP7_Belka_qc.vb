@@ -110,8 +110,8 @@ Public Class BP7_Belka_qc
         lblObc_nr.Text = nobc & Format(Nr_obc_edy, "")
         TextBox1.Text = Format(q1c(Nr_obc_edy), "###0.00")
         TextBox2.Text = Format(q2c(Nr_obc_edy), "###0.00")
-        TextBox3.Text = Format(x1q(Nr_obc_edy), "#####0")
-        TextBox4.Text = Format(x2q(Nr_obc_edy), "#####0")
+        TextBox3.Text = Format(x1q(Nr_obc_edy), "")
+        TextBox4.Text = Format(x2q(Nr_obc_edy), "")
         TextBox5.Text = Format(Wspqc(Nr_obc_edy), "##.00")
         Label9.Text = Format(q1o(Nr_obc_edy), "###0.00")
         Label10.Text = Format(q2o(Nr_obc_edy), "###0.00")
@@ -183,7 +183,7 @@ Public Class BP7_Belka_qc
           Exit Sub
         End If
         x2q(Nr_obc) = CzytajSng(TextBox4.Text)
-        If x1q(2) < 0 Or x2q(Nr_obc) > TotalL1 Then
+        If x2q(Nr_obc) < 0 Or x2q(Nr_obc) > TotalL1 Then
           MessageBox.Show(Mess4, Mess1, MessageBoxButtons.OK,
                       MessageBoxIcon.Error)
           Exit Sub
@@ -249,7 +249,7 @@ Public Class BP7_Belka_qc
           Exit Sub
         End If
         x2q(Nr_obc_edy) = CzytajSng(TextBox4.Text)
-        If x1q(2) < 0 Or x2q(Nr_obc_edy) > TotalL1 Then
+        If x2q(Nr_obc_edy) < 0 Or x2q(Nr_obc_edy) > TotalL1 Then
           MessageBox.Show(Mess4, Mess1, MessageBoxButtons.OK,
                       MessageBoxIcon.Error)
           Exit Sub

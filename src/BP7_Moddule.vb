@@ -345,7 +345,7 @@ Module BP7_Moddule
             Case 4
                 przes = 0.0012
         End Select
-        If przes * LKK > 14 Then Kontynuacja = False
+        If CDec(przes) * LKK > 14 Then Kontynuacja = False
     End Sub
     Public Sub Wykladnik(ByVal Litera As String)
         Kan.WriteLine("3,,@-1.0,1,1.37,2.6,1.,0.,0,0,0,400,5")

@@ -74,8 +74,8 @@ Public Class BP7_PodpSkPr
                 l_sb = CzytajSng(TextBox1.Text) 'Obliczeniowa szerokość sztywnego podparcia
 
         End Select
-        ' The 40 mm floor applies to the value read here; l_bl_obl reads l_end again from txbLend.
-        If l_end < 40 Then l_end = 40 ' Minimalna długość swobodnego końca wynosi 40mm 
+        ' The 40 mm floor is also written to txbLend, which l_bl_obl reads l_end again from.
+        If l_end < 40 Then l_end = 40 : txbLend.Text = NaszFor(l_end, "0.0") ' Minimalna długość swobodnego końca wynosi 40mm 
         ' The timer is stopped and zegare cleared before the final calculation, so no tick can
         ' overwrite l_sb from TextBox1 afterwards.
         Timer1.Stop()
@@ -322,13 +322,14 @@ Public Class BP7_PodpSkPr
     End Sub
 
     ''' <summary>
-    ''' Maps the first four characters of Ident to rlok and po. The keys therefore include a
+    ''' Maps the first four characters of Ident (five for T135P) to rlok and po. The keys therefore include a
     ''' trailing space, as in "T40 ". po is zeroed first, so an unmatched code leaves it at 0 and
     ''' takes rlok = 5 × IdentGr after showing a message.
     ''' </summary>
     Private Sub Promien(ByRef rlok, ByRef po)
 
         Dim IdentGruP As String = Mid(Ident, 1, 4)
+        If Mid(Ident, 1, 5) = "T135P" Then IdentGruP = "T135P"
         po = 0
         Select Case IdentGruP
             Case "T40 "
@@ -556,6 +557,7 @@ Public Class BP7_PodpSkPr
     Private Sub textbox3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox3.TextChanged
         Dim EX As Single
         Dim sNew, sOld As String
+        If podpar = 4 Then Exit Sub
         sOld = TextBox1.Text
         sNew = TextBox3.Text
         TextBox1.Text = TextBox3.Text

@@ -99,11 +99,13 @@ Public Class BP7_Pytanie2
             MessageBox.Show(Komunikat1, Komunikat2, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Kontynuacja = False
         Else
-            Nr_prze_edy = txbNumer.Text
+            Dim Nr_wpisany As Integer
+            If Not Integer.TryParse(txbNumer.Text, Nr_wpisany) Then Nr_wpisany = 0
+            Nr_prze_edy = Nr_wpisany
             ' Accepted span numbers run from 1 to Ile_L, and the span's two ends are read as
-            ' supports Nr_prze_edy and Nr_prze_edy + 1. Zero or a number above Ile_L warns and
+            ' supports Nr_prze_edy and Nr_prze_edy + 1. A number below 1 or above Ile_L warns and
             ' keeps the dialog open.
-            If Nr_prze_edy = 0 Or Nr_prze_edy > Ile_L Then
+            If Nr_prze_edy < 1 Or Nr_prze_edy > Ile_L Then
                 MessageBox.Show(Komunikat4, Komunikat2, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Else
                 ' A span whose left or right support has type 3 is rejected with the same

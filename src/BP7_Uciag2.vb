@@ -452,6 +452,9 @@ Public Class BP7_Uciag2
                         ' shown, with u8 when the right sheet is thicker and u9 otherwise. For
                         ' example, t3L 1.0 with t3P 1.25 gives u8.
                         If robS = "" Then
+                            PrzypadUci2 = 8
+                            t_do_lacz = Math.Min(t_do_lacz, t3P)
+                            t_do_lacz = Math.Min(t_do_lacz, t3L)
                             lblt3.Text = Format(t3L, "#0.00") & " mm"
                             td(3) = t3L
                             Label10.Visible = True
@@ -527,14 +530,14 @@ Public Class BP7_Uciag2
 
                         End If
 
-                    ' Group 3 (left type 2, right type 3): t_do_lacz is set to the right extra
-                    ' sheet alone, replacing the minimum computed so far.
+                    ' Group 3 (left type 2, right type 3): the right extra sheet can lower
+                    ' t_do_lacz.
                     Case 3
                         PrzypadUci2 = 5
                         robS = "u4"
                         lblt3.Text = Format(t3P, "#0.00") & " mm"
                         td(3) = t3P
-                        t_do_lacz = t3P
+                        t_do_lacz = Math.Min(t_do_lacz, t3P)
                         lblt3.Visible = True
                         Label10.Visible = True
                         Label11.Visible = True
@@ -551,7 +554,7 @@ Public Class BP7_Uciag2
                         lblt4.Visible = False
                         Label12.Visible = False
                         Label13.Visible = False
-                        t_do_lacz = t3L
+                        t_do_lacz = Math.Min(t_do_lacz, t3L)
                         lblt3.Visible = True
                         Label10.Visible = True
                         Label11.Visible = True
@@ -656,6 +659,7 @@ Public Class BP7_Uciag2
         Dim tpls, trz(16) As Single, tpl(16) As Single
         Dim msg_blad As String
         Dim JestLacznikI As Boolean
+        Dim t_do_lacz_zap As Single = t_do_lacz
         Select Case Jezyk
             Case 0
                 msg_blad = "Liczba wkrętów > 4 !"
@@ -894,6 +898,7 @@ Public Class BP7_Uciag2
         ' A count above 4 is refused and the form stays open. Otherwise the support number is
         ' stored, the results form is shown modally, and this form closes after it returns.
         If Ile_wkr > 4 Then
+            t_do_lacz = t_do_lacz_zap
             MsgBox(msg_blad, MsgBoxStyle.Critical, UwagaS)
         Else
             Nr_podp_Uc = AktPU
@@ -904,21 +909,25 @@ Public Class BP7_Uciag2
     End Sub
     ''' <summary>
     ''' Runs Zmiana_podpU on every numeric edit, so typing a number of several digits validates each
-    ''' intermediate value too. Non-numeric or empty text is skipped before the Integer conversion.
+    ''' intermediate value too. Non-numeric or empty text only disables btnDalej, before the Integer
+    ''' conversion.
     ''' </summary>
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
 
-        If Not IsNumeric(TextBox1.Text) Then Exit Sub
+        If Not IsNumeric(TextBox1.Text) Then
+            btnDalej.Enabled = False
+            Exit Sub
+        End If
         AktPU = TextBox1.Text
         Zmiana_podpU()
 
     End Sub
     ''' <summary>
-    ''' Confirms the support and unlocks btnDalej and the connector list. Empty text only shows
-    ''' TextS and clears Kontynuacja.
+    ''' Confirms the support and unlocks btnDalej and the connector list. Empty or non-numeric text
+    ''' only shows TextS and clears Kontynuacja.
     ''' </summary>
     Private Sub btnAkcept_Click(sender As System.Object, e As System.EventArgs) Handles btnAkcept.Click
-        If TextBox1.Text = "" Then
+        If Not IsNumeric(TextBox1.Text) Then
             MsgBox(TextS, MsgBoxStyle.Critical, TextS1)
             Kontynuacja = False
         Else
@@ -963,12 +972,15 @@ Public Class BP7_Uciag2
         width = PictureBox1.Width
         height = PictureBox1.Height
         'Tworzy obszar rysowania.
+        If m_objObszarRysowania IsNot Nothing Then m_objObszarRysowania.Dispose()
         m_objObszarRysowania = New System.Drawing.Bitmap(width, height, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
         Dim wielookl As Boolean
         Dim ne As Integer = 6
         Dim ska As Single
         Dim szer(4) As Single
 
+        If objCzcionka IsNot Nothing Then objCzcionka.Dispose()
+        If objCzcionkam IsNot Nothing Then objCzcionkam.Dispose()
         objCzcionka = New System.Drawing.Font("Times New Roman", 18, FontStyle.Bold)
         objCzcionkam = New System.Drawing.Font("Times New Roman", 14, FontStyle.Bold)
 
@@ -1000,6 +1012,7 @@ Public Class BP7_Uciag2
 
         objGrafika.DrawRectangle(Pens.Orange, rectGranice)
 
+        objGrafika.Dispose()
         objGrafika = System.Drawing.Graphics.FromImage(m_objObszarRysowania)
 
         zn = Application.StartupPath

@@ -407,23 +407,21 @@ Public Class BP7_Uciag3
                         t_do_lacz = Min(t_do_lacz, t3P)
                     End If
                 End If
-            ' Left type 2 with right type 3 is case 5, drawn as u4, and t_do_lacz is taken as t3P
-            ' alone.
+            ' Left type 2 with right type 3 is case 5, drawn as u4, and t3P can lower t_do_lacz.
             Case 3
                 PrzypadUci2 = 5
                 robS = "u4"
                 lblt3.Text = Format(t3P, "#0.00") & " " & "mm" : t(3) = t3P
-                t_do_lacz = t3P
+                t_do_lacz = Min(t_do_lacz, t3P)
                 lblt3.Visible = True : Label10.Visible = True : Label11.Visible = True
                 lblt4.Visible = False : Label12.Visible = False : Label13.Visible = False
-            ' Left type 3 with right type 2 is case 7, drawn as u7, and t_do_lacz is taken as t3L
-            ' alone.
+            ' Left type 3 with right type 2 is case 7, drawn as u7, and t3L can lower t_do_lacz.
             Case 4
                 PrzypadUci2 = 7
                 robS = "u7"
                 lblt3.Text = Format(t3L, "#0.00") & " " & "mm" : t(3) = t3L
                 lblt4.Visible = False : Label12.Visible = False : Label13.Visible = False
-                t_do_lacz = t3L
+                t_do_lacz = Min(t_do_lacz, t3L)
                 lblt3.Visible = True : Label10.Visible = True : Label11.Visible = True
                 lblt4.Visible = False : Label12.Visible = False : Label13.Visible = False
         End Select
@@ -504,6 +502,7 @@ Public Class BP7_Uciag3
     ''' </summary>
     Private Sub btnDalej_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDalej.Click
         Dim i1, n1, n2, n3, n5, n6 As Integer
+        Dim t_najm As Single = t_do_lacz
         Dim sinfi As Single
         Dim Lacztxt As String
         Dim nostal(16) As Single
@@ -699,6 +698,7 @@ Public Class BP7_Uciag3
             ' Nos_lacz holds after BP7_LaczniU.
             Case Else
         End Select
+        t_do_lacz = t_najm
         ' The lever arm starts at Zlok - 60. Muc is the absolute value in column 5 of MG_SW at row
         ' PW(AktPU). Quc is the larger absolute value of column 4 in the row before and column 3
         ' in that row.
@@ -735,21 +735,24 @@ Public Class BP7_Uciag3
     End Sub
 
     ''' <summary>
-    ''' Non-numeric text, such as an empty box while typing, is ignored; every numeric change reruns
-    ''' the whole support update.
+    ''' Non-numeric text, such as an empty box while typing, only disables the next step; every
+    ''' numeric change reruns the whole support update.
     ''' </summary>
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
-        If Not IsNumeric(TextBox1.Text) Then Exit Sub
+        If Not IsNumeric(TextBox1.Text) Then
+            btnDalej.Enabled = False
+            Exit Sub
+        End If
         AktPU = CInt(TextBox1.Text)
         Zmiana_podpU()
     End Sub
 
     ''' <summary>
-    ''' Confirms the support and unlocks the connector list and the next step; an empty box is
-    ''' rejected with the support message.
+    ''' Confirms the support and unlocks the connector list and the next step; a non-numeric entry
+    ''' is rejected with the support message.
     ''' </summary>
     Private Sub btnAkcept_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAkcept.Click
-        If TextBox1.Text = "" Then
+        If Not IsNumeric(TextBox1.Text) Then
             MsgBox(TextS, MsgBoxStyle.Critical, TextS1)
             Kontynuacja = False
             Exit Sub
@@ -795,8 +798,11 @@ Public Class BP7_Uciag3
         szer = PictureBox1.Width
         katdo = PictureBox1.Height
 
+        If m_objObszarRysowania IsNot Nothing Then m_objObszarRysowania.Dispose()
         m_objObszarRysowania = New Bitmap(szer, katdo, Imaging.PixelFormat.Format32bppArgb)
 
+        If objCzcionka IsNot Nothing Then objCzcionka.Dispose()
+        If objCzcionkam IsNot Nothing Then objCzcionkam.Dispose()
         objCzcionka = New System.Drawing.Font("Times New Roman", 18, System.Drawing.FontStyle.Bold)
         objCzcionkam = New System.Drawing.Font("Times New Roman", 14, System.Drawing.FontStyle.Bold)
         ' The thinnest rank is drawn 4 px wide with a gap of 1.5 units; ranks 3 and 4 get 8 and 10
@@ -808,6 +814,7 @@ Public Class BP7_Uciag3
         rectGranice = New Rectangle(0, 0, m_objObszarRysowania.Width, m_objObszarRysowania.Height)
         rectGranice.Inflate(-2, -2)
         objGrafika.DrawRectangle(Pens.Orange, rectGranice)
+        objGrafika.Dispose()
         objGrafika = Graphics.FromImage(m_objObszarRysowania)
         ex = Application.StartupPath
         Dim skala As Single

@@ -64,7 +64,7 @@ Public Class BP7_UsunZ
         If txbNr_podp_edy.Text = "" Then
             MsgBox(txt1, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, txt2)
             Kontynuacja = False
-        ElseIf Not IsNumeric(txbNr_podp_edy.Text) OrElse CDbl(txbNr_podp_edy.Text) < 0 Then
+        ElseIf Not IsNumeric(txbNr_podp_edy.Text) OrElse CDbl(txbNr_podp_edy.Text) < 0 OrElse Math.Round(CDbl(txbNr_podp_edy.Text)) + If(TypPodp(1) = 3, 1, 0) > TypPodp.GetUpperBound(0) Then
             MsgBox(txt1, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, txt2)
             Kontynuacja = False
         Else

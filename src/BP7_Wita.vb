@@ -490,7 +490,7 @@ Public Class BP7_Wita
     App_prg = App1 & "\Opis\BroszuraBP-1_3.pdf"
 
     Dim programname As Integer
-    programname = Shell("""" + Run_Mgs + """ """ + App_prg + """", AppWinStyle.Hide, True, 0)
+    programname = Shell("""" + Run_Mgs + """ """ + App_prg + """", AppWinStyle.NormalFocus, True, 0)
 
   End Sub
 End Class

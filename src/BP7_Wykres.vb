@@ -37,6 +37,8 @@ Public Class BP7_Wykres
 
         'Wyzerowanie bitmapy
         InicjujObszar()
+        Wykres.Dispose()
+        Wezly.Dispose()
         Wykres = Graphics.FromImage(WykresVirt)
         Wykres.Clear(Color.White)
         Wezly = Graphics.FromImage(WezlyVirt)
@@ -233,8 +235,21 @@ Public Class BP7_Wykres
         Wykres.DrawImage(WykresVirt, 10, 65, WykresVirt.Width, WykresVirt.Height)
         'Wezly rysowanie obiektu graphicgs w petli program sie sypie
         Wezly = e.Graphics
-        Wezly.DrawImage(WezlyVirt, 20, 65, WykresVirt.Width, WykresVirt.Height)
+        Wezly.DrawImage(WezlyVirt, 10, 65 + WykresVirt.Height, WezlyVirt.Width, WezlyVirt.Height)
 
+    End Sub
+
+    Private Sub BP7_Wykres_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        Pisak1.Dispose()
+        Pisak2.Dispose()
+        Pisak3.Dispose()
+        Pisak4.Dispose()
+        Pisak5.Dispose()
+        pisak6.Dispose()
+        Cyfry.Dispose()
+        WykresVirt.Dispose()
+        WezlyVirt.Dispose()
+        SilyVirt.Dispose()
     End Sub
 
 End Class

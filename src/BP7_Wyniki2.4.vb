@@ -158,8 +158,8 @@ Partial Public Class BP7_Wyniki2
             End Select
 
         End If
-        ' Doubles the base reaction R_Rd, not R_Rdw.
-        R2_Rdw = 2 * R_Rd
+        ' Doubles the added reaction R_Rdw.
+        R2_Rdw = 2 * R_Rdw
         RB_Rdw = R_Rdw * 2 * (0.5 + Math.Sqrt(0.02 * b / tt(Nr_twzm))) / (0.5 + Math.Sqrt(0.2 / tt(Nr_twzm)))
         ' The bending capacity Mp_Rdw comes from the opposite-sign file, and M_Rdw below from the
         ' same-sign file.

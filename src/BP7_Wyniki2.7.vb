@@ -118,7 +118,7 @@ Partial Public Class BP7_Wyniki2
             ' one exists.
             If Int(L_UGIm_a) < 100000! Then
                 kan.WriteLine("3,5.0," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-                kan.WriteLine(Msgtxt(53) + "   L/" & Int(L_UGIm_a + 0.5) & "  (" + Msgtxt(76) + ")")
+                kan.WriteLine(Msgtxt(53) + "   L/ -" & Int(L_UGIm_a + 0.5) & "  (" + Msgtxt(76) + ")")
             End If
             Akty = Akty + 4.3
         End If

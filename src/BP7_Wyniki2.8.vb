@@ -10,6 +10,7 @@ Partial Public Class BP7_Wyniki2
         ' Msc(1) is the resistance for positive Mi and Msc(2) for negative Mi. p1 remembers the
         ' position of the previous point in mm.
         Dim Msc(2) As Single, s1, p1, Sc1, Mt, Mi As Single
+        Dim MscS(2) As Single, R1S, V1S As Single
         Dim k, r, gg, qq As Integer
         Dim BylSc As Boolean
         Dim i, i1 As Integer
@@ -137,7 +138,7 @@ Partial Public Class BP7_Wyniki2
                     Else
                         Select Case TypPrzes(j)
                             Case 1 : WartosciRd() : Msc(2) = Mp_Rd : Msc(1) = M_Rd : V1 = VRd(Wybr_t_nr)
-                            Case 2 : WartosciWz(Nr_plus(j)) : Msc(2) = Mp_Rdw : Msc(1) = M_Rdw : V1 = VRd(Nr_plus(j))
+                            Case 2 : WartosciWz(Nr_plus(j)) : Msc(2) = Mp_Rdw : Msc(1) = M_Rdw : R_Rd = R_Rdw : V1 = VRd(Nr_plus(j))
                             Case 3 : WartosciWz(Nr_doda(j)) : Msc(1) = M_Rd + M_Rdw : Msc(2) = Mp_Rd + Mp_Rdw : R_Rd += R_Rdw : V1 = VRd(Wybr_t_nr) + VRd(Nr_doda(j))
                             Case 5 : WartosciWz(Nr_plus(j)) : Msc(1) = M_Rdw : Msc(2) = Mp_Rdw : s1 = R_Rd + R_Rdw
                                 WartosciWz(Nr_doda(j)) : Msc(1) += M_Rdw : Msc(2) += Mp_Rdw : R_Rd = s1 + R_Rdw : V1 = VRd(Nr_plus(j)) + VRd(Nr_doda(j))
@@ -174,52 +175,58 @@ Partial Public Class BP7_Wyniki2
                         ' Same duplicate tracking as in the full report.
                         p1 = Sc1
                     Next r
+                    If i1 = i Then MscS(1) = Msc(1) : MscS(2) = Msc(2) : R1S = R1 : V1S = V1
                 End If
             Next i
             ' The governing ratio is merged into MaksWyk rather than replacing it.
             MaksWyk = Math.Max(MaksWyk, MaksWyk_S)
-            kan.WriteLine("3,6.," & NaszFor(Akty, "##0.0") & ",1,1.8,3.4,1.,0.,0,0,0,400,5")
-            kan.WriteLine(Msgtxt(72)) 'SIŁY SKUPIONE
-            ' The governing point is read again through member i1 and index qq, and the same
-            ' blocks as the full report are written for it.
-            Sc1 = pretS_X(Math.Abs(jj_f), qq, i1) * 1000
-            Mt = pretS_S(Math.Abs(jj_f), qq, i1) : Mi = pretS_M(Math.Abs(jj_f), qq, i1)
-            Akty += 4.5
-            If Math.Abs(Mi) > 0.001 Then
-                ' Here the layout values used for languages other than 1 and 2 are written
-                ' whatever Jezyk is.
-                kan.WriteLine("3,6.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-                kan.WriteLine(Msgtxt(73) + " " + Msgtxt(74) + "  x=" + Format(Sc1, "0") + "mm  |M")
-                IndexL("Ed") : kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5") : kan.WriteLine("| / M") : IndexL("Rd") : kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-                If Mi > 0 Then kan.WriteLine(" = " & Format(Mi, "##0.00") & " / " & Format(Msc(1), "###0.00") & " = " & Format(Math.Abs(100 * Math.Abs(Mi) / Msc(1)), "#0.0") & "%") Else kan.WriteLine(" = " & Format(Mi, "##0.00") & " / " & Format(Msc(2), "###0.00") & " = " & Format(Math.Abs(100 * Math.Abs(Mi) / Msc(2)), "#0.0") & "%")
-                kan.WriteLine("3,@6.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-            Else
-                kan.WriteLine("3,6.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-                kan.WriteLine(Msgtxt(73) + " " + Msgtxt(74) + "  x=" + Format(Sc1, "0") + "mm")
-                kan.WriteLine("3,@6.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-            End If
-            kan.WriteLine("F") : IndexL("Ed") : kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-            kan.WriteLine(" / R") : IndexL("Rd") : kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-            kan.WriteLine(" = " & Format(Mt, "##0.00") & " / " & Format(R1, "###0.00") & " = " & Format(Math.Abs(100 * Math.Abs(Mt) / R1), "#0.0") & "%")
-            If Math.Abs(Mi) > 0.001 Then
+            If qq > 0 Then
+                Msc(1) = MscS(1) : Msc(2) = MscS(2) : R1 = R1S : V1 = V1S
+                kan.WriteLine("3,6.," & NaszFor(Akty, "##0.0") & ",1,1.8,3.4,1.,0.,0,0,0,400,5")
+                kan.WriteLine(Msgtxt(72)) 'SIŁY SKUPIONE
+                ' The governing point is read again through member i1 and index qq, and the same
+                ' blocks as the full report are written for it.
+                Sc1 = pretS_X(Math.Abs(jj_f), qq, i1) * 1000
+                Mt = pretS_S(Math.Abs(jj_f), qq, i1) : Mi = pretS_M(Math.Abs(jj_f), qq, i1)
                 Akty += 4.5
-                kan.WriteLine("3,16.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-                kan.WriteLine("( |M") : IndexL("Ed") : kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-                kan.WriteLine("| / M") : IndexL("Rd") : kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-                kan.WriteLine(" + F") : IndexL("Ed") : kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                If Math.Abs(Mi) > 0.001 Then
+                    ' Here the layout values used for languages other than 1 and 2 are written
+                    ' whatever Jezyk is.
+                    kan.WriteLine("3,6.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                    kan.WriteLine(Msgtxt(73) + " " + Msgtxt(74) + "  x=" + Format(Sc1, "0") + "mm  |M")
+                    IndexL("Ed") : kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5") : kan.WriteLine("| / M") : IndexL("Rd") : kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                    If Mi > 0 Then kan.WriteLine(" = " & Format(Mi, "##0.00") & " / " & Format(Msc(1), "###0.00") & " = " & Format(Math.Abs(100 * Math.Abs(Mi) / Msc(1)), "#0.0") & "%") Else kan.WriteLine(" = " & Format(Mi, "##0.00") & " / " & Format(Msc(2), "###0.00") & " = " & Format(Math.Abs(100 * Math.Abs(Mi) / Msc(2)), "#0.0") & "%")
+                    kan.WriteLine("3,@6.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                Else
+                    kan.WriteLine("3,6.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                    kan.WriteLine(Msgtxt(73) + " " + Msgtxt(74) + "  x=" + Format(Sc1, "0") + "mm")
+                    kan.WriteLine("3,@6.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                End If
+                kan.WriteLine("F") : IndexL("Ed") : kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
                 kan.WriteLine(" / R") : IndexL("Rd") : kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-                kan.WriteLine(" ) / 1.25")
-                ' Combined percentage, computed as in the full report: (|Mi|/Msc + |Mt|/R1) /
-                ' 1.25.
-                If Mi > 0 Then kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5") : kan.WriteLine(" = " & Format((Math.Abs(100 * Mi) / Msc(1) + Math.Abs(100 * Mt) / R1) / 1.25, "#0.0") & "%") Else kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5") : kan.WriteLine(" = " & Format((Math.Abs(100 * Mi) / Msc(2) + Math.Abs(100 * Mt) / R1) / 1.25, "#0.0") & "%")
+                kan.WriteLine(" = " & Format(Mt, "##0.00") & " / " & Format(R1, "###0.00") & " = " & Format(Math.Abs(100 * Math.Abs(Mt) / R1), "#0.0") & "%")
+                If Math.Abs(Mi) > 0.001 Then
+                    Akty += 4.5
+                    kan.WriteLine("3,16.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                    kan.WriteLine("( |M") : IndexL("Ed") : kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                    kan.WriteLine("| / M") : IndexL("Rd") : kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                    kan.WriteLine(" + F") : IndexL("Ed") : kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                    kan.WriteLine(" / R") : IndexL("Rd") : kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                    kan.WriteLine(" ) / 1.25")
+                    ' Combined percentage, computed as in the full report: (|Mi|/Msc + |Mt|/R1) /
+                    ' 1.25.
+                    If Mi > 0 Then kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5") : kan.WriteLine(" = " & Format((Math.Abs(100 * Mi) / Msc(1) + Math.Abs(100 * Mt) / R1) / 1.25, "#0.0") & "%") Else kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5") : kan.WriteLine(" = " & Format((Math.Abs(100 * Mi) / Msc(2) + Math.Abs(100 * Mt) / R1) / 1.25, "#0.0") & "%")
+                End If
+                If Mt > 0 Then
+                    Akty += 4.5
+                    kan.WriteLine("3,16.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                    kan.WriteLine(" V") : IndexL("Ed") : kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                    kan.WriteLine(" / ( 0.5*V") : IndexL("Rd") : kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                    ' The shear ratio is |Mt| over half of V1, printed with a space before the percent
+                    ' sign as in the full report.
+                    kan.WriteLine(" ) = " & Format(Math.Abs(Mt), "##0.00") & " / " & Format(0.5 * V1, "###0.00") & " = " & Format(Math.Abs(100 * Mt) / (0.5 * V1), "#0.0") & " %")
+                End If
             End If
-            Akty += 4.5
-            kan.WriteLine("3,16.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-            kan.WriteLine(" V") : IndexL("Ed") : kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-            kan.WriteLine(" / ( 0.5*V") : IndexL("Rd") : kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-            ' The shear ratio is |Mt| over half of V1, printed with a space before the percent
-            ' sign as in the full report.
-            kan.WriteLine(" ) = " & Format(Math.Abs(Mt), "##0.00") & " / " & Format(0.5 * V1, "###0.00") & " = " & Format(Math.Abs(100 * Mt) / (0.5 * V1), "#0.0") & " %")
             ' Same closing gap as in the full report.
             Akty += 4.3
         End If 'skupione

@@ -315,9 +315,9 @@ Partial Public Class BP7_Wyniki2
                                 a1 = a1 + Jk(Nr_doda(b))
                             End If
                         End If
-                        ' When Jstat(i-1) is not above Jstat(b), the left span's TypPrzes (b-1)
+                        ' When a1 is not above a2, the left span's TypPrzes (b-1)
                         ' selects the branch; otherwise the right span's TypPrzes (b) selects it.
-                        If Jstat(i - 1) <= Jstat(b) Then
+                        If a1 <= a2 Then
                             Select Case TypPrzes(b - 1)
                                 Case 1
                                     ' If span b's TypSzcze is 0 or 20, only the base values are
@@ -356,7 +356,7 @@ Partial Public Class BP7_Wyniki2
                                 Case 3
                                     ' TypSzcze of both spans picks which Nr_doda values, if any,
                                     ' are added. If neither span takes the add-on path, plain
-                                    ' RB_Rd and Mp_Rd are used, with M_Rdw added to M2 only.
+                                    ' RB_Rd, Mp_Rd and M_Rd are used.
                                     If TypSzcze(b - 1) = 0 Or TypSzcze(b - 1) = 10 Then
                                         If TypSzcze(b) = 0 Or TypSzcze(b) = 20 Then
                                             R1 = RB_Rd
@@ -366,7 +366,7 @@ Partial Public Class BP7_Wyniki2
                                                 Warunki(1, b)
                                             End If
                                             M1 = Mp_Rd
-                                            M2 = M_Rd + M_Rdw
+                                            M2 = M_Rd
                                             Warunki(20, i)
                                             Warunki2(30, i, b)
                                         Else
@@ -460,7 +460,7 @@ Partial Public Class BP7_Wyniki2
                                             M2 = M_Rdw
                                             Warunki(20, i)
                                             Warunki2(30, i, b)
-                                            WartosciWz(Nr_doda(b))
+                                            WartosciWz(Nr_doda(b - 1))
                                             R1 = R1 + RB_Rdw
                                             M1 = M1 + Mp_Rdw
                                             WartosciWz(Nr_doda(b))
@@ -629,6 +629,7 @@ Partial Public Class BP7_Wyniki2
                                 s5 = M_Rd
                                 V1 = VRd(Wybr_t_nr)
                             Case 2 'Plus
+                                WartosciWz(Nr_plus(b - 1))
                                 NosnoscPPosr(Nr_plus(b - 1), s1)
                                 s3 = Mp_Rdw
                                 s5 = M_Rdw
@@ -655,8 +656,6 @@ Partial Public Class BP7_Wyniki2
                                 NosnoscPPosr(Nr_plus(b - 1), s1)
                                 NosnoscPPosr(Nr_doda(b - 1), s7)
                                 s1 = s1 + s7
-                                s3 = s3 + Mp_Rdw
-                                s5 = s5 + M_Rdw
                                 V1 = VRd(Nr_plus(b - 1)) + VRd(Nr_doda(b - 1))
                         End Select
                         Select Case TypPrzes(b)
@@ -681,15 +680,15 @@ Partial Public Class BP7_Wyniki2
                                 V2 = VRd(Wybr_t_nr) + VRd(Nr_doda(b))
                             Case 5 'PlPy
                                 WartosciWz(Nr_plus(b))
-                                s3 = Mp_Rdw
-                                s5 = M_Rdw
+                                s4 = Mp_Rdw
+                                s6 = M_Rdw
                                 WartosciWz(Nr_doda(b))
 
                                 NosnoscPPosr(Nr_plus(b), s2)
                                 NosnoscPPosr(Nr_doda(b), s7)
                                 s2 = s2 + s7
-                                s4 = Mp_Rdw + Mp_Rd
-                                s6 = M_Rd + M_Rdw
+                                s4 = s4 + Mp_Rdw
+                                s6 = s6 + M_Rdw
                                 V2 = VRd(Nr_plus(b)) + VRd(Nr_doda(b))
                         End Select
                         ' The two sides are added, so s1 = 20 and s2 = 18 give an R1 of 38.
@@ -892,17 +891,16 @@ Partial Public Class BP7_Wyniki2
                         Warunki(1, NRK)
                 End Select
             Case 5
-                ' As at the first support, the Nr_plus share of R_Rdw is kept in R1 and z and its
-                ' R_Rd in R3. Here, though, M1 and M2 are read after the Nr_doda call, so they
-                ' take the values as they stand after that call.
+                ' As at the first support, the Nr_plus share of R_Rdw is kept in R1 and z, its
+                ' R_Rd in R3, and its moments in M1 and M2.
                 WartosciWz(Nr_plus(Ile_L))
 
                 R1 = R_Rdw
                 R3 = R_Rd
                 z = R1
-                WartosciWz(Nr_doda(Ile_L))
                 M1 = Mp_Rdw
                 M2 = M_Rdw
+                WartosciWz(Nr_doda(Ile_L))
                 Select Case TypPodp(Ile_L + 1)
                     Case 1 'rm
                         If Norma = 2010 Then
@@ -929,9 +927,13 @@ Partial Public Class BP7_Wyniki2
                         End If
                         Warunki(1, NRK)
                     Case 2 'zm
-                        ' For zm, R1 still holds only the Nr_plus share when Warunki(1, NRK) runs.
-                        Warunki(3, NR)
+                        ' For zm, both shares are added before the checks run.
+                        R1 = R1 + R_Rdw
                         Warunki(1, NRK)
+                        M1 = M1 + Mp_Rdw
+                        M2 = M2 + M_Rdw
+                        Warunki(2, NRK)
+                        Warunki(3, NR)
                     Case 4 'rm-rm
                         oppo = " "
                         ' rm-rm adds the saved R3, so an R1 of 25 and an R3 of 30 give 55.

@@ -355,7 +355,7 @@ Partial Public Class BP7_Wyniki2
         ' FileMode.Open throws if the renderer did not create $a2.emf, and Load stops here.
         fs = New FileStream(Application.StartupPath & "\$a2.emf", FileMode.Open, FileAccess.Read)
 
-        Picture2.Image = System.Drawing.Image.FromStream(fs)
+        Picture2.Image = System.Drawing.Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath & "\$a2.emf")))
         fs.Close()
 
         ' The control file is rewritten with only the first value changed from -20 to 3, then the

@@ -208,7 +208,7 @@ Public Class BP7_WzmocPr
                         End If
                     End If
 
-                    MessageBox.Show(tresc_komunik_wzm1, "OK", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(tresc_komunik_wzm1, Tytul_komunik, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             Case 3
 
@@ -235,7 +235,7 @@ Public Class BP7_WzmocPr
                             If TypPodp(Nr_prze_edy + 1) = 1 Then TypPodp(Nr_prze_edy + 1) = 6
                     End Select
 
-                    MessageBox.Show(Tresc_komunik_wzm2, "OK", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(Tresc_komunik_wzm2, Tytul_komunik, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 End If
 

@@ -168,12 +168,19 @@ Public Class BP7_Zaklad2
 
     ''' <summary>
     ''' Runs on every keystroke. An empty box is ignored so the user can clear it before typing. Any
-    ''' other text is converted to an Integer, and text that is not a number throws the usual
-    ''' conversion exception.
+    ''' other text is converted to an Integer; text that is not a number or not a valid support index
+    ''' puts the last accepted support back and shows the support message.
     ''' </summary>
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
         If TextBox1.Text = "" Then Exit Sub
-        AktPZ = TextBox1.Text
+        Dim nrPodp As Integer
+        If Not Integer.TryParse(TextBox1.Text, nrPodp) OrElse nrPodp < 1 OrElse nrPodp > UBound(TypPodp) Then
+            TextBox1.Text = Format(AktPZ_old, "0")
+            MsgBox(TextS, MsgBoxStyle.Critical, TextS1)
+            Kontynuacja = False
+            Exit Sub
+        End If
+        AktPZ = nrPodp
         Zmiana_podpZ()
     End Sub
 
@@ -448,14 +455,13 @@ Public Class BP7_Zaklad2
                     End If
                 End If
 
-            ' Group 3: the right added part alone sets t_do_lacz, replacing the minimum taken so
-            ' far rather than narrowing it.
+            ' Group 3: the right added part can lower t_do_lacz.
             Case 3  'płask do samego pręta - ceow do płask
                 PrzypadZak2 = 5
                 robS = "w5"
                 lblt3.Text = Format(t3P, "#0.00") & " mm"
                 Ttoczn(3) = t3P
-                t_do_lacz = t3P
+                t_do_lacz = Min(t_do_lacz, t3P)
                 lblt3.Visible = True
                 Label10.Visible = True
                 Label11.Visible = True
@@ -472,7 +478,7 @@ Public Class BP7_Zaklad2
                 Label12.Visible = False
                 Label13.Visible = False
 
-                t_do_lacz = t3L
+                t_do_lacz = Min(t_do_lacz, t3L)
                 lblt3.Visible = True
                 Label10.Visible = True
                 Label11.Visible = True
@@ -557,6 +563,7 @@ Public Class BP7_Zaklad2
         ' This local Producent is an Integer filled from Laczni2.txt and hides the String field of
         ' the same name.
         Dim Nrprob, Nrkonw2, ito, Producent As Integer
+        Dim t_do_lacz_zap As Single = t_do_lacz
         Dim TextS, Nazwap As String
         Dim K, i, Mbox As Integer
         Dim NosLi(16) As Single
@@ -832,7 +839,7 @@ Public Class BP7_Zaklad2
             ' Cases with added parts look up three capacities: the thinner added part, ignoring a
             ' missing one of zero thickness, into Nos_lacz3, the thicker into Nos_lacz2, and t1A
             ' into Nos_lacz1. Shared t_do_lacz is overwritten here and keeps the thicker added
-            ' part afterwards.
+            ' part afterwards, unless a count above 4 puts it back.
             Case 8, 51, 71
                 A_ram = Zlok - 30
                 t_do_lacz = Math.Min(t3L, t3P)
@@ -903,6 +910,7 @@ Public Class BP7_Zaklad2
         ' More than four screws in either count stops here: nothing is saved and the dialog stays
         ' open for another fastener or overlap.
         If Ile_wkr > 4 Or Ile_wkr2 > 4 Then
+            t_do_lacz = t_do_lacz_zap
             MsgBox(TextS, MsgBoxStyle.Critical, UwagaS)
             Exit Sub
         End If
@@ -1069,11 +1077,14 @@ Public Class BP7_Zaklad2
 
         ImageW = PictureBox1.Width
         ImageH = PictureBox1.Height
+        If m_objObszarRysowania IsNot Nothing Then m_objObszarRysowania.Dispose()
         m_objObszarRysowania = New Bitmap(ImageW, ImageH, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
         Dim Blad As Boolean
         Dim Margines As Integer = 6
         Dim rogiW(4) As Single
 
+        If objCzcionka IsNot Nothing Then objCzcionka.Dispose()
+        If objCzcionkam IsNot Nothing Then objCzcionkam.Dispose()
         objCzcionka = New Font("Times New Roman", 18, FontStyle.Bold)
         objCzcionkam = New Font("Times New Roman", 14, FontStyle.Bold)
         ' Rank-indexed line widths and spacings: sorts gives the thinnest sheet width 4 and
@@ -1091,6 +1102,7 @@ Public Class BP7_Zaklad2
         rectGranice = New Rectangle(0, 0, m_objObszarRysowania.Width, m_objObszarRysowania.Height)
         rectGranice.Inflate(-2, -2)
         objGrafika.DrawRectangle(Pens.Orange, rectGranice)
+        objGrafika.Dispose()
         objGrafika = Graphics.FromImage(m_objObszarRysowania)
         ' Sciegi rysowania - w osobnych plikach  
         Dim filPath As String = Application.StartupPath

@@ -175,6 +175,9 @@ Module BP_StatF
         N3 = NK * 3
 #End Region
 #Region "cnstMAX"
+        ' Q is cleared past N3 too: elimination writes there, and what a run stopped by Blad
+        ' leaves would reach the next run's back substitution.
+        Array.Clear(Q, 0, Q.Length)
         For i = 1 To N3
             For j = 1 To NB
                 A(i, j) = 0
@@ -255,6 +258,7 @@ Module BP_StatF
         ' Blad is set by S5790 when an element has zero length.
         If Blad = True Then
             jj_f = 0
+            If druk Then FileClose(192)
             Exit Sub
         End If
 
@@ -1091,7 +1095,7 @@ LM:
             If GrTyp_W = 1 And k <= N_prz Then
                 Ile_q = Ile_q + 1
                 QP_p(Ile_q) = (lk_sp1 + q_in) * j_nf
-                QP_x(Ile_q) = QP_p(Ile_q) * lk_char * j_nf
+                QP_x(Ile_q) = QP_p(Ile_q) * lk_char
                 QP_n(Ile_q) = QP_p(Ile_q) : QV1(Ile_q) = QP_x(Ile_q) : V1p(Ile_q) = L_poc(k) : V2p(Ile_q) = L_kon(k)
             End If
 
@@ -1253,7 +1257,7 @@ LM:
                                 For Z = 1 To jj
                                     If Num_fald = Pc_Num(1, Z) And xwx = Pc_xod(1, Z) Then
                                         Pc_nf(1, Z) = Pc_nf(1, Z) + Zmx * PP
-                                        Pc_nf(2, Z) = Pc_nf(2, Z) + Zmx_i * PP
+                                        Dodaj_Pc(2, Num_fald, xwx, Zmx_i * PP)
                                         GoTo 10
                                     End If
                                 Next
@@ -1298,7 +1302,7 @@ LM:
                             For Z = 1 To jj
                                 If Num_fald = Pc_Num(1, Z) And xwx = Pc_xod(1, Z) Then
                                     Pc_nf(1, Z) = Pc_nf(1, Z) + Zmx * PP
-                                    Pc_nf(2, Z) = Pc_nf(2, Z) + Zmx_i * PP
+                                    Dodaj_Pc(2, Num_fald, xwx, Zmx_i * PP)
                                     GoTo 20
                                 End If
                             Next
@@ -1385,6 +1389,20 @@ LM:
         Next
 
         FileClose(1)
+    End Sub
+
+    ''' <summary>
+    ''' Adds a share to the strip entry at the same element and offset, or appends a new entry.
+    ''' </summary>
+    Private Sub Dodaj_Pc(ByVal nr As Integer, ByVal el As Integer, ByVal xo As Single, ByVal sila As Double)
+        For Z As Integer = 1 To nPc_nf(nr)
+            If Pc_Num(nr, Z) = el And Pc_xod(nr, Z) = xo Then
+                Pc_nf(nr, Z) = Pc_nf(nr, Z) + sila
+                Exit Sub
+            End If
+        Next
+        nPc_nf(nr) = nPc_nf(nr) + 1
+        Pc_Num(nr, nPc_nf(nr)) = el : Pc_xod(nr, nPc_nf(nr)) = xo : Pc_nf(nr, nPc_nf(nr)) = sila
     End Sub
 
     ''' <summary>

@@ -131,7 +131,7 @@ Public Class DBM_LoadPc
         If i > 0 Then Text_F.Text = "" : Exit Sub
         If Text_F.Text <> "" Then
             n_F = CzytajSng(Text_F.Text)
-            If n_F < 1 Or n_F > n_fald Then Text_F.Text = "" : Exit Sub
+            If n_F < 1 Or n_F > n_fald Then n_F = 0 : cmdOK.Enabled = False : Text_F.Text = "" : Exit Sub
             If n_F = 1 Or n_F = n_fald Then
                 CheckBox1.Enabled = True
                 If falda_skr(n_F) = True Then
@@ -141,6 +141,7 @@ Public Class DBM_LoadPc
                 End If
             Else
                 CheckBox1.Enabled = False
+                CheckBox1.Checked = False
                 skrajna = False
                 falda_skr(n_F) = False
             End If
@@ -321,6 +322,8 @@ k1:
                 Text1_1.Text = NaszFor(Pk * Pg, "0.000")
                 If Text2.Text <> "" And n_F <> 0 Then cmdOK.Enabled = True
             End If
+        Else
+            cmdOK.Enabled = False
         End If
     End Sub
 

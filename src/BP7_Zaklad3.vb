@@ -206,13 +206,20 @@ Public Class BP7_Zaklad3
 
     ''' <summary>
     ''' Empty text is ignored so the user can clear the box while typing. AktPZ_old is saved before
-    ''' AktPZ changes so that a rejected number can be undone. Text that is not a number fails the
-    ''' implicit conversion into AktPZ.
+    ''' AktPZ changes so that a rejected number can be undone. Text that is not a number or not a
+    ''' valid support index puts the last accepted support back and shows the support message.
     ''' </summary>
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
         If TextBox1.Text = "" Then Exit Sub
         AktPZ_old = AktPZ
-        AktPZ = TextBox1.Text
+        Dim nrPodp As Integer
+        If Not Integer.TryParse(TextBox1.Text, nrPodp) OrElse nrPodp < 1 OrElse nrPodp >= UBound(TypPodp) Then
+            TextBox1.Text = Format(AktPZ_old, "0")
+            MsgBox(TextS, MsgBoxStyle.Critical, TextS1)
+            Kontynuacja = False
+            Exit Sub
+        End If
+        AktPZ = nrPodp
         Zmiana_podpZ()
     End Sub
 
@@ -501,8 +508,7 @@ Public Class BP7_Zaklad3
                     End If
                 End If
 
-            ' Left 2 with right 3: t_do_lacz is replaced by t3P alone instead of taking the
-            ' minimum with the main sheets.
+            ' Left 2 with right 3: t3P can lower t_do_lacz.
             Case 3
                 '"t2 select + doublers w s2"
 
@@ -512,7 +518,7 @@ Public Class BP7_Zaklad3
                 lblt3.Text = Format(t3P, "#0.00") & " mm"
                 Nosnosc(3) = t3P
 
-                t_do_lacz = t3P
+                t_do_lacz = System.Math.Min(t_do_lacz, t3P)
 
                 lblt3.Visible = True
                 Label10.Visible = True
@@ -521,8 +527,7 @@ Public Class BP7_Zaklad3
                 Label12.Visible = False
                 Label13.Visible = False
 
-            ' Left 3 with right 2: t_do_lacz is replaced by t3L alone, and only the t3 row is
-            ' shown.
+            ' Left 3 with right 2: t3L can lower t_do_lacz, and only the t3 row is shown.
             Case 4
                 '"t2=varies + doublers w s2"
                 PrzypadZak2 = 7
@@ -534,7 +539,7 @@ Public Class BP7_Zaklad3
                 Label12.Visible = False
                 Label13.Visible = False
 
-                t_do_lacz = t3L
+                t_do_lacz = System.Math.Min(t_do_lacz, t3L)
 
                 lblt3.Visible = True
                 Label10.Visible = True
@@ -617,6 +622,7 @@ Public Class BP7_Zaklad3
         ' The local b, tmin and tmax are integer indices into tminN and wytrz. Inside this method
         ' they hide the class fields tmin and tmax and the shared b.
         Dim b, tmin, tmax As Integer
+        Dim t_do_lacz_zap As Single = t_do_lacz
         Dim jj, kk, j, d, g, temax As Integer
         Dim temins, Npodp As Single
         Dim tminN(16), tmaxN(16), wytrz(16), nos, tminNs, tmaxNs, nos2 As Single
@@ -940,7 +946,8 @@ Public Class BP7_Zaklad3
                 A_ram = Zlok - 30
 
                 ' Takes the thinner doubler, or the one present if the other is below 0.01. This
-                ' overwrites the shared t_do_lacz, which ends up holding the thicker doubler.
+                ' overwrites the shared t_do_lacz, which ends up holding the thicker doubler unless a count
+                ' above 4 puts it back.
                 t_do_lacz = System.Math.Min(t3L, t3P)
                 t_do_lacz = System.Math.Min(t3L, t3P)
                 If t3L < 0.01 Then t_do_lacz = t3P
@@ -1021,6 +1028,7 @@ Public Class BP7_Zaklad3
         ' More than 4 on either count stops here: a message is shown, nothing is saved and the
         ' dialog stays open.
         If Ile_wkr > 4 Or Ile_wkr2 > 4 Then
+            t_do_lacz = t_do_lacz_zap
             Dim result As Integer = MsgBox(StrText, vbCritical, UwagaS)
             Exit Sub
         Else

@@ -131,7 +131,7 @@ Public Class BP71_WynikiP
         ' throws FileNotFoundException.
         Shell(Chr(34) & Application.StartupPath & "\W98_prt.exe" & Chr(34) & "  " & Chr(34) & Application.StartupPath & "\W_KK.txt" & Chr(34), AppWinStyle.Hide, True)
         fs = New IO.FileStream(Application.StartupPath & "\$a2.emf", IO.FileMode.Open, IO.FileAccess.Read)
-        Picture2.Image = Drawing.Image.FromStream(fs)
+        Picture2.Image = Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Application.StartupPath & "\$a2.emf")))
         fs.Close()
 
         ' The control file is rewritten whole, with mode 3, before the second run.
@@ -168,7 +168,7 @@ Public Class BP71_WynikiP
         FileClose(1)
         Shell(Chr(34) & Application.StartupPath & "\W98_prt.exe" & Chr(34) & "  " & Chr(34) & Application.StartupPath & "\W_KK.txt" & Chr(34), AppWinStyle.Hide, True)
         fs = New IO.FileStream(Application.StartupPath & "\$a2.emf", IO.FileMode.Open, IO.FileAccess.Read)
-        Picture2.Image = Drawing.Image.FromStream(fs)
+        Picture2.Image = Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Application.StartupPath & "\$a2.emf")))
         fs.Close()
 
         FileOpen(1, Application.StartupPath & "\W_KK.txt", OpenMode.Output)

@@ -5,8 +5,8 @@ Imports System.Drawing.Printing
 Public Class BP7_Wyniki_Uc2
 
     ''' <summary>
-    ''' Shared by the load and print handlers. Each one opens $a1.emf into it, passes it to
-    ''' Image.FromStream and closes it, so no file stays open between clicks.
+    ''' Shared by the load and print handlers. Each one opens $a1.emf into it and closes it again;
+    ''' the image is made from a copy of the file in memory, so no file stays open between clicks.
     ''' </summary>
     Dim fs As FileStream
 
@@ -47,7 +47,7 @@ Public Class BP7_Wyniki_Uc2
         k = Shell("""" & Application.StartupPath() & "\W98_prt.exe"" " & " """ & Application.StartupPath() & "\W_KK.txt""", AppWinStyle.Hide, True)
         ' If the renderer left no $a1.emf, this open throws FileNotFoundException.
         fs = New FileStream(Application.StartupPath() & "\$a1.emf", FileMode.Open, FileAccess.Read)
-        PictureBox1.Image = Image.FromStream(fs)
+        PictureBox1.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath() & "\$a1.emf")))
         fs.Close()
 
         ' The control file is rewritten with 3 as its first value. That value is the only field
@@ -92,7 +92,7 @@ Public Class BP7_Wyniki_Uc2
         ' After the renderer exits, $a1.emf is read again, so the window shows whatever file that
         ' run left.
         fs = New FileStream(Application.StartupPath() & "\$a1.emf", FileMode.Open, FileAccess.Read)
-        PictureBox1.Image = Image.FromStream(fs)
+        PictureBox1.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath() & "\$a1.emf")))
         fs.Close()
 
     End Sub
@@ -107,7 +107,7 @@ Public Class BP7_Wyniki_Uc2
         k = Shell("""" & Application.StartupPath() & "\W98_prt.exe"" " & " """ & Application.StartupPath() & "\W_KK.txt""",
                   AppWinStyle.Hide, True)
         fs = New FileStream(Application.StartupPath() & "\$a1.emf", FileMode.Open, FileAccess.Read)
-        PictureBox1.Image = Image.FromStream(fs)
+        PictureBox1.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath() & "\$a1.emf")))
         fs.Close()
 
 

@@ -48,7 +48,7 @@ Public Class BP7_Wyniki_Za2
         ' FileMode.Open throws if $a1.emf does not exist when the helper finishes.
         fs = New System.IO.FileStream(Application.StartupPath & "\$a1.emf", FileMode.Open, FileAccess.Read)
 
-        PictureBox1.Image = Image.FromStream(fs)
+        PictureBox1.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath & "\$a1.emf")))
         fs.Close()
 
         'Zapis do pliku dla W98
@@ -88,7 +88,7 @@ Public Class BP7_Wyniki_Za2
         i = Shell("""" & Application.StartupPath & "\W98_prt.exe""  """ & Application.StartupPath & "\W_KK.txt" & """", vbHide, True, -1)
         fs = New System.IO.FileStream(Application.StartupPath & "\$a1.emf", FileMode.Open, FileAccess.Read)
 
-        PictureBox1.Image = Image.FromStream(fs)
+        PictureBox1.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath & "\$a1.emf")))
         fs.Close()
     End Sub
 
@@ -103,7 +103,7 @@ Public Class BP7_Wyniki_Za2
         i = Shell("""" & Application.StartupPath & "\W98_prt.exe""  """ & Application.StartupPath & "\W_KK.txt" & """", vbHide, True)
         fs = New System.IO.FileStream(Application.StartupPath & "\$a1.emf", FileMode.Open, FileAccess.Read)
 
-        PictureBox1.Image = Image.FromStream(fs)
+        PictureBox1.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath & "\$a1.emf")))
         fs.Close()
     End Sub
 

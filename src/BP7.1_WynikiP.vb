@@ -1140,7 +1140,7 @@ Public Class BP71_WynikiP
             ' docMS = 9999 bez moment
             If Int(docel_m) < 10000 Then
                 kan.WriteLine("3,5.0," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-                kan.WriteLine(Msgtxt(53) & "   L/" & CStr(Int(docel_m + 0.5)) & "  (" & Msgtxt(76) & ")")
+                kan.WriteLine(Msgtxt(53) & "   L/ -" & CStr(Int(docel_m + 0.5)) & "  (" & Msgtxt(76) & ")")
             End If
             Akty += 4.3
         End If

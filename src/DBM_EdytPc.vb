@@ -172,7 +172,7 @@ Public Class DBM_EdytPc
                 ' number, 6 edge flag.
                 TB1(n).Text = Format(obc_P(1, sk), "####0.000#")
                 TB2(n).Visible = True
-                TB2(n).Text = Format(obc_P(3, sk), "####0")
+                TB2(n).Text = Format(obc_P(3, sk), "")
                 TB3(n).Visible = True
                 TB3(n).Text = Format(obc_P(5, sk), "####0")
                 TB5(n).Visible = True
@@ -436,7 +436,7 @@ Public Class DBM_EdytPc
         i = SZT.TabIndex        'n
         Sprobx1 = CzytajSng(TB2(i).Text)
         If Sprobx1 < 0 Or Sprobx1 > Llok Then
-            TB2(i).Text = Format(obc_P(3, i + 1), "####0")
+            TB2(i).Text = Format(obc_P(3, i + 1), "")
             DL14Styl = 14
             DBM_Dl14.ShowDialog()
         End If

@@ -223,7 +223,7 @@ Public Class DBM_EdytPc
         x1rob(i) = CzytajSng(TB2(ii).Text)
         Wsprob(i) = CzytajSng(TB5(ii).Text)
         x2rob(i) = CzytajSng(TB3(ii).Text)
-        If TC1(ii).Checked Then
+        If TC1(ii).Checked And (x2rob(i) = 1 Or x2rob(i) = n_fald) Then
             skraja = 1
         Else
             skraja = 0
@@ -469,7 +469,7 @@ Public Class DBM_EdytPc
 
     ''' <summary>
     ''' The edge box is shown only for fold 1 or fold n_fald. Hiding it leaves its Checked state in
-    ''' place, and Edi_Obc_P still reads that state as skraja.
+    ''' place, and Edi_Obc_P reads that state as skraja only for fold 1 or fold n_fald.
     ''' </summary>
     Private Sub control_TB3(ByVal sender As Object, ByVal e As System.EventArgs) Handles Text3_0.TextChanged, Text3_1.TextChanged,
          Text3_2.TextChanged, Text3_3.TextChanged, Text3_4.TextChanged,

@@ -132,6 +132,7 @@ Public Class BP7_DodajZ
             Case ""
                 Bladz = True
             Case Else
+                If Not IsNumeric(txbNr_podp_edy.Text) OrElse CDbl(txbNr_podp_edy.Text) < 0 OrElse CDbl(txbNr_podp_edy.Text) > Ile_L Then Bladz = True : Exit Select
                 ' When TypPodp(1) is 3 the typed number is shifted by one, so typing 2 gives NrP
                 ' 3.
                 If TypPodp(1) = 3 Then
@@ -221,6 +222,7 @@ Public Class BP7_DodajZ
         Select Case txbNr_podp_edy.Text
             Case "" : Exit Sub
             Case Else
+                If Not IsNumeric(txbNr_podp_edy.Text) OrElse CDbl(txbNr_podp_edy.Text) < 0 OrElse CDbl(txbNr_podp_edy.Text) > Ile_L Then Bladz = True : Exit Select
                 If TypPodp(1) = 3 Then
                     NrP = CInt(txbNr_podp_edy.Text) + 1
                 Else

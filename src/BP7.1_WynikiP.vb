@@ -823,75 +823,77 @@ Public Class BP71_WynikiP
             Next j
             ' The worst point-load ratio is folded into the overall maximum before it is printed.
             MaksWyk = Math.Max(MaksWyk, MaksWyk_S)
-            kan.WriteLine("3,6.," & NaszFor(Akty, "##0.0") & ",1,1.8,3.4,1.,0.,0,0,0,400,5")
-            kan.WriteLine(Msgtxt(72))
+            If liczl > 0 Then
+                kan.WriteLine("3,6.," & NaszFor(Akty, "##0.0") & ",1,1.8,3.4,1.,0.,0,0,0,400,5")
+                kan.WriteLine(Msgtxt(72))
 
-            ' The chosen position is read again from BP_StatF so that its check lines can be
-            ' written.
-            x1 = BP_StatF.pretS_X(Math.Abs(jj_f), ix1, liczl) * 1000
-            S_S = BP_StatF.pretS_S(Math.Abs(jj_f), ix1, liczl)
-            S_M = BP_StatF.pretS_M(Math.Abs(jj_f), ix1, liczl)
+                ' The chosen position is read again from BP_StatF so that its check lines can be
+                ' written.
+                x1 = BP_StatF.pretS_X(Math.Abs(jj_f), ix1, liczl) * 1000
+                S_S = BP_StatF.pretS_S(Math.Abs(jj_f), ix1, liczl)
+                S_M = BP_StatF.pretS_M(Math.Abs(jj_f), ix1, liczl)
 
-            Akty += 4.5
-            If Math.Abs(S_M) > 0.001 Then
-                If Jezyk < 3 Then
-                    kan.WriteLine("3,1.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-                Else
-                    kan.WriteLine("3,6.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-                End If
-                kan.WriteLine(Msgtxt(73) & " " & Msgtxt(74) & "  x=" & Format(x1, "0") + "mm" + "     " + "|M")
-                IndexL("Ed")
-                kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-                kan.WriteLine("| / M")
-                IndexL("Rd")
-                kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-                If S_M > 0 Then
-                    kan.WriteLine(" = " & Format(S_M, "##0.00") & " / " + Format(Mymax(1), "###0.00") & " = " + Format(Math.Abs(100 * Math.Abs(S_M) / Mymax(1)), "#0.0") & " %")
-                Else
-                    kan.WriteLine(" = " & Format(S_M, "##0.00") & " / " + Format(Mymax(2), "###0.00") & " = " + Format(Math.Abs(100 * Math.Abs(S_M) / Mymax(2)), "#0.0") & " %")
-                End If
-                kan.WriteLine("3,@6.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-            Else
-                If Jezyk < 3 Then
-                    kan.WriteLine("3,1.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-                Else
-                    kan.WriteLine("3,6.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-                End If
-                kan.WriteLine(Msgtxt(73) & " " & Msgtxt(74) & "  x=" & Format(x1, "0") + "mm")
-                kan.WriteLine("3,@6.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-            End If
-            kan.WriteLine("F")
-            IndexL("Ed")
-            kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-            kan.WriteLine(" / R")
-            IndexL("Rd")
-            kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-            kan.WriteLine(" = " & Format(S_S, "##0.00") & " / " + Format(R1, "###0.00") & " = " + Format(Math.Abs(100 * Math.Abs(S_S) / R1), "#0.0") & "%")
-
-
-            ' Szukam Maks wyk 
-            If Math.Abs(S_M) > 0.001 Then
                 Akty += 4.5
-                kan.WriteLine("3,16.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-                kan.WriteLine("( |M")
-                IndexL("Ed")
-                kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-                kan.WriteLine("| / M")
-                IndexL("Rd")
-                kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-                kan.WriteLine(" + F")
+                If Math.Abs(S_M) > 0.001 Then
+                    If Jezyk < 3 Then
+                        kan.WriteLine("3,1.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                    Else
+                        kan.WriteLine("3,6.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                    End If
+                    kan.WriteLine(Msgtxt(73) & " " & Msgtxt(74) & "  x=" & Format(x1, "0") + "mm" + "     " + "|M")
+                    IndexL("Ed")
+                    kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                    kan.WriteLine("| / M")
+                    IndexL("Rd")
+                    kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                    If S_M > 0 Then
+                        kan.WriteLine(" = " & Format(S_M, "##0.00") & " / " + Format(Mymax(1), "###0.00") & " = " + Format(Math.Abs(100 * Math.Abs(S_M) / Mymax(1)), "#0.0") & " %")
+                    Else
+                        kan.WriteLine(" = " & Format(S_M, "##0.00") & " / " + Format(Mymax(2), "###0.00") & " = " + Format(Math.Abs(100 * Math.Abs(S_M) / Mymax(2)), "#0.0") & " %")
+                    End If
+                    kan.WriteLine("3,@6.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                Else
+                    If Jezyk < 3 Then
+                        kan.WriteLine("3,1.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                    Else
+                        kan.WriteLine("3,6.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                    End If
+                    kan.WriteLine(Msgtxt(73) & " " & Msgtxt(74) & "  x=" & Format(x1, "0") + "mm")
+                    kan.WriteLine("3,@6.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                End If
+                kan.WriteLine("F")
                 IndexL("Ed")
                 kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
                 kan.WriteLine(" / R")
                 IndexL("Rd")
                 kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-                kan.WriteLine(" ) / 1.25")
-                If S_M > 0 Then
+                kan.WriteLine(" = " & Format(S_S, "##0.00") & " / " + Format(R1, "###0.00") & " = " + Format(Math.Abs(100 * Math.Abs(S_S) / R1), "#0.0") & "%")
+
+
+                ' Szukam Maks wyk 
+                If Math.Abs(S_M) > 0.001 Then
+                    Akty += 4.5
+                    kan.WriteLine("3,16.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                    kan.WriteLine("( |M")
+                    IndexL("Ed")
                     kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-                    kan.WriteLine(" = " & Format((Math.Abs(100 * S_M) / Mymax(1) + Math.Abs(100 * S_S) / R1) / 1.25, "#0.0") & "%")
-                Else
+                    kan.WriteLine("| / M")
+                    IndexL("Rd")
                     kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
-                    kan.WriteLine(" = " & Format((Math.Abs(100 * S_M) / Mymax(2) + Math.Abs(100 * S_S) / R1) / 1.25, "#0.0") & "%")
+                    kan.WriteLine(" + F")
+                    IndexL("Ed")
+                    kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                    kan.WriteLine(" / R")
+                    IndexL("Rd")
+                    kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                    kan.WriteLine(" ) / 1.25")
+                    If S_M > 0 Then
+                        kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                        kan.WriteLine(" = " & Format((Math.Abs(100 * S_M) / Mymax(1) + Math.Abs(100 * S_S) / R1) / 1.25, "#0.0") & "%")
+                    Else
+                        kan.WriteLine("3,," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
+                        kan.WriteLine(" = " & Format((Math.Abs(100 * S_M) / Mymax(2) + Math.Abs(100 * S_S) / R1) / 1.25, "#0.0") & "%")
+                    End If
                 End If
             End If
             Akty += 4.3

@@ -1175,7 +1175,10 @@ Public Class BP7_Zaklad3
 
         ' A new bitmap the size of PictureBox1 is made on each call, so the sketch always fills
         ' the box.
+        If m_objObszarRysowania IsNot Nothing Then m_objObszarRysowania.Dispose()
         m_objObszarRysowania = New Bitmap(w, h, Imaging.PixelFormat.Format32bppArgb)
+        If objCzcionka IsNot Nothing Then objCzcionka.Dispose()
+        If objCzcionkam IsNot Nothing Then objCzcionkam.Dispose()
         objCzcionka = New Font("Times New Roman", 18, FontStyle.Bold)
         objCzcionkam = New Font("Times New Roman", 14, FontStyle.Bold)
 
@@ -1192,6 +1195,7 @@ Public Class BP7_Zaklad3
 
         rectGranice.Inflate(-2, -2)
         objGrafika.DrawRectangle(Pens.Orange, rectGranice)
+        objGrafika.Dispose()
         objGrafika = Graphics.FromImage(m_objObszarRysowania)
 
         ss = Application.StartupPath

@@ -127,8 +127,8 @@ Public Class F627Tests
     End Function
 
     ''' <summary>The job as a user does it: in the report, 627 with span 1 shows span 1's governing
-    ''' point, span 2 its own, span 5 is refused with Pytanie3's message and a valid number afterwards
-    ''' still opens the check.</summary>
+    ''' point, span 2 its own, spans 5 and -1 are refused with Pytanie3's message and a valid number
+    ''' afterwards still opens the check.</summary>
     <Fact>
     Public Sub Raport_627_pokazuje_punkt_miarodajny_wybranego_przesla()
         Using o As New Okna()
@@ -163,13 +163,15 @@ Public Class F627Tests
             o.Gdy(Of BP7_F627)(Zapisz)
             o.Gdy(Of BP7_Pytanie3)(Przeslo("5"))
             o.GdyKomunikat()
+            o.Gdy(Of BP7_Pytanie3)(Przeslo("-1"))
+            o.GdyKomunikat()
             o.Gdy(Of BP7_Pytanie3)(Przeslo("1"))
             o.Gdy(Of BP7_F627)(Zapisz)
             Global.BP763.My.MyProject.Forms.BP7_Wyniki2.ShowDialog()
 
             Assert.True(o.Wszystko)
             Assert.Empty(o.Zamkniete)
-            Assert.Equal({"Zły numer przęsła"}, o.Komunikaty)
+            Assert.Equal({"Zły numer przęsła", "Zły numer przęsła"}, o.Komunikaty)
             Assert.Equal(3, widoki.Count)
             Dim p1 = widoki(0), p2 = widoki(1)
             ' Span 1 and span 2 mirror each other about the inner support.

@@ -199,11 +199,18 @@ Public Class GeomTests
                                                    d.txbNr_podp_edy.Text = "2"
                                                    d.btnDalej.PerformClick()
                                                End Sub)
+                          ' A support past the last one is refused, and the dialog stays.
+                          o.Gdy(Of BP7_UsunZ)(Sub(u)
+                                                  u.txbNr_podp_edy.Text = "10"
+                                                  u.btnDalej.PerformClick()
+                                              End Sub)
+                          o.GdyKomunikat()
                           o.Gdy(Of BP7_UsunZ)(Sub(u)
                                                   u.txbNr_podp_edy.Text = "2"
                                                   u.btnDalej.PerformClick()
                                               End Sub)
                       End Sub)
+            Assert.Single(o.Komunikaty)
             Assert.Equal(5, typ)
             Assert.True(z > 0)
             Assert.Equal(1, TypPodp(2))
@@ -315,12 +322,18 @@ Public Class GeomTests
                                                  End Sub)
                           o.GdyKomunikat()
                           o.Gdy(Of BP7_Pytanie2)(Sub(p)
+                                                     p.txbNumer.Text = "-1"
+                                                     p.btnDalej.PerformClick()
+                                                 End Sub)
+                          o.GdyKomunikat()
+                          o.Gdy(Of BP7_Pytanie2)(Sub(p)
                                                      p.txbNumer.Text = "1"
                                                      p.btnDalej.PerformClick()
                                                  End Sub)
                           o.Gdy(Of BP7_WzmocPr)(Sub(w) w.btnWroc.PerformClick())
                       End Sub)
-            Assert.Contains("numer", o.Komunikaty(0))
+            Assert.Equal(2, o.Komunikaty.Count)
+            Assert.Contains("numer", o.Komunikaty(1))
         End Using
     End Sub
 

@@ -184,11 +184,15 @@ Public Class ObciazTests
     <Fact>
     Public Sub Norma_2022_pyta_o_podpore_skrajna_a_jej_Wstecz_wraca_do_2010()
         Dim normy As New List(Of Integer)
+        Dim szer = ""
         Using o As New Okna()
             o.Start()
             Geometria()
             o.Gdy(Of BP7_Obciaz)(Sub(f) f.rbtNorma2022.Checked = True)
-            o.Gdy(Of BP7_PodpSkPr)(Sub(f) f.btnWroc.PerformClick())
+            o.Gdy(Of BP7_PodpSkPr)(Sub(f)
+                                       szer = f.TextBox1.Text
+                                       f.btnWroc.PerformClick()
+                                   End Sub)
             o.Gdy(Of BP7_Obciaz)(Sub(f)
                                      normy.Add(Norma)
                                      normy.Add(If(f.rbtNorma2010.Checked, 2010, 0))
@@ -206,6 +210,8 @@ Public Class ObciazTests
             Assert.True(o.Wszystko)
             Assert.Empty(o.Zamkniete)
             Assert.Equal({2010, 2010, 0, 0, 2022}, normy.ToArray())
+            ' The shipped Pdpskr.cfg: a rigid support (4) 50 mm wide under a 30 mm flange.
+            Assert.Equal("50.0", szer)
         End Using
     End Sub
 End Class

@@ -177,11 +177,23 @@ Public Class StatykaTests
             Assert.Equal(23, NP)
             Assert.Equal(9, NR)
             Assert.Equal(48.0, Suma_reakcji(), 2)
+
+            ' Laps of 0.1 x 6000 on both sides of a 1200 mm middle span meet in one point, an
+            ' element of zero length: the statics stop both passes, and the next beam is solved.
+            Belka(3, 1.0!)
+            L(2) = 1200 : TotalL1 = 13200 : x2q(1) = TotalL1
+            TypPodp(2) = 5 : TypPodp(3) = 5
+            BezSkupionych()
+            Assert.Equal(8, NP)
+            Belka(2, 1.0!)
+            BezSkupionych()
+            Assert.Equal(12.0, Suma_reakcji(), 3)
         End Using
     End Sub
 
     ''' <summary>A point load of 2 kN at mid-span 1 on fold 1 (pitch 0.2 m, 4 folds): only fold 1 is
-    ''' analysed, and its reactions carry the strip's 1.00 x 0.2 x 12 plus 0.52 of the load.</summary>
+    ''' analysed, and its reactions carry the strip's 1.00 x 0.2 x 12 plus 0.52 of the load; loads
+    ''' on several folds share out to their neighbours at their own points.</summary>
     <Fact>
     Public Sub Sila_skupiona_na_faldzie_liczona_na_sciezce_fald()
         Using o As New Okna()
@@ -197,6 +209,20 @@ Public Class StatykaTests
             obc_P(5, 1) = 7 : n_fald = 7
             Assert.Equal({7}, Faldy())
             Assert.Equal(0.2 * 12 + 0.52 * 2, Suma_reakcji(), 3)
+
+            ' A load on fold 3 at 1500 mm, then two equal loads on fold 1 at mid-span 1 and one on
+            ' fold 2 at 1500 mm: fold 2 takes both fold-1 side shares, 0.24 x 2 each, at mid-span,
+            ' and at 1500 mm the fold-3 side share 0.18 x 2 with its own 0.64 x 2.
+            Ile_Pc = 4
+            Dim fald = {3, 1, 1, 2}, x = {1500, 3000, 3000, 1500}
+            For k = 1 To 4
+                obc_P(1, k) = 2 : obc_P(2, k) = 2 : obc_P(3, k) = x(k - 1) : obc_P(4, k) = 1 : obc_P(5, k) = fald(k - 1) : obc_P(6, k) = 0
+            Next
+            n_fald = 4
+            Faldy()
+            Assert.Equal(2, nPc_nf(2))
+            Assert.Equal(1.5!, Pc_xod(2, 1)) : Assert.Equal(0.18 * 2 + 0.64 * 2, Pc_nf(2, 1), 3)
+            Assert.Equal(3.0!, Pc_xod(2, 2)) : Assert.Equal(2 * 0.24 * 2, Pc_nf(2, 2), 3)
         End Using
     End Sub
 

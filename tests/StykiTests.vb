@@ -133,6 +133,25 @@ Public Class StykiTests
         End Using
     End Sub
 
+    ''' <summary>Text that is not a support in the lap form's support box is refused with the
+    ''' support message, and the box returns to the last support.</summary>
+    <Fact>
+    Public Sub Litera_w_numerze_podpory_zakladu_wraca_do_podpory()
+        Using o As New Okna()
+            o.Start()
+            Belka(5, 0.75, -20, 20)
+            Dim tekst = ""
+            Dim blad = Uruchom(Of BP7_Zaklad2)(o, Sub(f)
+                                                     f.TextBox1.Text = "x"
+                                                     tekst = f.TextBox1.Text
+                                                     f.btnWroc.PerformClick()
+                                                 End Sub, Sub() o.GdyKomunikat())
+            Assert.Null(blad)
+            Assert.Equal({"Nieprawidłowy numer podpory!"}, o.Komunikaty)
+            Assert.Equal("2", tekst)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Zmieniony_zaklad_zmienia_liczbe_lacznikow()
         Using o As New Okna()
@@ -230,6 +249,28 @@ Public Class StykiTests
             Dim r = Raport()
             Assert.Contains("t = 1.00 / 0.75 / 0.63 mm", r)
             Assert.Contains("2.35 / 1.76 / 1.48 kN", r)
+        End Using
+    End Sub
+
+    ''' <summary>An added sheet on both sides (left type 5, right type 3) is case 8: the thinnest
+    ''' sheet governs the connector, and the report lists and combines all four sheets.</summary>
+    <Fact>
+    Public Sub Uciag_z_dwiema_dodatkowymi_blachami_to_przypadek_8()
+        Using o As New Okna()
+            o.Start()
+            Belka(1, 0.75, -8, 16)
+            TypPrzes(1) = 5 : Nr_plus(1) = 3 : tt(3) = 1.0 : Nr_doda(1) = 2 : tt(2) = 0.63
+            TypPrzes(2) = 3 : Nr_doda(2) = 4 : tt(4) = 0.7
+            Dim blad = Uruchom(Of BP7_Uciag2)(o, Sub(f)
+                                                    f.btnAkcept.PerformClick()
+                                                    f.btnDalej.PerformClick()
+                                                End Sub, Zamknij(Of BP7_Wyniki_Uc2)(o))
+            RaportOtwarty(blad)
+            Assert.Equal(8, PrzypadUci2)
+            Dim r = Raport()
+            Assert.Contains("t = 1.00 / 0.75 / 0.63 / 0.70 mm", r)
+            ' N(1.00) + min(N(0.70), N(0.63)) = 2.35 + 1.48
+            Assert.Contains("3.83 kN", r)
         End Using
     End Sub
 

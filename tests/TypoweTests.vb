@@ -61,6 +61,25 @@ Public Class TypoweTests
     End Sub
 
     <Fact>
+    Public Sub Schemat_rowno_14_m_przyjety()
+        Using o As New Okna()
+            Dim w = StartTypowy(o)
+            ' Two spans of 7000 mm make exactly 14 m, which is allowed.
+            o.Gdy(Of BP7_Dane)(Sub(f)
+                                   f.rbtSchemat1.Checked = True
+                                   f.txbL.Text = "7000"
+                                   f.btnDalej.PerformClick()
+                                   f.btnWroc.PerformClick()
+                               End Sub)
+            o.Gdy(Of BP7_Wybblachy)(Sub(f) f.btnWroc.PerformClick())
+            w.btnDalej.PerformClick()
+            Assert.True(o.Wszystko)
+            Assert.Empty(o.Komunikaty)
+            Assert.Equal(7000, LKK)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Nowe_wartosci_sa_w_BP7cfg_przy_nastepnym_starcie()
         Using o As New Okna()
             Dim w = StartTypowy(o)

@@ -15,7 +15,7 @@ Public Class WynikiTests
     Private Shared ReadOnly Wyjscia() As String = {"$a2.emf", "W98_prt_druk.png", "W98_prt_drukW.png", "W98_prt_eksport.png"}
 
     ''' <summary>Runs the chain up to the report: sheet, geometry, loads, statics, chart.</summary>
-    Private Shared Sub DwaPrzesla(o As Okna)
+    Private Shared Sub DwaPrzesla(o As Okna, Optional podpora2 As Integer = 1)
         o.Start()
         Ister_wyb = 1
         o.Gdy(Of BP7_Wybblachy)(Sub(f)
@@ -28,7 +28,7 @@ Public Class WynikiTests
             L(i) = If(i <= 2, 6000, 0) : Jy(i) = Jk(Wybr_t_nr) : TypPrzes(i) = 1
         Next
         For i = 1 To 9
-            TypPodp(i) = 1 : Zakl_LP(1, i) = 0 : Zakl_LP(2, i) = 0
+            TypPodp(i) = If(i = 2, podpora2, 1) : Zakl_LP(1, i) = 0 : Zakl_LP(2, i) = 0
         Next
         Ile_qc = 1 : q1c(1) = 1 : q2c(1) = 1 : q1o(1) = 1 : q2o(1) = 1 : x1q(1) = 0 : x2q(1) = 12000 : Wspqc(1) = 1
         Ile_Pc = 0 : Uw_cwl = 0
@@ -220,6 +220,51 @@ Public Class WynikiTests
             Assert.True(o.Wszystko)
             Assert.Equal({True, True, True, True, True}, wyniki.ToArray())
             Assert.StartsWith("1,", File.ReadAllLines(Okna.Plik("W_KK.txt"))(0))
+        End Using
+    End Sub
+
+    ''' <summary>Span 1 of its own thickness (TypPrzes 2) under Norma 2010: an end support that is
+    ''' rm-rm has twice the resistance of an rm one, both of that thickness.</summary>
+    <Fact>
+    Public Sub Podpora_rm_rm_ma_dwa_razy_nosnosc_rm_blachy_przesla()
+        Using o As New Okna()
+            DwaPrzesla(o)
+            Norma = 2010
+            TypPrzes(1) = 2 : Nr_plus(1) = If(Wybr_t_nr < Ile_t, Wybr_t_nr + 1, Wybr_t_nr - 1)
+            Dim R As New List(Of Double)
+            For Each typ In {1, 4}
+                TypPodp(1) = typ
+                o.Gdy(Of BP7_Wyniki2)(Sub(f) f.tbWroc.PerformClick())
+                Using w As New BP7_Wyniki2() : w.ShowDialog() : End Using
+                Dim t = Teksty()
+                Dim k = t.IndexOf("| = 2.25 / ") + 11
+                R.Add(CzytajSng(t.Substring(k, t.IndexOf(" = ", k) - k)))
+            Next
+            Assert.True(o.Wszystko)
+            ' Both are printed to 0.01.
+            Assert.InRange(R(1), 2 * R(0) - 0.02, 2 * R(0) + 0.02)
+        End Using
+    End Sub
+
+    ''' <summary>A lap at support 2 and an added sheet on both spans, whose own sheet is the chosen
+    ''' one: own + added (TypPrzes 5) on either side then reads as chosen + added (TypPrzes 3), and
+    ''' the report is the same.</summary>
+    <Fact>
+    Public Sub Zaklad_z_blachami_dodanymi_liczy_kazda_strone_raz()
+        Using o As New Okna()
+            DwaPrzesla(o, 5)
+            Dim d = If(Wybr_t_nr < Ile_t, Wybr_t_nr + 1, Wybr_t_nr - 1)
+            Dim raporty As New List(Of String)
+            For Each p In {(3, 3), (5, 3), (3, 5)}
+                TypPrzes(1) = p.Item1 : TypPrzes(2) = p.Item2
+                For i = 1 To 2 : Nr_plus(i) = Wybr_t_nr : Nr_doda(i) = d : Next
+                o.Gdy(Of BP7_Wyniki2)(Sub(f) f.tbWroc.PerformClick())
+                Using w As New BP7_Wyniki2() : w.ShowDialog() : End Using
+                raporty.Add(Teksty())
+            Next
+            Assert.True(o.Wszystko)
+            Assert.Equal(raporty(0), raporty(1))
+            Assert.Equal(raporty(0), raporty(2))
         End Using
     End Sub
 End Class

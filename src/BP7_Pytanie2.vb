@@ -99,9 +99,7 @@ Public Class BP7_Pytanie2
             MessageBox.Show(Komunikat1, Komunikat2, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Kontynuacja = False
         Else
-            Dim Nr_wpisany As Integer
-            If Not Integer.TryParse(txbNumer.Text, Nr_wpisany) Then Nr_wpisany = 0
-            Nr_prze_edy = Nr_wpisany
+            If Not Integer.TryParse(txbNumer.Text, Nr_prze_edy) Then Nr_prze_edy = 0
             ' Accepted span numbers run from 1 to Ile_L, and the span's two ends are read as
             ' supports Nr_prze_edy and Nr_prze_edy + 1. A number below 1 or above Ile_L warns and
             ' keeps the dialog open.

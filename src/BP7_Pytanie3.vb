@@ -39,7 +39,6 @@ Public Class BP7_Pytanie3
         Dim Komunikat1 As String
         Dim Komunikat2 As String
         Dim Komunikat3 As String
-        Dim Numer As Integer
         Select Case Jezyk
             Case 0
                 Komunikat1 = "Podaj numer przęsła!"
@@ -67,11 +66,8 @@ Public Class BP7_Pytanie3
         If txbNumer.Text = "" Then
             MessageBox.Show(Komunikat1, Komunikat2, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Kontynuacja = False
-        ElseIf Not Integer.TryParse(txbNumer.Text, Numer) Then
-            MessageBox.Show(Komunikat3, Komunikat2, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Kontynuacja = False
         Else
-            Nr_prze_edy1 = Numer
+            If Not Integer.TryParse(txbNumer.Text, Nr_prze_edy1) Then Nr_prze_edy1 = 0
             ' No support types are checked here: any span from 1 to Ile_L is accepted, for example
             ' 3 when Ile_L = 4.
             If Nr_prze_edy1 < 1 Or Nr_prze_edy1 > Ile_L Then

@@ -20,7 +20,6 @@ Public Class BP71_WynikiP
     ''' </summary>
     Dim Ile_rek As Integer
     Dim j As Integer
-    Dim fs As IO.FileStream
     Dim drukb As Boolean
     Dim VVR As Boolean
     ''' <summary>
@@ -127,12 +126,10 @@ Public Class BP71_WynikiP
         Print(1, Application.StartupPath & "\BP1.wyd" & vbNewLine)
         FileClose(1)
         ' With Wait set to True, Shell blocks until the helper exits, so $a2.emf is finished
-        ' before it is opened. If the helper did not write the file, opening it with FileMode.Open
-        ' throws FileNotFoundException.
+        ' before it is read. If the helper did not write the file, reading it throws
+        ' FileNotFoundException.
         Shell(Chr(34) & Application.StartupPath & "\W98_prt.exe" & Chr(34) & "  " & Chr(34) & Application.StartupPath & "\W_KK.txt" & Chr(34), AppWinStyle.Hide, True)
-        fs = New IO.FileStream(Application.StartupPath & "\$a2.emf", IO.FileMode.Open, IO.FileAccess.Read)
         Picture2.Image = Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Application.StartupPath & "\$a2.emf")))
-        fs.Close()
 
         ' The control file is rewritten whole, with mode 3, before the second run.
         FileOpen(1, Application.StartupPath & "\W_KK.txt", OpenMode.Output)
@@ -167,9 +164,7 @@ Public Class BP71_WynikiP
         Print(1, Application.StartupPath & "\BP1.wyd" & vbNewLine)
         FileClose(1)
         Shell(Chr(34) & Application.StartupPath & "\W98_prt.exe" & Chr(34) & "  " & Chr(34) & Application.StartupPath & "\W_KK.txt" & Chr(34), AppWinStyle.Hide, True)
-        fs = New IO.FileStream(Application.StartupPath & "\$a2.emf", IO.FileMode.Open, IO.FileAccess.Read)
         Picture2.Image = Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Application.StartupPath & "\$a2.emf")))
-        fs.Close()
 
         FileOpen(1, Application.StartupPath & "\W_KK.txt", OpenMode.Output)
         Print(1, "3, 0.85, 0.4, 0.9" & vbNewLine)

@@ -107,9 +107,7 @@ Partial Public Class BP7_Wyniki2
         Dim De As Integer = Shell("""" + Application.StartupPath + "\W98_prt.exe""" + "  """ + Application.StartupPath + "\W_KK.txt""", AppWinStyle.Hide, True)
         ' The EMF must already exist, written by the helper run just before; a missing file throws
         ' here.
-        fs = New FileStream(Application.StartupPath + "\$a2.emf", FileMode.Open, FileAccess.Read)
         Picture2.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath + "\$a2.emf")))
-        fs.Close()
         ' W_KK.txt is overwritten in full, so only the first value changes between the two runs.
         FileOpen(1, Application.StartupPath + "\W_KK.txt", OpenMode.Output)
         Print(1, "3, 0.85, 0.4, 0.9" & vbCrLf)
@@ -164,9 +162,7 @@ Partial Public Class BP7_Wyniki2
         Print(1, Application.StartupPath + "\BP1.wyd" & vbCrLf)
         FileClose(1)
         Dim De As Integer = Shell("""" + Application.StartupPath + "\W98_prt.exe""" + "  """ + Application.StartupPath + "\W_KK.txt""", AppWinStyle.Hide, True)
-        fs = New FileStream(Application.StartupPath + "\$a2.emf", FileMode.Open, FileAccess.Read)
         Picture2.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath + "\$a2.emf")))
-        fs.Close()
         FileOpen(1, Application.StartupPath + "\W_KK.txt", OpenMode.Output)
         Print(1, "3, 0.85, 0.4, 0.9" & vbCrLf)
         Print(1, Application.StartupPath + "\BP.wyd" & vbCrLf)

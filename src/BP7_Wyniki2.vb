@@ -257,7 +257,6 @@ Partial Public Class BP7_Wyniki2
 
     Dim DrukKK As Integer = 0
 
-    Dim fs As FileStream
     Dim drukb, VVR, drukS As Boolean
     Dim pdp_skr As Boolean = False
     Dim Numer, Sciezka, prEN, oppo As String
@@ -352,11 +351,8 @@ Partial Public Class BP7_Wyniki2
         ' right after.
         Dim rc As Integer = Shell(Chr(34) & Application.StartupPath & "\W98_prt.exe" & Chr(34) & "  " & Chr(34) & Application.StartupPath & "\W_KK.txt" & Chr(34), vbHide, True)
 
-        ' FileMode.Open throws if the renderer did not create $a2.emf, and Load stops here.
-        fs = New FileStream(Application.StartupPath & "\$a2.emf", FileMode.Open, FileAccess.Read)
-
+        ' Reading $a2.emf throws if the renderer did not create it, and Load stops here.
         Picture2.Image = System.Drawing.Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath & "\$a2.emf")))
-        fs.Close()
 
         ' The control file is rewritten with only the first value changed from -20 to 3, then the
         ' renderer runs again.

@@ -4,12 +4,6 @@ Imports System.Drawing.Bitmap
 Imports System.Drawing.Printing
 Public Class BP7_Wyniki_Uc2
 
-    ''' <summary>
-    ''' Shared by the load and print handlers. Each one opens $a1.emf into it and closes it again;
-    ''' the image is made from a copy of the file in memory, so no file stays open between clicks.
-    ''' </summary>
-    Dim fs As FileStream
-
     Private Sub BP7_Wyniki_Uc2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
 
@@ -45,10 +39,8 @@ Public Class BP7_Wyniki_Uc2
         ' argument. Wait=True holds the UI thread until W98_prt.exe exits, which is why $a1.emf
         ' can be read on the next line.
         k = Shell("""" & Application.StartupPath() & "\W98_prt.exe"" " & " """ & Application.StartupPath() & "\W_KK.txt""", AppWinStyle.Hide, True)
-        ' If the renderer left no $a1.emf, this open throws FileNotFoundException.
-        fs = New FileStream(Application.StartupPath() & "\$a1.emf", FileMode.Open, FileAccess.Read)
+        ' If the renderer left no $a1.emf, this read throws FileNotFoundException.
         PictureBox1.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath() & "\$a1.emf")))
-        fs.Close()
 
         ' The control file is rewritten with 3 as its first value. That value is the only field
         ' that differs between the handlers: -2 on load, 3 here, 2 for EMF, -1 for print and 1 for
@@ -91,9 +83,7 @@ Public Class BP7_Wyniki_Uc2
                   AppWinStyle.Hide, True)
         ' After the renderer exits, $a1.emf is read again, so the window shows whatever file that
         ' run left.
-        fs = New FileStream(Application.StartupPath() & "\$a1.emf", FileMode.Open, FileAccess.Read)
         PictureBox1.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath() & "\$a1.emf")))
-        fs.Close()
 
     End Sub
 
@@ -106,9 +96,7 @@ Public Class BP7_Wyniki_Uc2
         Dim k As Integer
         k = Shell("""" & Application.StartupPath() & "\W98_prt.exe"" " & " """ & Application.StartupPath() & "\W_KK.txt""",
                   AppWinStyle.Hide, True)
-        fs = New FileStream(Application.StartupPath() & "\$a1.emf", FileMode.Open, FileAccess.Read)
         PictureBox1.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath() & "\$a1.emf")))
-        fs.Close()
 
 
     End Sub

@@ -6,17 +6,12 @@ Imports System.IO
 ''' Shows the results of the second lap-joint case by driving an external helper program through a
 ''' small instruction file. Each toolbar action rewrites W_KK.txt on file number 1 with a leading
 ''' code and the report file paths, runs W98_prt.exe on it hidden, and waits for it to end. Where a
-''' preview is wanted, the action then reloads $a1.emf into the picture box through the shared fs
-''' stream. On load, ZapisZa2_dlaW98 writes and closes the report through kan before the helper's
-''' first run. Every handler closes file number 1 before returning, because each of them opens it
-''' again.
+''' preview is wanted, the action then reloads $a1.emf into the picture box from a copy of the
+''' file in memory. On load, ZapisZa2_dlaW98 writes and closes the report through kan before the
+''' helper's first run. Every handler closes file number 1 before returning, because each of them
+''' opens it again.
 ''' </summary>
 Public Class BP7_Wyniki_Za2
-    ''' <summary>
-    ''' Shared by Load and both print handlers; each opens it on $a1.emf and closes it right after
-    ''' the image is built.
-    ''' </summary>
-    Dim fs As System.IO.FileStream
 
     Private Sub BP7_Wyniki_Za2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Any Jezyk value outside 0 to 4 leaves the designer title in place.
@@ -45,11 +40,8 @@ Public Class BP7_Wyniki_Za2
         Dim i As Integer
         ' Wait is True, so the EMF below is read only after the helper has exited.
         i = Shell("""" & Application.StartupPath & "\W98_prt.exe""  """ & Application.StartupPath & "\W_KK.txt" & """", vbHide, True)
-        ' FileMode.Open throws if $a1.emf does not exist when the helper finishes.
-        fs = New System.IO.FileStream(Application.StartupPath & "\$a1.emf", FileMode.Open, FileAccess.Read)
-
+        ' The read throws if $a1.emf does not exist when the helper finishes.
         PictureBox1.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath & "\$a1.emf")))
-        fs.Close()
 
         'Zapis do pliku dla W98
         FileOpen(1, Application.StartupPath & "\W_KK.txt", OpenMode.Output)
@@ -86,10 +78,7 @@ Public Class BP7_Wyniki_Za2
         ' Timeout -1 makes Shell wait for the helper without a time limit before the preview is
         ' reloaded.
         i = Shell("""" & Application.StartupPath & "\W98_prt.exe""  """ & Application.StartupPath & "\W_KK.txt" & """", vbHide, True, -1)
-        fs = New System.IO.FileStream(Application.StartupPath & "\$a1.emf", FileMode.Open, FileAccess.Read)
-
         PictureBox1.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath & "\$a1.emf")))
-        fs.Close()
     End Sub
 
     Private Sub tbPrintW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbPrintW.Click
@@ -101,10 +90,7 @@ Public Class BP7_Wyniki_Za2
         FileClose(1)
         Dim i As Integer
         i = Shell("""" & Application.StartupPath & "\W98_prt.exe""  """ & Application.StartupPath & "\W_KK.txt" & """", vbHide, True)
-        fs = New System.IO.FileStream(Application.StartupPath & "\$a1.emf", FileMode.Open, FileAccess.Read)
-
         PictureBox1.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath & "\$a1.emf")))
-        fs.Close()
     End Sub
 
     Private Sub tbWroc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbWroc.Click

@@ -37,12 +37,6 @@ Public Class BP7_Wykres
 
         'Wyzerowanie bitmapy
         InicjujObszar()
-        Wykres.Dispose()
-        Wezly.Dispose()
-        Wykres = Graphics.FromImage(WykresVirt)
-        Wykres.Clear(Color.White)
-        Wezly = Graphics.FromImage(WezlyVirt)
-        Wezly.Clear(Color.White)
         Sily = Graphics.FromImage(SilyVirt)
         Sily.Clear(Color.White)
 

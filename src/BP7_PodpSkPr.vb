@@ -322,9 +322,9 @@ Public Class BP7_PodpSkPr
     End Sub
 
     ''' <summary>
-    ''' Maps the first four characters of Ident (five for T135P) to rlok and po. The keys therefore include a
-    ''' trailing space, as in "T40 ". po is zeroed first, so an unmatched code leaves it at 0 and
-    ''' takes rlok = 5 × IdentGr after showing a message.
+    ''' Maps the first four characters of Ident (five for T135P) to rlok and po. The keys therefore
+    ''' include a trailing space, as in "T40 ". po is zeroed first, so an unmatched code leaves it at
+    ''' 0 and takes rlok = 5 × IdentGr after showing a message.
     ''' </summary>
     Private Sub Promien(ByRef rlok, ByRef po)
 

@@ -946,8 +946,8 @@ Public Class BP7_Zaklad3
                 A_ram = Zlok - 30
 
                 ' Takes the thinner doubler, or the one present if the other is below 0.01. This
-                ' overwrites the shared t_do_lacz, which ends up holding the thicker doubler unless a count
-                ' above 4 puts it back.
+                ' overwrites the shared t_do_lacz, which ends up holding the thicker doubler unless a
+                ' count above 4 puts it back.
                 t_do_lacz = System.Math.Min(t3L, t3P)
                 t_do_lacz = System.Math.Min(t3L, t3P)
                 If t3L < 0.01 Then t_do_lacz = t3P

@@ -237,7 +237,8 @@ Public Class WynikiTests
                 o.Gdy(Of BP7_Wyniki2)(Sub(f) f.tbWroc.PerformClick())
                 Using w As New BP7_Wyniki2() : w.ShowDialog() : End Using
                 Dim t = Teksty()
-                Dim k = t.IndexOf("| = 2.25 / ") + 11
+                Dim reakcja = "| = 2.25 / "
+                Dim k = t.IndexOf(reakcja) + reakcja.Length
                 R.Add(CzytajSng(t.Substring(k, t.IndexOf(" = ", k) - k)))
             Next
             Assert.True(o.Wszystko)

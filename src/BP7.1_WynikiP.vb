@@ -926,7 +926,7 @@ Public Class BP71_WynikiP
                 If RxE >= 0 Then
                     kan.WriteLine(" = " & Format(RxE, "##0.00") & " / " + Format(R1, "###0.00") & " = " + Format(100 * RxE / R1, "#0.0") & "%")
                     MaksWyk = Math.Max(MaksWyk, RxE / R1)
-                    MaksWyk = Math.Max(MaksWyk, MG_RE(Num, 2) / R1)
+                    MaksWyk = Math.Max(MaksWyk, RxE / R1)
                 Else
                     kan.WriteLine("  " + Msgtxt(30) + " (R")
                     IndexL("Ed")
@@ -1052,7 +1052,7 @@ Public Class BP71_WynikiP
         ch = " "
 
         ' When the first support is type 3, span 1–2 is written here, and ch gets the Msgtxt(75)
-        ' note. A non-blank ch makes the loop below skip spans 1 and NL.
+        ' note. The loop below then skips span 1, and span NL when the last support is type 3.
         If TypPodp(1) = 3 Then
             ch = "  (" & Msgtxt(75) & ")"
             kan.WriteLine("3,5.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
@@ -1074,7 +1074,7 @@ Public Class BP71_WynikiP
         End If
 
         For j As Integer = 1 To NL
-            If (j = 1 Or j = NL) And ch <> " " Then Continue For
+            If (j = 1 And ch <> " ") Or (j = NL And TypPodp(Ile_L + 1) = 3) Then Continue For
             kan.WriteLine("3,5.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5")
             kan.WriteLine(j & " - " & CStr(j + 1) & "    max: " & Format(MG_UG(j, 1), "###0.0") & " mm")
             If MG_UG(j, 1) > 0.00001 Then

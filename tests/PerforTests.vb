@@ -118,10 +118,24 @@ Public Class PerforTests
         Next
         Ile_qc = 1 : q1c(1) = 1 : q2c(1) = 1 : q1o(1) = 1 : q2o(1) = 1 : x1q(1) = 0 : x2q(1) = 4000 : Wspqc(1) = 1
         Ile_Pc = 0
-        File.WriteAllText(Okna.Plik("Configs\Geo.cfg"), "2 Liczba_pretow" & vbLf &
-                          String.Concat(Enumerable.Range(1, 8).Select(Function(i) If(i <= 2, "2000", "0") & " 1 22.40 L" & i & vbLf)) &
-                          String.Concat(Enumerable.Range(1, 9).Select(Function(i) "1 P" & i & vbLf)))
+        Geometria()
+    End Sub
+
+    ''' <summary>Geo.cfg as B7_Geom0 writes it for L and TypPodp, then Zapisz_Stat.</summary>
+    Private Shared Sub Geometria()
+        File.WriteAllText(Okna.Plik("Configs\Geo.cfg"), Ile_L & " Liczba_pretow" & vbLf &
+                          String.Concat(Enumerable.Range(1, 8).Select(Function(i) L(i) & " 1 22.40 L" & i & vbLf)) &
+                          String.Concat(Enumerable.Range(1, 9).Select(Function(i) TypPodp(i) & " P" & i & vbLf)))
         Zapisz_Stat()
+    End Sub
+
+    ''' <summary>The statics without point loads (podzia 1), as B7_Geom0 runs them.</summary>
+    Private Shared Sub Statyka()
+        podzia = 1 : j_nf = 1
+        BP_StatF.Belka_Intrf_F()
+        For iil = 0 To 1
+            BP_StatF.BelkaR_F(0, iil, NP, NL, NR, MG_RR, MG_SW, MG_DS, MG_MP, MG_RE, MG_UG, MG_UGP, MG_MPP)
+        Next
     End Sub
 
     ''' <summary>The chart, then the report window as B7_Geom0 shows them, left with Back; returns
@@ -149,12 +163,7 @@ Public Class PerforTests
     Public Sub Raport_perforowany_ma_nosnosci_z_tablic_Perfor_i_wartosci_statyki()
         Using o As New Okna()
             BTP55_dwa_przesla(o)
-            podzia = 1 : j_nf = 1
-            BP_StatF.Belka_Intrf_F()
-            Dim ii_f = 0
-            For iil = 0 To 1
-                BP_StatF.BelkaR_F(ii_f, iil, NP, NL, NR, MG_RR, MG_SW, MG_DS, MG_MP, MG_RE, MG_UG, MG_UGP, MG_MPP)
-            Next
+            Statyka()
             Dim t = Raport(o)
             Assert.Contains("|BTP55=1 S320  t = 0.75 mm|", t)
             Assert.Contains("| = 22.40|", t)
@@ -170,6 +179,18 @@ Public Class PerforTests
             Assert.Contains("|" & Msgtxt(50) & "  32.8 %|", t)
             ' No point loads: no point-load checks.
             Assert.DoesNotContain("|" & Msgtxt(72) & "|", t)
+
+            ' Then an overhang of 250 mm and a span of 1000 mm: support 3's check reads the
+            ' reaction it prints, not the earlier beam's 0.75 left past this beam's two, and the
+            ' span's deflection is listed beside the overhang's.
+            Ile_L = 2 : L(1) = 250 : L(2) = 1000 : TotalL1 = 1250 : x2q(1) = 1250 : TypPodp(1) = 3
+            Geometria()
+            Statyka()
+            t = Raport(o)
+            Assert.Contains("|3 (6.13)        R|", t)
+            Assert.Contains("| = 0.47 / 7.00 = 6.7%|", t)
+            Assert.Contains("|" & Msgtxt(50) & "  6.7 %|", t)
+            Assert.Contains("|2 - 3    max: ", t)
         End Using
     End Sub
 

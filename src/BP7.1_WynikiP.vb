@@ -926,7 +926,6 @@ Public Class BP71_WynikiP
                 If RxE >= 0 Then
                     kan.WriteLine(" = " & Format(RxE, "##0.00") & " / " + Format(R1, "###0.00") & " = " + Format(100 * RxE / R1, "#0.0") & "%")
                     MaksWyk = Math.Max(MaksWyk, RxE / R1)
-                    MaksWyk = Math.Max(MaksWyk, RxE / R1)
                 Else
                     kan.WriteLine("  " + Msgtxt(30) + " (R")
                     IndexL("Ed")
